@@ -5,17 +5,6 @@ Partial Public Class GameScreen
 
 
     ''' <summary>
-    ''' winmm volume functions. The return codes are ignored throughout.
-    ''' </summary>
-    <DllImport("winmm.dll")> _
-    Private Shared Function waveOutSetVolume(ByVal hwo As IntPtr, ByVal dwVolume As UInteger) As UInteger
-    End Function
-    <DllImport("winmm.dll")> _
-    Private Shared Function waveOutGetVolume(ByVal hwo As IntPtr, ByRef pdwVolume As UInteger) As UInteger
-    End Function
-
-
-    ''' <summary>
     ''' Plays a dumped puck for whichever side has possession. The outcome is an icing faceoff, a
     ''' delayed-penalty stop, or a defender of the other side gathering the puck. The defender is
     ''' chosen by rating, or by the user when that side isn't CPU-run.
