@@ -37,7 +37,8 @@ Partial Public Class TeamSelect
         g3.Checked = False
     End Sub
 
-    ' A goalie without a name has a blank rating; GameScreen turns the 100 into 0.
+    ' A goalie without a name has a blank rating; GameScreen turns the 100 into 0 (which it
+    ' would keep for the next game too).
     Private Function goalierating(ByVal rating As String) As Integer
         If Trim(rating) = "" Then Return 100
         Return CInt(rating)
@@ -51,6 +52,9 @@ Partial Public Class TeamSelect
             vpath = OpenFileDialog1.FileName
             vraw = readteam(vpath)
             showteam(vraw, 5, visitorname, Label2, vppper, CheckBox7, CheckBox2, CheckBox3)
+            vgoalie1rating = goalierating(vraw(124))
+            vgoalie2rating = goalierating(vraw(126))
+            vgoalie3rating = goalierating(vraw(128))
         End If
     End Sub
 
@@ -62,6 +66,9 @@ Partial Public Class TeamSelect
             hpath = OpenFileDialog1.FileName
             hraw = readteam(hpath)
             showteam(hraw, 14, homename, Label7, hppper, CheckBox4, CheckBox5, CheckBox6)
+            hgoalie1rating = goalierating(hraw(124))
+            hgoalie2rating = goalierating(hraw(126))
+            hgoalie3rating = goalierating(hraw(128))
         End If
     End Sub
 
@@ -84,16 +91,9 @@ Partial Public Class TeamSelect
             MsgBox("Please load a visitor team and a home team.", 0, "PELNORIX Hockey")
             Exit Sub
         End If
-        ' Read again for every game: GameScreen changes field 155 (attendance) in place, and it
-        ' turns a goalie rating of 100 into 0.
+        ' Read again for every game: GameScreen changes field 155 (attendance) in place.
         vraw = readteam(vpath)
         hraw = readteam(hpath)
-        vgoalie1rating = goalierating(vraw(124))
-        vgoalie2rating = goalierating(vraw(126))
-        vgoalie3rating = goalierating(vraw(128))
-        hgoalie1rating = goalierating(hraw(124))
-        hgoalie2rating = goalierating(hraw(126))
-        hgoalie3rating = goalierating(hraw(128))
         GameScreen.Show()
         Me.Hide()
     End Sub
