@@ -8,7 +8,7 @@ Partial Public Class GameScreen
     ''' before the controls that depend on them. The roster and scoresheet grids are cleared and
     ''' rebuilt on each run.
     ''' </summary>
-    Private Sub GameScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GameScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         fightorinjury = False
 
