@@ -2719,7 +2719,7 @@ Partial Class GameScreen
         Me.TeamStatBox.RowHeadersVisible = False
         Me.TeamStatBox.RowTemplate.Height = 20
         Me.TeamStatBox.ScrollBars = System.Windows.Forms.ScrollBars.None
-        Me.TeamStatBox.Size = New System.Drawing.Size(256, 180)
+        Me.TeamStatBox.Size = New System.Drawing.Size(256, 196)
         Me.TeamStatBox.TabIndex = 0
         '
         'Column7
@@ -2786,31 +2786,31 @@ Partial Class GameScreen
         Me.Scoresummary.Name = "Scoresummary"
         Me.Scoresummary.ReadOnly = True
         Me.Scoresummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.Scoresummary.Size = New System.Drawing.Size(322, 180)
+        Me.Scoresummary.Size = New System.Drawing.Size(322, 196)
         Me.Scoresummary.TabIndex = 1
         Me.Scoresummary.Text = ""
         '
         'gamesummary
         '
         Me.gamesummary.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gamesummary.Location = New System.Drawing.Point(6, 192)
+        Me.gamesummary.Location = New System.Drawing.Point(6, 208)
         Me.gamesummary.Multiline = True
         Me.gamesummary.Name = "gamesummary"
         Me.gamesummary.ReadOnly = True
         Me.gamesummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.gamesummary.Size = New System.Drawing.Size(584, 300)
+        Me.gamesummary.Size = New System.Drawing.Size(584, 290)
         Me.gamesummary.TabIndex = 2
         Me.gamesummary.Text = ""
         '
         'Pensummary
         '
         Me.Pensummary.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Pensummary.Location = New System.Drawing.Point(6, 498)
+        Me.Pensummary.Location = New System.Drawing.Point(6, 504)
         Me.Pensummary.Multiline = True
         Me.Pensummary.Name = "Pensummary"
         Me.Pensummary.ReadOnly = True
         Me.Pensummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.Pensummary.Size = New System.Drawing.Size(584, 172)
+        Me.Pensummary.Size = New System.Drawing.Size(584, 166)
         Me.Pensummary.TabIndex = 3
         Me.Pensummary.Text = ""
         '
