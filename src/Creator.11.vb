@@ -20,7 +20,7 @@ Partial Public Class Creator
     ''' The home handlers follow the same empty-to-0 and over-255-to-255 rule as the third-jersey
     ''' ones. None of them has a Handles clause here.
     ''' </summary>
-    Private Sub HsweatG_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HsweatG_TextChanged(sender As Object, e As System.EventArgs) Handles HsweatG.TextChanged
         If HsweatG.Text = "" Then
             HsweatGFINAL = 0
         Else
@@ -36,7 +36,7 @@ Partial Public Class Creator
         homecolors.Refresh()
     End Sub
 
-    Private Sub HsweatB_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HsweatB_TextChanged(sender As Object, e As System.EventArgs) Handles HsweatB.TextChanged
         If HsweatB.Text = "" Then
             HsweatBFINAL = 0
         Else
@@ -50,7 +50,7 @@ Partial Public Class Creator
         homecolors.Refresh()
     End Sub
 
-    Private Sub HcolorR_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HcolorR_TextChanged(sender As Object, e As System.EventArgs) Handles HcolorR.TextChanged
         If HcolorR.Text = "" Then
             HcolorRFINAL = 0
         Else
@@ -66,7 +66,7 @@ Partial Public Class Creator
         homecolors.Refresh()
     End Sub
 
-    Private Sub HcolorG_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HcolorG_TextChanged(sender As Object, e As System.EventArgs) Handles HcolorG.TextChanged
         If HcolorG.Text = "" Then
             HcolorGFINAL = 0
         Else
@@ -80,7 +80,7 @@ Partial Public Class Creator
         homecolors.Refresh()
     End Sub
 
-    Private Sub HcolorB_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HcolorB_TextChanged(sender As Object, e As System.EventArgs) Handles HcolorB.TextChanged
         If HcolorB.Text = "" Then
             HcolorBFINAL = 0
         Else
@@ -94,7 +94,7 @@ Partial Public Class Creator
         homecolors.Refresh()
     End Sub
 
-    Private Sub HaccentR_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HaccentR_TextChanged(sender As Object, e As System.EventArgs) Handles HaccentR.TextChanged
         If HaccentR.Text = "" Then
             HaccentRFINAL = 0
         Else
@@ -109,7 +109,7 @@ Partial Public Class Creator
         homeaccent.Refresh()
     End Sub
 
-    Private Sub HaccentG_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HaccentG_TextChanged(sender As Object, e As System.EventArgs) Handles HaccentG.TextChanged
         If HaccentG.Text = "" Then
             HaccentGFINAL = 0
         Else
@@ -123,7 +123,7 @@ Partial Public Class Creator
         homeaccent.Refresh()
     End Sub
 
-    Private Sub HaccentB_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub HaccentB_TextChanged(sender As Object, e As System.EventArgs) Handles HaccentB.TextChanged
         If HaccentB.Text = "" Then
             HaccentBFINAL = 0
         Else

@@ -8,7 +8,7 @@ Partial Public Class Creator
     ''' ratings, writes the team file and then reloads it into the form. The clamps at the top
     ''' change the form text even when a later check rejects the save.
     ''' </summary>
-    Private Sub savebutton_Click(sender As Object, e As EventArgs)
+    Private Sub savebutton_Click(sender As Object, e As EventArgs) Handles savebutton.Click
         'save the file.
         'first we'll fix all the errors that give us blank entries when parsing entries.
         If RsweatR.Text = "" Or RsweatR.Text = " " Then

@@ -1,7 +1,7 @@
 Partial Public Class Creator
     Inherits Form
 
-    Private Sub Label17_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label17_MouseEnter(sender As Object, e As EventArgs) Handles Label17.MouseEnter
         ' Label17 and Label31 show the same text, so change both together. The tooltip text is set
         ' again on every hover, not once at startup.
         Dim ToolTipStr As String = "All goals and assists scored by a player this season for ALL teams he played."
@@ -9,7 +9,7 @@ Partial Public Class Creator
     End Sub
 
 
-    Private Sub Label19_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label19_MouseEnter(sender As Object, e As EventArgs) Handles Label19.MouseEnter
         ' The 0-19 range here is advice for manual entry. Label29 repeats the same text and must
         ' be kept in step.
         Dim ToolTipStr As String = "Shooting percentage. If unavailable choose from 0-19. 19 = Elite scorer, 0 = Almost never scores"
@@ -17,42 +17,42 @@ Partial Public Class Creator
     End Sub
 
 
-    Private Sub Label21_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label21_MouseEnter(sender As Object, e As EventArgs) Handles Label21.MouseEnter
         Dim ToolTipStr As String = "Total Penalty Minutes"
         Me.ToolTip1.SetToolTip(Me.Label21, ToolTipStr)
     End Sub
 
-    Private Sub Label31_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label31_MouseEnter(sender As Object, e As EventArgs) Handles Label31.MouseEnter
         Dim ToolTipStr As String = "All goals and assists scored by a player this season for ALL teams he played."
         Me.ToolTip1.SetToolTip(Me.Label31, ToolTipStr)
     End Sub
 
 
-    Private Sub Label29_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label29_MouseEnter(sender As Object, e As EventArgs) Handles Label29.MouseEnter
         Dim ToolTipStr As String = "Shooting percentage. If unavailable choose from 0-19. 19 = Elite scorer, 0 = Almost never scores"
         Me.ToolTip1.SetToolTip(Me.Label29, ToolTipStr)
     End Sub
 
 
-    Private Sub Label27_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label27_MouseEnter(sender As Object, e As EventArgs) Handles Label27.MouseEnter
         Dim ToolTipStr As String = "Total Penalty Minutes"
         Me.ToolTip1.SetToolTip(Me.Label27, ToolTipStr)
     End Sub
 
 
-    Private Sub Label35_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label35_MouseEnter(sender As Object, e As EventArgs) Handles Label35.MouseEnter
         Dim ToolTipStr As String = "Games Played"
         Me.ToolTip1.SetToolTip(Me.Label35, ToolTipStr)
     End Sub
 
 
-    Private Sub Label37_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label37_MouseEnter(sender As Object, e As EventArgs) Handles Label37.MouseEnter
         ' The 0-27 range is advice for manual entry only. Nothing in this class checks it.
         Dim ToolTipStr As String = "If you don't have the data, use 0-27.  0 is worst, 27 is unstoppable team power play"
         Me.ToolTip1.SetToolTip(Me.Label37, ToolTipStr)
     End Sub
 
-    Private Sub randomtop_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub randomtop_CheckedChanged(sender As Object, e As EventArgs) Handles randomtop.CheckedChanged
         ' Unchecking clears all ten top slots, including any the user ticked one by one.
         If randomtop.Checked = True Then
             random1.Checked = True
@@ -79,7 +79,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub randombot_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub randombot_CheckedChanged(sender As Object, e As EventArgs) Handles randombot.CheckedChanged
         ' Same rule as randomtop, for slots 11 to 20.
         If randombot.Checked = True Then
             random11.Checked = True
@@ -106,7 +106,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub randomgs_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub randomgs_CheckedChanged(sender As Object, e As EventArgs) Handles randomgs.CheckedChanged
         ' Same rule as randomtop, for the three goalie slots.
         If randomgs.Checked = True Then
             randomg1.Checked = True
@@ -119,7 +119,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub randomcheck_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub randomcheck_CheckedChanged(sender As Object, e As EventArgs) Handles randomcheck.CheckedChanged
         ' Hiding the slot boxes leaves their Checked state alone, so earlier ticks come back when
         ' the panel is shown again.
         If randomcheck.Checked = True Then
@@ -191,7 +191,7 @@ Partial Public Class Creator
     ''' Each slot must call the generator again before copying, or it gets the previous slot's
     ''' numbers.
     ''' </summary>
-    Private Sub Randomaction_Click(sender As Object, e As EventArgs)
+    Private Sub Randomaction_Click(sender As Object, e As EventArgs) Handles Randomaction.Click
 
         If random1.Checked = True Then
             Call randomplayerratings()

@@ -32,7 +32,7 @@ Partial Public Class Creator
     ''' filter is repeated in each name box handler below, so a change to the allowed set has to be
     ''' made in all of them.
     ''' </summary>
-    Private Sub s8name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s8name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s8name.KeyPress
         ' Codes used here are 8 backspace, 32 space, 97-122 lowercase, 65-90 uppercase, 45 hyphen
         ' and 39 apostrophe. Backspace has to stay allowed or a typed character could not be
         ' deleted from the keyboard.
@@ -54,7 +54,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s9name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s9name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s9name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -71,7 +71,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s10name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s10name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s10name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -88,7 +88,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s11name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s11name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s11name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -105,7 +105,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s12name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s12name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s12name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -122,7 +122,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s13name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s13name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s13name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -139,7 +139,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s14name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s14name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s14name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -156,7 +156,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s15name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s15name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s15name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -173,7 +173,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s16name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s16name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s16name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -190,7 +190,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s17name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s17name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s17name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -207,7 +207,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s18name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s18name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s18name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -224,7 +224,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s19name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s19name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s19name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -241,7 +241,7 @@ Partial Public Class Creator
     ''' <summary>
     ''' Same character filter as s8name_KeyPress.
     ''' </summary>
-    Private Sub s20name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub s20name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles s20name.KeyPress
         If Asc(e.KeyChar) = 8 Then
             ' allow because backspace
         ElseIf Asc(e.KeyChar) = 32 Then
@@ -255,7 +255,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub s1line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s1line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s1line.SelectedIndexChanged
         ' The counters are shared fields, so they must be zeroed before counting or the totals
         ' from the previous change would be added on top.
         line1builder = 0
@@ -496,7 +496,7 @@ Partial Public Class Creator
     ''' Same recount as s1line_SelectedIndexChanged. The two bodies must be kept identical, or the
     ''' labels would show different results depending on which picker changed last.
     ''' </summary>
-    Private Sub s2line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s2line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s2line.SelectedIndexChanged
         ' Zeroed first for the same reason as in s1line_SelectedIndexChanged, since the counters
         ' persist between changes.
         line1builder = 0

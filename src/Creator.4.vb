@@ -7,7 +7,7 @@ Partial Public Class Creator
     ''' labels or the required count must be made in all three, or the display will depend on which
     ''' box changed last.
     ''' </summary>
-    Private Sub s3line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s3line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s3line.SelectedIndexChanged
         ' The counters are reset before every recount, so each run counts from scratch. Without
         ' the reset, every selection change would add twenty more to the totals.
         line1builder = 0
@@ -251,7 +251,7 @@ Partial Public Class Creator
     ''' boxes, because moving one player changes two line counts at once: one line loses a player
     ''' and another gains one.
     ''' </summary>
-    Private Sub s4line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s4line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s4line.SelectedIndexChanged
         ' Reset before the recount. The counters keep their last values between calls, so skipping
         ' this would add to the previous totals.
         line1builder = 0
@@ -492,7 +492,7 @@ Partial Public Class Creator
     ''' Same recount as the s3line and s4line handlers, started by a change in s5line. All twenty
     ''' boxes are read again, so the result does not depend on which box changed.
     ''' </summary>
-    Private Sub s5line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s5line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s5line.SelectedIndexChanged
         ' Reset first, so the counts reflect only the current selections and not a running total
         ' from earlier calls.
         line1builder = 0

@@ -7,7 +7,7 @@ Partial Public Class Creator
     ''' s7line and s8line handlers, so a change to the counting or display rules must be made in all
     ''' three.
     ''' </summary>
-    Private Sub s6line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s6line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s6line.SelectedIndexChanged
         ' The counters are not declared in this method, so they keep their values between events.
         ' Without this reset each recount would add on top of the last one and the totals would
         ' keep growing.
@@ -249,7 +249,7 @@ Partial Public Class Creator
     ''' Same recount as the s6line handler. It runs when the s7line selection changes and gives
     ''' identical results for the same box selections.
     ''' </summary>
-    Private Sub s7line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s7line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s7line.SelectedIndexChanged
         ' Reset is required here too, since the counters outlive each call.
         line1builder = 0
         line2builder = 0
@@ -487,7 +487,7 @@ Partial Public Class Creator
     ''' Same recount as the s6line and s7line handlers, run for the s8line box. Keep all three
     ''' bodies in step.
     ''' </summary>
-    Private Sub s8line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s8line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s8line.SelectedIndexChanged
         ' Without this reset, counts from the previous event would carry over into this one.
         line1builder = 0
         line2builder = 0

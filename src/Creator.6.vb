@@ -7,7 +7,7 @@ Partial Public Class Creator
     ''' Recounts all four lines from every skater box, not only the box that changed. The result is
     ''' the same whichever box raised the event, and sender and e are never read.
     ''' </summary>
-    Private Sub s9line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s9line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s9line.SelectedIndexChanged
 
         ' The four counters are not declared in this method and are shared with the other
         ' handlers. They must be zeroed before counting, or each change would add another twenty
@@ -240,7 +240,7 @@ Partial Public Class Creator
     ''' text or the required size has to be made in all three handlers, or the labels will disagree
     ''' depending on which box changed last.
     ''' </summary>
-    Private Sub s10line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s10line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s10line.SelectedIndexChanged
         ' LINES
         line1builder = 0
         line2builder = 0
@@ -465,7 +465,7 @@ Partial Public Class Creator
     ''' The same recount again. It must stay identical to the s9line and s10line handlers so that
     ''' every box change produces the same totals.
     ''' </summary>
-    Private Sub s11line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s11line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s11line.SelectedIndexChanged
         ' LINES
         line1builder = 0
         line2builder = 0

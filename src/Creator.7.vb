@@ -7,7 +7,7 @@ Partial Public Class Creator
     ''' counting rule, the label text or the colour rule has to be made in all three. Otherwise the
     ''' display will depend on which box raised the last event.
     ''' </summary>
-    Private Sub s12line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s12line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s12line.SelectedIndexChanged
         ' All four counts restart at zero and every box is counted again on each call. That way
         ' the totals never depend on which box changed or on earlier events. Without this reset
         ' the counts would keep growing with each selection change.
@@ -230,7 +230,7 @@ Partial Public Class Creator
     ''' This does the same recount as s12line_SelectedIndexChanged. Keep the bodies identical, so
     ''' the labels come out the same whichever box changed.
     ''' </summary>
-    Private Sub s13line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s13line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s13line.SelectedIndexChanged
         ' Reset before recounting, for the same reason as in the s12line handler, so repeated
         ' events do not pile up counts.
         line1builder = 0
@@ -447,7 +447,7 @@ Partial Public Class Creator
     ''' This is the third copy of the recount. Any edit to the s12line or s13line handler belongs
     ''' here too.
     ''' </summary>
-    Private Sub s14line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s14line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s14line.SelectedIndexChanged
         ' All four counts restart at zero, so this recount reflects only the current selections.
         line1builder = 0
         line2builder = 0

@@ -7,7 +7,7 @@ Partial Public Class Creator
     ''' The s16line and s17line handlers repeat this body exactly, so a change to the counting or
     ''' display rules must be made in all three.
     ''' </summary>
-    Private Sub s15line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s15line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s15line.SelectedIndexChanged
         ' The counters are cleared first because they are kept outside this method. Without the
         ' reset, each event would add another twenty to the previous totals. For example, the
         ' second change would show counts summing to forty.
@@ -252,7 +252,7 @@ Partial Public Class Creator
     ''' Same recount as the s15line handler: all twenty boxes are read, not just s16line, and the
     ''' four labels are redrawn. Keep the three handlers identical.
     ''' </summary>
-    Private Sub s16line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s16line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s16line.SelectedIndexChanged
         ' Reset before counting, because the counters keep their values between events.
         line1builder = 0
         line2builder = 0
@@ -491,7 +491,7 @@ Partial Public Class Creator
     ''' Same recount as the s15line and s16line handlers. Every box is read on each change, so the
     ''' shown counts always match the current selections.
     ''' </summary>
-    Private Sub s17line_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub s17line_SelectedIndexChanged(sender As Object, e As EventArgs) Handles s17line.SelectedIndexChanged
         ' Reset before counting, because the counters keep their values between events.
         line1builder = 0
         line2builder = 0

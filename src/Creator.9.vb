@@ -8,7 +8,7 @@ Partial Public Class Creator
     ''' for s19line and s20line repeat this body. Keep all three identical, or the labels will
     ''' disagree depending on which box the user touched last.
     ''' </summary>
-    Private Sub s18line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s18line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s18line.SelectedIndexChanged
         ' The counts must start at zero on every run. Without this, each change would add another
         ' twenty to totals already counted.
         line1builder = 0
@@ -268,7 +268,7 @@ Partial Public Class Creator
     ''' Same recount as the s18line handler. Keep the bodies identical so a change to any box yields
     ''' the same labels.
     ''' </summary>
-    Private Sub s19line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s19line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s19line.SelectedIndexChanged
         ' Reset before counting, for the same reason as in the s18line handler. Otherwise totals
         ' accumulate across changes.
         line1builder = 0
@@ -527,7 +527,7 @@ Partial Public Class Creator
     ''' Same recount as the s18line and s19line handlers. Any change to the counting rule or the
     ''' labels has to be made in all three.
     ''' </summary>
-    Private Sub s20line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s20line_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s20line.SelectedIndexChanged
         ' Reset before counting, for the same reason as in the s18line handler. Without it, each
         ' change would push the totals past twenty.
         line1builder = 0

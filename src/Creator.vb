@@ -20,7 +20,7 @@ Partial Public Class Creator
     Friend WithEvents ColorDialog8 As System.Windows.Forms.ColorDialog
     Friend WithEvents ColorDialog9 As System.Windows.Forms.ColorDialog
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim result As Integer
         ' MsgBox returns a MsgBoxResult. Storing it in an Integer still compares correctly against
         ' MsgBoxResult.Yes.
@@ -36,7 +36,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub Creator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Creator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         line1builder = 5
         line2builder = 5
         line3builder = 5
@@ -278,7 +278,7 @@ Partial Public Class Creator
         jerseySelector.SelectedIndex = 0
     End Sub
 
-    Private Sub pxpname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub pxpname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles pxpname.KeyPress
         ' Keys.Back and Keys.Space equal the character codes 8 and 32, so comparing them with Asc
         ' works. Any other key, including other control characters, is dropped by clearing KeyChar
         ' and setting Handled.
@@ -295,7 +295,7 @@ Partial Public Class Creator
         End If
     End Sub
 
-    Private Sub pxpname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pxpname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pxpname.TextChanged
         ' All three previews show the pxpname text in upper case, so typing "Kane" shows "KANE" on
         ' each jersey.
         roadcolors.Text = pxpname.Text
@@ -306,7 +306,7 @@ Partial Public Class Creator
         thirdcolors.Text = thirdcolors.Text.ToUpper
     End Sub
 
-    Private Sub Vsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Vsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vsweat.Click
         ColorDialog1.ShowDialog()
         ' The three channels go both into the text boxes and straight into the preview, so the
         ' preview does not depend on parsing the boxes back.
@@ -320,7 +320,7 @@ Partial Public Class Creator
         roadcolors.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Vnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Vnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vnumber.Click
         ColorDialog2.ShowDialog()
         Dim X As Integer = ColorDialog2.Color.R
         Dim Y As Integer = ColorDialog2.Color.G
@@ -332,7 +332,7 @@ Partial Public Class Creator
         roadcolors.ForeColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Vaccent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Vaccent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vaccent.Click
         ColorDialog3.ShowDialog()
         Dim X As Integer = ColorDialog3.Color.R
         Dim Y As Integer = ColorDialog3.Color.G
@@ -343,7 +343,7 @@ Partial Public Class Creator
 
         roadaccent.ForeColor = Color.FromArgb(X, Y, Z)
     End Sub
-    Private Sub Hsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Hsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Hsweat.Click
         ColorDialog4.ShowDialog()
         Dim X As Integer = ColorDialog4.Color.R
         Dim Y As Integer = ColorDialog4.Color.G
@@ -354,7 +354,7 @@ Partial Public Class Creator
 
         homecolors.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
-    Private Sub Hnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Hnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Hnumber.Click
         ColorDialog5.ShowDialog()
         Dim X As Integer = ColorDialog5.Color.R
         Dim Y As Integer = ColorDialog5.Color.G
@@ -366,7 +366,7 @@ Partial Public Class Creator
         homecolors.ForeColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Haccent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Haccent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Haccent.Click
         ColorDialog6.ShowDialog()
         Dim X As Integer = ColorDialog6.Color.R
         Dim Y As Integer = ColorDialog6.Color.G
@@ -378,7 +378,7 @@ Partial Public Class Creator
         homeaccent.ForeColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Tsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tsweat.Click
         ColorDialog7.ShowDialog()
         Dim X As Integer = ColorDialog7.Color.R
         Dim Y As Integer = ColorDialog7.Color.G
@@ -390,7 +390,7 @@ Partial Public Class Creator
         thirdcolors.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Tnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tnumber.Click
         ColorDialog8.ShowDialog()
         Dim X As Integer = ColorDialog8.Color.R
         Dim Y As Integer = ColorDialog8.Color.G
@@ -414,7 +414,7 @@ Partial Public Class Creator
         thirdaccent.ForeColor = Color.FromArgb(X, Y, Z)
     End Sub
 
-    Private Sub Teamabb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Teamabb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Teamabb.KeyPress
         ' This is the same filter as pxpname, except that the apostrophe is not accepted here.
         If Asc(e.KeyChar) = Keys.Back Then
             'allow
