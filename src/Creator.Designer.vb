@@ -312,116 +312,116 @@ Partial Public Class Creator
         '
         'Label1
         '
-        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label1.Location = New System.Drawing.Point(420, 4)
-        Me.Label1.Text = "Team"
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Team"
         '
         'Label2
         '
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(420, 27)
-        Me.Label2.Text = "Team name"
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Team name"
         '
         'Teamname
         '
         Me.Teamname.Location = New System.Drawing.Point(540, 24)
-        Me.Teamname.Size = New System.Drawing.Size(150, 20)
         Me.Teamname.Name = "Teamname"
+        Me.Teamname.Size = New System.Drawing.Size(150, 20)
         Me.Teamname.TabIndex = 0
         '
         'Label3
         '
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(420, 53)
-        Me.Label3.Text = "Abbreviation"
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Abbreviation"
         '
         'Teamabb
         '
         Me.Teamabb.Location = New System.Drawing.Point(540, 50)
-        Me.Teamabb.Size = New System.Drawing.Size(60, 20)
         Me.Teamabb.Name = "Teamabb"
+        Me.Teamabb.Size = New System.Drawing.Size(60, 20)
         Me.Teamabb.TabIndex = 1
         '
         'Label4
         '
         Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(420, 79)
-        Me.Label4.Text = "League"
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "League"
         '
         'Leagueabb
         '
         Me.Leagueabb.Location = New System.Drawing.Point(540, 76)
-        Me.Leagueabb.Size = New System.Drawing.Size(70, 20)
         Me.Leagueabb.Name = "Leagueabb"
+        Me.Leagueabb.Size = New System.Drawing.Size(70, 20)
         Me.Leagueabb.TabIndex = 2
         '
         'Label5
         '
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(420, 105)
-        Me.Label5.Text = "Arena"
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Arena"
         '
         'arenaname
         '
         Me.arenaname.Location = New System.Drawing.Point(540, 102)
-        Me.arenaname.Size = New System.Drawing.Size(150, 20)
         Me.arenaname.Name = "arenaname"
+        Me.arenaname.Size = New System.Drawing.Size(150, 20)
         Me.arenaname.TabIndex = 3
         '
         'Label6
         '
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(420, 131)
-        Me.Label6.Text = "Arena capacity"
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Arena capacity"
         '
         'ArenaCapacity
         '
         Me.ArenaCapacity.Location = New System.Drawing.Point(540, 128)
-        Me.ArenaCapacity.Size = New System.Drawing.Size(80, 20)
         Me.ArenaCapacity.Name = "ArenaCapacity"
+        Me.ArenaCapacity.Size = New System.Drawing.Size(80, 20)
         Me.ArenaCapacity.TabIndex = 4
         '
         'Label8
         '
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(420, 157)
-        Me.Label8.Text = "Average attendance"
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Average attendance"
         '
         'ArenaAttendance
         '
         Me.ArenaAttendance.Location = New System.Drawing.Point(540, 154)
-        Me.ArenaAttendance.Size = New System.Drawing.Size(80, 20)
         Me.ArenaAttendance.Name = "ArenaAttendance"
+        Me.ArenaAttendance.Size = New System.Drawing.Size(80, 20)
         Me.ArenaAttendance.TabIndex = 5
         '
         'Label9
         '
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(420, 183)
-        Me.Label9.Text = "Play-by-play name"
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Play-by-play name"
         '
         'pxpname
         '
         Me.pxpname.Location = New System.Drawing.Point(540, 180)
-        Me.pxpname.Size = New System.Drawing.Size(150, 20)
         Me.pxpname.Name = "pxpname"
+        Me.pxpname.Size = New System.Drawing.Size(150, 20)
         Me.pxpname.TabIndex = 6
         '
         'Label10
         '
         Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(420, 209)
-        Me.Label10.Text = "Season length (games)"
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Season length (games)"
         '
         'Seasonlength
         '
@@ -429,16 +429,16 @@ Partial Public Class Creator
         Me.Seasonlength.FormattingEnabled = True
         Me.Seasonlength.Items.AddRange(New Object() {"82", "76", "72", "68", "56", "40", "20"})
         Me.Seasonlength.Location = New System.Drawing.Point(540, 206)
-        Me.Seasonlength.Size = New System.Drawing.Size(60, 21)
         Me.Seasonlength.Name = "Seasonlength"
+        Me.Seasonlength.Size = New System.Drawing.Size(60, 21)
         Me.Seasonlength.TabIndex = 7
         '
         'Label11
         '
         Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(420, 235)
-        Me.Label11.Text = "Level of play"
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Level of play"
         '
         'Playlevel
         '
@@ -446,99 +446,99 @@ Partial Public Class Creator
         Me.Playlevel.FormattingEnabled = True
         Me.Playlevel.Items.AddRange(New Object() {"Pro", "Minor pro", "Junior", "Amateur"})
         Me.Playlevel.Location = New System.Drawing.Point(540, 232)
-        Me.Playlevel.Size = New System.Drawing.Size(110, 21)
         Me.Playlevel.Name = "Playlevel"
+        Me.Playlevel.Size = New System.Drawing.Size(110, 21)
         Me.Playlevel.TabIndex = 8
         '
         'Label37
         '
         Me.Label37.AutoSize = True
         Me.Label37.Location = New System.Drawing.Point(420, 261)
-        Me.Label37.Text = "Power play %"
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Power play %"
         '
         'teampp
         '
         Me.teampp.Location = New System.Drawing.Point(540, 258)
-        Me.teampp.Size = New System.Drawing.Size(40, 20)
         Me.teampp.Name = "teampp"
+        Me.teampp.Size = New System.Drawing.Size(40, 20)
         Me.teampp.TabIndex = 9
         '
         'Label13
         '
-        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label13.AutoSize = True
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label13.Location = New System.Drawing.Point(26, 6)
-        Me.Label13.Text = "Skaters 1-10"
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Skaters 1-10"
         '
         'randomtop
         '
         Me.randomtop.AutoSize = True
         Me.randomtop.Location = New System.Drawing.Point(219, 4)
+        Me.randomtop.Name = "randomtop"
+        Me.randomtop.TabIndex = 10
         Me.randomtop.Text = "Tick all 1-10"
         Me.randomtop.UseVisualStyleBackColor = True
         Me.randomtop.Visible = False
-        Me.randomtop.Name = "randomtop"
-        Me.randomtop.TabIndex = 10
         '
         'Label12
         '
         Me.Label12.AutoSize = True
         Me.Label12.Location = New System.Drawing.Point(26, 26)
-        Me.Label12.Text = "Name"
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Name"
         '
         'Label14
         '
         Me.Label14.AutoSize = True
         Me.Label14.Location = New System.Drawing.Point(170, 26)
-        Me.Label14.Text = "Line"
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Line"
         '
         'Label17
         '
         Me.Label17.AutoSize = True
         Me.Label17.Location = New System.Drawing.Point(219, 26)
-        Me.Label17.Text = "Points"
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Points"
         '
         'Label19
         '
         Me.Label19.AutoSize = True
         Me.Label19.Location = New System.Drawing.Point(268, 26)
-        Me.Label19.Text = "Shot %"
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Shot %"
         '
         'Label15
         '
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(312, 26)
-        Me.Label15.Text = "+/-"
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "+/-"
         '
         'Label21
         '
         Me.Label21.AutoSize = True
         Me.Label21.Location = New System.Drawing.Point(361, 26)
-        Me.Label21.Text = "PIM"
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "PIM"
         '
         'random1
         '
         Me.random1.Location = New System.Drawing.Point(8, 49)
+        Me.random1.Name = "random1"
         Me.random1.Size = New System.Drawing.Size(15, 17)
+        Me.random1.TabIndex = 11
         Me.random1.Text = ""
         Me.random1.UseVisualStyleBackColor = True
         Me.random1.Visible = False
-        Me.random1.Name = "random1"
-        Me.random1.TabIndex = 11
         '
         's1name
         '
         Me.s1name.Location = New System.Drawing.Point(26, 46)
-        Me.s1name.Size = New System.Drawing.Size(140, 20)
         Me.s1name.Name = "s1name"
+        Me.s1name.Size = New System.Drawing.Size(140, 20)
         Me.s1name.TabIndex = 12
         '
         's1line
@@ -547,53 +547,53 @@ Partial Public Class Creator
         Me.s1line.FormattingEnabled = True
         Me.s1line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s1line.Location = New System.Drawing.Point(170, 46)
-        Me.s1line.Size = New System.Drawing.Size(45, 21)
         Me.s1line.Name = "s1line"
+        Me.s1line.Size = New System.Drawing.Size(45, 21)
         Me.s1line.TabIndex = 13
         '
         's1points
         '
         Me.s1points.Location = New System.Drawing.Point(219, 46)
-        Me.s1points.Size = New System.Drawing.Size(45, 20)
         Me.s1points.Name = "s1points"
+        Me.s1points.Size = New System.Drawing.Size(45, 20)
         Me.s1points.TabIndex = 14
         '
         's1shot
         '
         Me.s1shot.Location = New System.Drawing.Point(268, 46)
-        Me.s1shot.Size = New System.Drawing.Size(40, 20)
         Me.s1shot.Name = "s1shot"
+        Me.s1shot.Size = New System.Drawing.Size(40, 20)
         Me.s1shot.TabIndex = 15
         '
         's1plus
         '
         Me.s1plus.Location = New System.Drawing.Point(312, 46)
-        Me.s1plus.Size = New System.Drawing.Size(45, 20)
         Me.s1plus.Name = "s1plus"
+        Me.s1plus.Size = New System.Drawing.Size(45, 20)
         Me.s1plus.TabIndex = 16
         '
         's1pim
         '
         Me.s1pim.Location = New System.Drawing.Point(361, 46)
-        Me.s1pim.Size = New System.Drawing.Size(45, 20)
         Me.s1pim.Name = "s1pim"
+        Me.s1pim.Size = New System.Drawing.Size(45, 20)
         Me.s1pim.TabIndex = 17
         '
         'random2
         '
         Me.random2.Location = New System.Drawing.Point(8, 75)
+        Me.random2.Name = "random2"
         Me.random2.Size = New System.Drawing.Size(15, 17)
+        Me.random2.TabIndex = 18
         Me.random2.Text = ""
         Me.random2.UseVisualStyleBackColor = True
         Me.random2.Visible = False
-        Me.random2.Name = "random2"
-        Me.random2.TabIndex = 18
         '
         's2name
         '
         Me.s2name.Location = New System.Drawing.Point(26, 72)
-        Me.s2name.Size = New System.Drawing.Size(140, 20)
         Me.s2name.Name = "s2name"
+        Me.s2name.Size = New System.Drawing.Size(140, 20)
         Me.s2name.TabIndex = 19
         '
         's2line
@@ -602,53 +602,53 @@ Partial Public Class Creator
         Me.s2line.FormattingEnabled = True
         Me.s2line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s2line.Location = New System.Drawing.Point(170, 72)
-        Me.s2line.Size = New System.Drawing.Size(45, 21)
         Me.s2line.Name = "s2line"
+        Me.s2line.Size = New System.Drawing.Size(45, 21)
         Me.s2line.TabIndex = 20
         '
         's2points
         '
         Me.s2points.Location = New System.Drawing.Point(219, 72)
-        Me.s2points.Size = New System.Drawing.Size(45, 20)
         Me.s2points.Name = "s2points"
+        Me.s2points.Size = New System.Drawing.Size(45, 20)
         Me.s2points.TabIndex = 21
         '
         's2shot
         '
         Me.s2shot.Location = New System.Drawing.Point(268, 72)
-        Me.s2shot.Size = New System.Drawing.Size(40, 20)
         Me.s2shot.Name = "s2shot"
+        Me.s2shot.Size = New System.Drawing.Size(40, 20)
         Me.s2shot.TabIndex = 22
         '
         's2plus
         '
         Me.s2plus.Location = New System.Drawing.Point(312, 72)
-        Me.s2plus.Size = New System.Drawing.Size(45, 20)
         Me.s2plus.Name = "s2plus"
+        Me.s2plus.Size = New System.Drawing.Size(45, 20)
         Me.s2plus.TabIndex = 23
         '
         's2pim
         '
         Me.s2pim.Location = New System.Drawing.Point(361, 72)
-        Me.s2pim.Size = New System.Drawing.Size(45, 20)
         Me.s2pim.Name = "s2pim"
+        Me.s2pim.Size = New System.Drawing.Size(45, 20)
         Me.s2pim.TabIndex = 24
         '
         'random3
         '
         Me.random3.Location = New System.Drawing.Point(8, 101)
+        Me.random3.Name = "random3"
         Me.random3.Size = New System.Drawing.Size(15, 17)
+        Me.random3.TabIndex = 25
         Me.random3.Text = ""
         Me.random3.UseVisualStyleBackColor = True
         Me.random3.Visible = False
-        Me.random3.Name = "random3"
-        Me.random3.TabIndex = 25
         '
         's3name
         '
         Me.s3name.Location = New System.Drawing.Point(26, 98)
-        Me.s3name.Size = New System.Drawing.Size(140, 20)
         Me.s3name.Name = "s3name"
+        Me.s3name.Size = New System.Drawing.Size(140, 20)
         Me.s3name.TabIndex = 26
         '
         's3line
@@ -657,53 +657,53 @@ Partial Public Class Creator
         Me.s3line.FormattingEnabled = True
         Me.s3line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s3line.Location = New System.Drawing.Point(170, 98)
-        Me.s3line.Size = New System.Drawing.Size(45, 21)
         Me.s3line.Name = "s3line"
+        Me.s3line.Size = New System.Drawing.Size(45, 21)
         Me.s3line.TabIndex = 27
         '
         's3points
         '
         Me.s3points.Location = New System.Drawing.Point(219, 98)
-        Me.s3points.Size = New System.Drawing.Size(45, 20)
         Me.s3points.Name = "s3points"
+        Me.s3points.Size = New System.Drawing.Size(45, 20)
         Me.s3points.TabIndex = 28
         '
         's3shot
         '
         Me.s3shot.Location = New System.Drawing.Point(268, 98)
-        Me.s3shot.Size = New System.Drawing.Size(40, 20)
         Me.s3shot.Name = "s3shot"
+        Me.s3shot.Size = New System.Drawing.Size(40, 20)
         Me.s3shot.TabIndex = 29
         '
         's3plus
         '
         Me.s3plus.Location = New System.Drawing.Point(312, 98)
-        Me.s3plus.Size = New System.Drawing.Size(45, 20)
         Me.s3plus.Name = "s3plus"
+        Me.s3plus.Size = New System.Drawing.Size(45, 20)
         Me.s3plus.TabIndex = 30
         '
         's3pim
         '
         Me.s3pim.Location = New System.Drawing.Point(361, 98)
-        Me.s3pim.Size = New System.Drawing.Size(45, 20)
         Me.s3pim.Name = "s3pim"
+        Me.s3pim.Size = New System.Drawing.Size(45, 20)
         Me.s3pim.TabIndex = 31
         '
         'random4
         '
         Me.random4.Location = New System.Drawing.Point(8, 127)
+        Me.random4.Name = "random4"
         Me.random4.Size = New System.Drawing.Size(15, 17)
+        Me.random4.TabIndex = 32
         Me.random4.Text = ""
         Me.random4.UseVisualStyleBackColor = True
         Me.random4.Visible = False
-        Me.random4.Name = "random4"
-        Me.random4.TabIndex = 32
         '
         's4name
         '
         Me.s4name.Location = New System.Drawing.Point(26, 124)
-        Me.s4name.Size = New System.Drawing.Size(140, 20)
         Me.s4name.Name = "s4name"
+        Me.s4name.Size = New System.Drawing.Size(140, 20)
         Me.s4name.TabIndex = 33
         '
         's4line
@@ -712,53 +712,53 @@ Partial Public Class Creator
         Me.s4line.FormattingEnabled = True
         Me.s4line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s4line.Location = New System.Drawing.Point(170, 124)
-        Me.s4line.Size = New System.Drawing.Size(45, 21)
         Me.s4line.Name = "s4line"
+        Me.s4line.Size = New System.Drawing.Size(45, 21)
         Me.s4line.TabIndex = 34
         '
         's4points
         '
         Me.s4points.Location = New System.Drawing.Point(219, 124)
-        Me.s4points.Size = New System.Drawing.Size(45, 20)
         Me.s4points.Name = "s4points"
+        Me.s4points.Size = New System.Drawing.Size(45, 20)
         Me.s4points.TabIndex = 35
         '
         's4shot
         '
         Me.s4shot.Location = New System.Drawing.Point(268, 124)
-        Me.s4shot.Size = New System.Drawing.Size(40, 20)
         Me.s4shot.Name = "s4shot"
+        Me.s4shot.Size = New System.Drawing.Size(40, 20)
         Me.s4shot.TabIndex = 36
         '
         's4plus
         '
         Me.s4plus.Location = New System.Drawing.Point(312, 124)
-        Me.s4plus.Size = New System.Drawing.Size(45, 20)
         Me.s4plus.Name = "s4plus"
+        Me.s4plus.Size = New System.Drawing.Size(45, 20)
         Me.s4plus.TabIndex = 37
         '
         's4pim
         '
         Me.s4pim.Location = New System.Drawing.Point(361, 124)
-        Me.s4pim.Size = New System.Drawing.Size(45, 20)
         Me.s4pim.Name = "s4pim"
+        Me.s4pim.Size = New System.Drawing.Size(45, 20)
         Me.s4pim.TabIndex = 38
         '
         'random5
         '
         Me.random5.Location = New System.Drawing.Point(8, 153)
+        Me.random5.Name = "random5"
         Me.random5.Size = New System.Drawing.Size(15, 17)
+        Me.random5.TabIndex = 39
         Me.random5.Text = ""
         Me.random5.UseVisualStyleBackColor = True
         Me.random5.Visible = False
-        Me.random5.Name = "random5"
-        Me.random5.TabIndex = 39
         '
         's5name
         '
         Me.s5name.Location = New System.Drawing.Point(26, 150)
-        Me.s5name.Size = New System.Drawing.Size(140, 20)
         Me.s5name.Name = "s5name"
+        Me.s5name.Size = New System.Drawing.Size(140, 20)
         Me.s5name.TabIndex = 40
         '
         's5line
@@ -767,53 +767,53 @@ Partial Public Class Creator
         Me.s5line.FormattingEnabled = True
         Me.s5line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s5line.Location = New System.Drawing.Point(170, 150)
-        Me.s5line.Size = New System.Drawing.Size(45, 21)
         Me.s5line.Name = "s5line"
+        Me.s5line.Size = New System.Drawing.Size(45, 21)
         Me.s5line.TabIndex = 41
         '
         's5points
         '
         Me.s5points.Location = New System.Drawing.Point(219, 150)
-        Me.s5points.Size = New System.Drawing.Size(45, 20)
         Me.s5points.Name = "s5points"
+        Me.s5points.Size = New System.Drawing.Size(45, 20)
         Me.s5points.TabIndex = 42
         '
         's5shot
         '
         Me.s5shot.Location = New System.Drawing.Point(268, 150)
-        Me.s5shot.Size = New System.Drawing.Size(40, 20)
         Me.s5shot.Name = "s5shot"
+        Me.s5shot.Size = New System.Drawing.Size(40, 20)
         Me.s5shot.TabIndex = 43
         '
         's5plus
         '
         Me.s5plus.Location = New System.Drawing.Point(312, 150)
-        Me.s5plus.Size = New System.Drawing.Size(45, 20)
         Me.s5plus.Name = "s5plus"
+        Me.s5plus.Size = New System.Drawing.Size(45, 20)
         Me.s5plus.TabIndex = 44
         '
         's5pim
         '
         Me.s5pim.Location = New System.Drawing.Point(361, 150)
-        Me.s5pim.Size = New System.Drawing.Size(45, 20)
         Me.s5pim.Name = "s5pim"
+        Me.s5pim.Size = New System.Drawing.Size(45, 20)
         Me.s5pim.TabIndex = 45
         '
         'random6
         '
         Me.random6.Location = New System.Drawing.Point(8, 179)
+        Me.random6.Name = "random6"
         Me.random6.Size = New System.Drawing.Size(15, 17)
+        Me.random6.TabIndex = 46
         Me.random6.Text = ""
         Me.random6.UseVisualStyleBackColor = True
         Me.random6.Visible = False
-        Me.random6.Name = "random6"
-        Me.random6.TabIndex = 46
         '
         's6name
         '
         Me.s6name.Location = New System.Drawing.Point(26, 176)
-        Me.s6name.Size = New System.Drawing.Size(140, 20)
         Me.s6name.Name = "s6name"
+        Me.s6name.Size = New System.Drawing.Size(140, 20)
         Me.s6name.TabIndex = 47
         '
         's6line
@@ -822,53 +822,53 @@ Partial Public Class Creator
         Me.s6line.FormattingEnabled = True
         Me.s6line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s6line.Location = New System.Drawing.Point(170, 176)
-        Me.s6line.Size = New System.Drawing.Size(45, 21)
         Me.s6line.Name = "s6line"
+        Me.s6line.Size = New System.Drawing.Size(45, 21)
         Me.s6line.TabIndex = 48
         '
         's6points
         '
         Me.s6points.Location = New System.Drawing.Point(219, 176)
-        Me.s6points.Size = New System.Drawing.Size(45, 20)
         Me.s6points.Name = "s6points"
+        Me.s6points.Size = New System.Drawing.Size(45, 20)
         Me.s6points.TabIndex = 49
         '
         's6shot
         '
         Me.s6shot.Location = New System.Drawing.Point(268, 176)
-        Me.s6shot.Size = New System.Drawing.Size(40, 20)
         Me.s6shot.Name = "s6shot"
+        Me.s6shot.Size = New System.Drawing.Size(40, 20)
         Me.s6shot.TabIndex = 50
         '
         's6plus
         '
         Me.s6plus.Location = New System.Drawing.Point(312, 176)
-        Me.s6plus.Size = New System.Drawing.Size(45, 20)
         Me.s6plus.Name = "s6plus"
+        Me.s6plus.Size = New System.Drawing.Size(45, 20)
         Me.s6plus.TabIndex = 51
         '
         's6pim
         '
         Me.s6pim.Location = New System.Drawing.Point(361, 176)
-        Me.s6pim.Size = New System.Drawing.Size(45, 20)
         Me.s6pim.Name = "s6pim"
+        Me.s6pim.Size = New System.Drawing.Size(45, 20)
         Me.s6pim.TabIndex = 52
         '
         'random7
         '
         Me.random7.Location = New System.Drawing.Point(8, 205)
+        Me.random7.Name = "random7"
         Me.random7.Size = New System.Drawing.Size(15, 17)
+        Me.random7.TabIndex = 53
         Me.random7.Text = ""
         Me.random7.UseVisualStyleBackColor = True
         Me.random7.Visible = False
-        Me.random7.Name = "random7"
-        Me.random7.TabIndex = 53
         '
         's7name
         '
         Me.s7name.Location = New System.Drawing.Point(26, 202)
-        Me.s7name.Size = New System.Drawing.Size(140, 20)
         Me.s7name.Name = "s7name"
+        Me.s7name.Size = New System.Drawing.Size(140, 20)
         Me.s7name.TabIndex = 54
         '
         's7line
@@ -877,53 +877,53 @@ Partial Public Class Creator
         Me.s7line.FormattingEnabled = True
         Me.s7line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s7line.Location = New System.Drawing.Point(170, 202)
-        Me.s7line.Size = New System.Drawing.Size(45, 21)
         Me.s7line.Name = "s7line"
+        Me.s7line.Size = New System.Drawing.Size(45, 21)
         Me.s7line.TabIndex = 55
         '
         's7points
         '
         Me.s7points.Location = New System.Drawing.Point(219, 202)
-        Me.s7points.Size = New System.Drawing.Size(45, 20)
         Me.s7points.Name = "s7points"
+        Me.s7points.Size = New System.Drawing.Size(45, 20)
         Me.s7points.TabIndex = 56
         '
         's7shot
         '
         Me.s7shot.Location = New System.Drawing.Point(268, 202)
-        Me.s7shot.Size = New System.Drawing.Size(40, 20)
         Me.s7shot.Name = "s7shot"
+        Me.s7shot.Size = New System.Drawing.Size(40, 20)
         Me.s7shot.TabIndex = 57
         '
         's7plus
         '
         Me.s7plus.Location = New System.Drawing.Point(312, 202)
-        Me.s7plus.Size = New System.Drawing.Size(45, 20)
         Me.s7plus.Name = "s7plus"
+        Me.s7plus.Size = New System.Drawing.Size(45, 20)
         Me.s7plus.TabIndex = 58
         '
         's7pim
         '
         Me.s7pim.Location = New System.Drawing.Point(361, 202)
-        Me.s7pim.Size = New System.Drawing.Size(45, 20)
         Me.s7pim.Name = "s7pim"
+        Me.s7pim.Size = New System.Drawing.Size(45, 20)
         Me.s7pim.TabIndex = 59
         '
         'random8
         '
         Me.random8.Location = New System.Drawing.Point(8, 231)
+        Me.random8.Name = "random8"
         Me.random8.Size = New System.Drawing.Size(15, 17)
+        Me.random8.TabIndex = 60
         Me.random8.Text = ""
         Me.random8.UseVisualStyleBackColor = True
         Me.random8.Visible = False
-        Me.random8.Name = "random8"
-        Me.random8.TabIndex = 60
         '
         's8name
         '
         Me.s8name.Location = New System.Drawing.Point(26, 228)
-        Me.s8name.Size = New System.Drawing.Size(140, 20)
         Me.s8name.Name = "s8name"
+        Me.s8name.Size = New System.Drawing.Size(140, 20)
         Me.s8name.TabIndex = 61
         '
         's8line
@@ -932,53 +932,53 @@ Partial Public Class Creator
         Me.s8line.FormattingEnabled = True
         Me.s8line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s8line.Location = New System.Drawing.Point(170, 228)
-        Me.s8line.Size = New System.Drawing.Size(45, 21)
         Me.s8line.Name = "s8line"
+        Me.s8line.Size = New System.Drawing.Size(45, 21)
         Me.s8line.TabIndex = 62
         '
         's8points
         '
         Me.s8points.Location = New System.Drawing.Point(219, 228)
-        Me.s8points.Size = New System.Drawing.Size(45, 20)
         Me.s8points.Name = "s8points"
+        Me.s8points.Size = New System.Drawing.Size(45, 20)
         Me.s8points.TabIndex = 63
         '
         's8shot
         '
         Me.s8shot.Location = New System.Drawing.Point(268, 228)
-        Me.s8shot.Size = New System.Drawing.Size(40, 20)
         Me.s8shot.Name = "s8shot"
+        Me.s8shot.Size = New System.Drawing.Size(40, 20)
         Me.s8shot.TabIndex = 64
         '
         's8plus
         '
         Me.s8plus.Location = New System.Drawing.Point(312, 228)
-        Me.s8plus.Size = New System.Drawing.Size(45, 20)
         Me.s8plus.Name = "s8plus"
+        Me.s8plus.Size = New System.Drawing.Size(45, 20)
         Me.s8plus.TabIndex = 65
         '
         's8pim
         '
         Me.s8pim.Location = New System.Drawing.Point(361, 228)
-        Me.s8pim.Size = New System.Drawing.Size(45, 20)
         Me.s8pim.Name = "s8pim"
+        Me.s8pim.Size = New System.Drawing.Size(45, 20)
         Me.s8pim.TabIndex = 66
         '
         'random9
         '
         Me.random9.Location = New System.Drawing.Point(8, 257)
+        Me.random9.Name = "random9"
         Me.random9.Size = New System.Drawing.Size(15, 17)
+        Me.random9.TabIndex = 67
         Me.random9.Text = ""
         Me.random9.UseVisualStyleBackColor = True
         Me.random9.Visible = False
-        Me.random9.Name = "random9"
-        Me.random9.TabIndex = 67
         '
         's9name
         '
         Me.s9name.Location = New System.Drawing.Point(26, 254)
-        Me.s9name.Size = New System.Drawing.Size(140, 20)
         Me.s9name.Name = "s9name"
+        Me.s9name.Size = New System.Drawing.Size(140, 20)
         Me.s9name.TabIndex = 68
         '
         's9line
@@ -987,53 +987,53 @@ Partial Public Class Creator
         Me.s9line.FormattingEnabled = True
         Me.s9line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s9line.Location = New System.Drawing.Point(170, 254)
-        Me.s9line.Size = New System.Drawing.Size(45, 21)
         Me.s9line.Name = "s9line"
+        Me.s9line.Size = New System.Drawing.Size(45, 21)
         Me.s9line.TabIndex = 69
         '
         's9points
         '
         Me.s9points.Location = New System.Drawing.Point(219, 254)
-        Me.s9points.Size = New System.Drawing.Size(45, 20)
         Me.s9points.Name = "s9points"
+        Me.s9points.Size = New System.Drawing.Size(45, 20)
         Me.s9points.TabIndex = 70
         '
         's9shot
         '
         Me.s9shot.Location = New System.Drawing.Point(268, 254)
-        Me.s9shot.Size = New System.Drawing.Size(40, 20)
         Me.s9shot.Name = "s9shot"
+        Me.s9shot.Size = New System.Drawing.Size(40, 20)
         Me.s9shot.TabIndex = 71
         '
         's9plus
         '
         Me.s9plus.Location = New System.Drawing.Point(312, 254)
-        Me.s9plus.Size = New System.Drawing.Size(45, 20)
         Me.s9plus.Name = "s9plus"
+        Me.s9plus.Size = New System.Drawing.Size(45, 20)
         Me.s9plus.TabIndex = 72
         '
         's9pim
         '
         Me.s9pim.Location = New System.Drawing.Point(361, 254)
-        Me.s9pim.Size = New System.Drawing.Size(45, 20)
         Me.s9pim.Name = "s9pim"
+        Me.s9pim.Size = New System.Drawing.Size(45, 20)
         Me.s9pim.TabIndex = 73
         '
         'random10
         '
         Me.random10.Location = New System.Drawing.Point(8, 283)
+        Me.random10.Name = "random10"
         Me.random10.Size = New System.Drawing.Size(15, 17)
+        Me.random10.TabIndex = 74
         Me.random10.Text = ""
         Me.random10.UseVisualStyleBackColor = True
         Me.random10.Visible = False
-        Me.random10.Name = "random10"
-        Me.random10.TabIndex = 74
         '
         's10name
         '
         Me.s10name.Location = New System.Drawing.Point(26, 280)
-        Me.s10name.Size = New System.Drawing.Size(140, 20)
         Me.s10name.Name = "s10name"
+        Me.s10name.Size = New System.Drawing.Size(140, 20)
         Me.s10name.TabIndex = 75
         '
         's10line
@@ -1042,113 +1042,113 @@ Partial Public Class Creator
         Me.s10line.FormattingEnabled = True
         Me.s10line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s10line.Location = New System.Drawing.Point(170, 280)
-        Me.s10line.Size = New System.Drawing.Size(45, 21)
         Me.s10line.Name = "s10line"
+        Me.s10line.Size = New System.Drawing.Size(45, 21)
         Me.s10line.TabIndex = 76
         '
         's10points
         '
         Me.s10points.Location = New System.Drawing.Point(219, 280)
-        Me.s10points.Size = New System.Drawing.Size(45, 20)
         Me.s10points.Name = "s10points"
+        Me.s10points.Size = New System.Drawing.Size(45, 20)
         Me.s10points.TabIndex = 77
         '
         's10shot
         '
         Me.s10shot.Location = New System.Drawing.Point(268, 280)
-        Me.s10shot.Size = New System.Drawing.Size(40, 20)
         Me.s10shot.Name = "s10shot"
+        Me.s10shot.Size = New System.Drawing.Size(40, 20)
         Me.s10shot.TabIndex = 78
         '
         's10plus
         '
         Me.s10plus.Location = New System.Drawing.Point(312, 280)
-        Me.s10plus.Size = New System.Drawing.Size(45, 20)
         Me.s10plus.Name = "s10plus"
+        Me.s10plus.Size = New System.Drawing.Size(45, 20)
         Me.s10plus.TabIndex = 79
         '
         's10pim
         '
         Me.s10pim.Location = New System.Drawing.Point(361, 280)
-        Me.s10pim.Size = New System.Drawing.Size(45, 20)
         Me.s10pim.Name = "s10pim"
+        Me.s10pim.Size = New System.Drawing.Size(45, 20)
         Me.s10pim.TabIndex = 80
         '
         'Label16
         '
-        Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label16.AutoSize = True
+        Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label16.Location = New System.Drawing.Point(26, 312)
-        Me.Label16.Text = "Skaters 11-20"
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Skaters 11-20"
         '
         'randombot
         '
         Me.randombot.AutoSize = True
         Me.randombot.Location = New System.Drawing.Point(219, 310)
+        Me.randombot.Name = "randombot"
+        Me.randombot.TabIndex = 81
         Me.randombot.Text = "Tick all 11-20"
         Me.randombot.UseVisualStyleBackColor = True
         Me.randombot.Visible = False
-        Me.randombot.Name = "randombot"
-        Me.randombot.TabIndex = 81
         '
         'Label18
         '
         Me.Label18.AutoSize = True
         Me.Label18.Location = New System.Drawing.Point(26, 332)
-        Me.Label18.Text = "Name"
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Name"
         '
         'Label20
         '
         Me.Label20.AutoSize = True
         Me.Label20.Location = New System.Drawing.Point(170, 332)
-        Me.Label20.Text = "Line"
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Line"
         '
         'Label31
         '
         Me.Label31.AutoSize = True
         Me.Label31.Location = New System.Drawing.Point(219, 332)
-        Me.Label31.Text = "Points"
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Points"
         '
         'Label29
         '
         Me.Label29.AutoSize = True
         Me.Label29.Location = New System.Drawing.Point(268, 332)
-        Me.Label29.Text = "Shot %"
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Shot %"
         '
         'Label22
         '
         Me.Label22.AutoSize = True
         Me.Label22.Location = New System.Drawing.Point(312, 332)
-        Me.Label22.Text = "+/-"
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "+/-"
         '
         'Label27
         '
         Me.Label27.AutoSize = True
         Me.Label27.Location = New System.Drawing.Point(361, 332)
-        Me.Label27.Text = "PIM"
         Me.Label27.Name = "Label27"
+        Me.Label27.Text = "PIM"
         '
         'random11
         '
         Me.random11.Location = New System.Drawing.Point(8, 355)
+        Me.random11.Name = "random11"
         Me.random11.Size = New System.Drawing.Size(15, 17)
+        Me.random11.TabIndex = 82
         Me.random11.Text = ""
         Me.random11.UseVisualStyleBackColor = True
         Me.random11.Visible = False
-        Me.random11.Name = "random11"
-        Me.random11.TabIndex = 82
         '
         's11name
         '
         Me.s11name.Location = New System.Drawing.Point(26, 352)
-        Me.s11name.Size = New System.Drawing.Size(140, 20)
         Me.s11name.Name = "s11name"
+        Me.s11name.Size = New System.Drawing.Size(140, 20)
         Me.s11name.TabIndex = 83
         '
         's11line
@@ -1157,53 +1157,53 @@ Partial Public Class Creator
         Me.s11line.FormattingEnabled = True
         Me.s11line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s11line.Location = New System.Drawing.Point(170, 352)
-        Me.s11line.Size = New System.Drawing.Size(45, 21)
         Me.s11line.Name = "s11line"
+        Me.s11line.Size = New System.Drawing.Size(45, 21)
         Me.s11line.TabIndex = 84
         '
         's11points
         '
         Me.s11points.Location = New System.Drawing.Point(219, 352)
-        Me.s11points.Size = New System.Drawing.Size(45, 20)
         Me.s11points.Name = "s11points"
+        Me.s11points.Size = New System.Drawing.Size(45, 20)
         Me.s11points.TabIndex = 85
         '
         's11shot
         '
         Me.s11shot.Location = New System.Drawing.Point(268, 352)
-        Me.s11shot.Size = New System.Drawing.Size(40, 20)
         Me.s11shot.Name = "s11shot"
+        Me.s11shot.Size = New System.Drawing.Size(40, 20)
         Me.s11shot.TabIndex = 86
         '
         's11plus
         '
         Me.s11plus.Location = New System.Drawing.Point(312, 352)
-        Me.s11plus.Size = New System.Drawing.Size(45, 20)
         Me.s11plus.Name = "s11plus"
+        Me.s11plus.Size = New System.Drawing.Size(45, 20)
         Me.s11plus.TabIndex = 87
         '
         's11pim
         '
         Me.s11pim.Location = New System.Drawing.Point(361, 352)
-        Me.s11pim.Size = New System.Drawing.Size(45, 20)
         Me.s11pim.Name = "s11pim"
+        Me.s11pim.Size = New System.Drawing.Size(45, 20)
         Me.s11pim.TabIndex = 88
         '
         'random12
         '
         Me.random12.Location = New System.Drawing.Point(8, 381)
+        Me.random12.Name = "random12"
         Me.random12.Size = New System.Drawing.Size(15, 17)
+        Me.random12.TabIndex = 89
         Me.random12.Text = ""
         Me.random12.UseVisualStyleBackColor = True
         Me.random12.Visible = False
-        Me.random12.Name = "random12"
-        Me.random12.TabIndex = 89
         '
         's12name
         '
         Me.s12name.Location = New System.Drawing.Point(26, 378)
-        Me.s12name.Size = New System.Drawing.Size(140, 20)
         Me.s12name.Name = "s12name"
+        Me.s12name.Size = New System.Drawing.Size(140, 20)
         Me.s12name.TabIndex = 90
         '
         's12line
@@ -1212,53 +1212,53 @@ Partial Public Class Creator
         Me.s12line.FormattingEnabled = True
         Me.s12line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s12line.Location = New System.Drawing.Point(170, 378)
-        Me.s12line.Size = New System.Drawing.Size(45, 21)
         Me.s12line.Name = "s12line"
+        Me.s12line.Size = New System.Drawing.Size(45, 21)
         Me.s12line.TabIndex = 91
         '
         's12points
         '
         Me.s12points.Location = New System.Drawing.Point(219, 378)
-        Me.s12points.Size = New System.Drawing.Size(45, 20)
         Me.s12points.Name = "s12points"
+        Me.s12points.Size = New System.Drawing.Size(45, 20)
         Me.s12points.TabIndex = 92
         '
         's12shot
         '
         Me.s12shot.Location = New System.Drawing.Point(268, 378)
-        Me.s12shot.Size = New System.Drawing.Size(40, 20)
         Me.s12shot.Name = "s12shot"
+        Me.s12shot.Size = New System.Drawing.Size(40, 20)
         Me.s12shot.TabIndex = 93
         '
         's12plus
         '
         Me.s12plus.Location = New System.Drawing.Point(312, 378)
-        Me.s12plus.Size = New System.Drawing.Size(45, 20)
         Me.s12plus.Name = "s12plus"
+        Me.s12plus.Size = New System.Drawing.Size(45, 20)
         Me.s12plus.TabIndex = 94
         '
         's12pim
         '
         Me.s12pim.Location = New System.Drawing.Point(361, 378)
-        Me.s12pim.Size = New System.Drawing.Size(45, 20)
         Me.s12pim.Name = "s12pim"
+        Me.s12pim.Size = New System.Drawing.Size(45, 20)
         Me.s12pim.TabIndex = 95
         '
         'random13
         '
         Me.random13.Location = New System.Drawing.Point(8, 407)
+        Me.random13.Name = "random13"
         Me.random13.Size = New System.Drawing.Size(15, 17)
+        Me.random13.TabIndex = 96
         Me.random13.Text = ""
         Me.random13.UseVisualStyleBackColor = True
         Me.random13.Visible = False
-        Me.random13.Name = "random13"
-        Me.random13.TabIndex = 96
         '
         's13name
         '
         Me.s13name.Location = New System.Drawing.Point(26, 404)
-        Me.s13name.Size = New System.Drawing.Size(140, 20)
         Me.s13name.Name = "s13name"
+        Me.s13name.Size = New System.Drawing.Size(140, 20)
         Me.s13name.TabIndex = 97
         '
         's13line
@@ -1267,53 +1267,53 @@ Partial Public Class Creator
         Me.s13line.FormattingEnabled = True
         Me.s13line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s13line.Location = New System.Drawing.Point(170, 404)
-        Me.s13line.Size = New System.Drawing.Size(45, 21)
         Me.s13line.Name = "s13line"
+        Me.s13line.Size = New System.Drawing.Size(45, 21)
         Me.s13line.TabIndex = 98
         '
         's13points
         '
         Me.s13points.Location = New System.Drawing.Point(219, 404)
-        Me.s13points.Size = New System.Drawing.Size(45, 20)
         Me.s13points.Name = "s13points"
+        Me.s13points.Size = New System.Drawing.Size(45, 20)
         Me.s13points.TabIndex = 99
         '
         's13shot
         '
         Me.s13shot.Location = New System.Drawing.Point(268, 404)
-        Me.s13shot.Size = New System.Drawing.Size(40, 20)
         Me.s13shot.Name = "s13shot"
+        Me.s13shot.Size = New System.Drawing.Size(40, 20)
         Me.s13shot.TabIndex = 100
         '
         's13plus
         '
         Me.s13plus.Location = New System.Drawing.Point(312, 404)
-        Me.s13plus.Size = New System.Drawing.Size(45, 20)
         Me.s13plus.Name = "s13plus"
+        Me.s13plus.Size = New System.Drawing.Size(45, 20)
         Me.s13plus.TabIndex = 101
         '
         's13pim
         '
         Me.s13pim.Location = New System.Drawing.Point(361, 404)
-        Me.s13pim.Size = New System.Drawing.Size(45, 20)
         Me.s13pim.Name = "s13pim"
+        Me.s13pim.Size = New System.Drawing.Size(45, 20)
         Me.s13pim.TabIndex = 102
         '
         'random14
         '
         Me.random14.Location = New System.Drawing.Point(8, 433)
+        Me.random14.Name = "random14"
         Me.random14.Size = New System.Drawing.Size(15, 17)
+        Me.random14.TabIndex = 103
         Me.random14.Text = ""
         Me.random14.UseVisualStyleBackColor = True
         Me.random14.Visible = False
-        Me.random14.Name = "random14"
-        Me.random14.TabIndex = 103
         '
         's14name
         '
         Me.s14name.Location = New System.Drawing.Point(26, 430)
-        Me.s14name.Size = New System.Drawing.Size(140, 20)
         Me.s14name.Name = "s14name"
+        Me.s14name.Size = New System.Drawing.Size(140, 20)
         Me.s14name.TabIndex = 104
         '
         's14line
@@ -1322,53 +1322,53 @@ Partial Public Class Creator
         Me.s14line.FormattingEnabled = True
         Me.s14line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s14line.Location = New System.Drawing.Point(170, 430)
-        Me.s14line.Size = New System.Drawing.Size(45, 21)
         Me.s14line.Name = "s14line"
+        Me.s14line.Size = New System.Drawing.Size(45, 21)
         Me.s14line.TabIndex = 105
         '
         's14points
         '
         Me.s14points.Location = New System.Drawing.Point(219, 430)
-        Me.s14points.Size = New System.Drawing.Size(45, 20)
         Me.s14points.Name = "s14points"
+        Me.s14points.Size = New System.Drawing.Size(45, 20)
         Me.s14points.TabIndex = 106
         '
         's14shot
         '
         Me.s14shot.Location = New System.Drawing.Point(268, 430)
-        Me.s14shot.Size = New System.Drawing.Size(40, 20)
         Me.s14shot.Name = "s14shot"
+        Me.s14shot.Size = New System.Drawing.Size(40, 20)
         Me.s14shot.TabIndex = 107
         '
         's14plus
         '
         Me.s14plus.Location = New System.Drawing.Point(312, 430)
-        Me.s14plus.Size = New System.Drawing.Size(45, 20)
         Me.s14plus.Name = "s14plus"
+        Me.s14plus.Size = New System.Drawing.Size(45, 20)
         Me.s14plus.TabIndex = 108
         '
         's14pim
         '
         Me.s14pim.Location = New System.Drawing.Point(361, 430)
-        Me.s14pim.Size = New System.Drawing.Size(45, 20)
         Me.s14pim.Name = "s14pim"
+        Me.s14pim.Size = New System.Drawing.Size(45, 20)
         Me.s14pim.TabIndex = 109
         '
         'random15
         '
         Me.random15.Location = New System.Drawing.Point(8, 459)
+        Me.random15.Name = "random15"
         Me.random15.Size = New System.Drawing.Size(15, 17)
+        Me.random15.TabIndex = 110
         Me.random15.Text = ""
         Me.random15.UseVisualStyleBackColor = True
         Me.random15.Visible = False
-        Me.random15.Name = "random15"
-        Me.random15.TabIndex = 110
         '
         's15name
         '
         Me.s15name.Location = New System.Drawing.Point(26, 456)
-        Me.s15name.Size = New System.Drawing.Size(140, 20)
         Me.s15name.Name = "s15name"
+        Me.s15name.Size = New System.Drawing.Size(140, 20)
         Me.s15name.TabIndex = 111
         '
         's15line
@@ -1377,53 +1377,53 @@ Partial Public Class Creator
         Me.s15line.FormattingEnabled = True
         Me.s15line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s15line.Location = New System.Drawing.Point(170, 456)
-        Me.s15line.Size = New System.Drawing.Size(45, 21)
         Me.s15line.Name = "s15line"
+        Me.s15line.Size = New System.Drawing.Size(45, 21)
         Me.s15line.TabIndex = 112
         '
         's15points
         '
         Me.s15points.Location = New System.Drawing.Point(219, 456)
-        Me.s15points.Size = New System.Drawing.Size(45, 20)
         Me.s15points.Name = "s15points"
+        Me.s15points.Size = New System.Drawing.Size(45, 20)
         Me.s15points.TabIndex = 113
         '
         's15shot
         '
         Me.s15shot.Location = New System.Drawing.Point(268, 456)
-        Me.s15shot.Size = New System.Drawing.Size(40, 20)
         Me.s15shot.Name = "s15shot"
+        Me.s15shot.Size = New System.Drawing.Size(40, 20)
         Me.s15shot.TabIndex = 114
         '
         's15plus
         '
         Me.s15plus.Location = New System.Drawing.Point(312, 456)
-        Me.s15plus.Size = New System.Drawing.Size(45, 20)
         Me.s15plus.Name = "s15plus"
+        Me.s15plus.Size = New System.Drawing.Size(45, 20)
         Me.s15plus.TabIndex = 115
         '
         's15pim
         '
         Me.s15pim.Location = New System.Drawing.Point(361, 456)
-        Me.s15pim.Size = New System.Drawing.Size(45, 20)
         Me.s15pim.Name = "s15pim"
+        Me.s15pim.Size = New System.Drawing.Size(45, 20)
         Me.s15pim.TabIndex = 116
         '
         'random16
         '
         Me.random16.Location = New System.Drawing.Point(8, 485)
+        Me.random16.Name = "random16"
         Me.random16.Size = New System.Drawing.Size(15, 17)
+        Me.random16.TabIndex = 117
         Me.random16.Text = ""
         Me.random16.UseVisualStyleBackColor = True
         Me.random16.Visible = False
-        Me.random16.Name = "random16"
-        Me.random16.TabIndex = 117
         '
         's16name
         '
         Me.s16name.Location = New System.Drawing.Point(26, 482)
-        Me.s16name.Size = New System.Drawing.Size(140, 20)
         Me.s16name.Name = "s16name"
+        Me.s16name.Size = New System.Drawing.Size(140, 20)
         Me.s16name.TabIndex = 118
         '
         's16line
@@ -1432,53 +1432,53 @@ Partial Public Class Creator
         Me.s16line.FormattingEnabled = True
         Me.s16line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s16line.Location = New System.Drawing.Point(170, 482)
-        Me.s16line.Size = New System.Drawing.Size(45, 21)
         Me.s16line.Name = "s16line"
+        Me.s16line.Size = New System.Drawing.Size(45, 21)
         Me.s16line.TabIndex = 119
         '
         's16points
         '
         Me.s16points.Location = New System.Drawing.Point(219, 482)
-        Me.s16points.Size = New System.Drawing.Size(45, 20)
         Me.s16points.Name = "s16points"
+        Me.s16points.Size = New System.Drawing.Size(45, 20)
         Me.s16points.TabIndex = 120
         '
         's16shot
         '
         Me.s16shot.Location = New System.Drawing.Point(268, 482)
-        Me.s16shot.Size = New System.Drawing.Size(40, 20)
         Me.s16shot.Name = "s16shot"
+        Me.s16shot.Size = New System.Drawing.Size(40, 20)
         Me.s16shot.TabIndex = 121
         '
         's16plus
         '
         Me.s16plus.Location = New System.Drawing.Point(312, 482)
-        Me.s16plus.Size = New System.Drawing.Size(45, 20)
         Me.s16plus.Name = "s16plus"
+        Me.s16plus.Size = New System.Drawing.Size(45, 20)
         Me.s16plus.TabIndex = 122
         '
         's16pim
         '
         Me.s16pim.Location = New System.Drawing.Point(361, 482)
-        Me.s16pim.Size = New System.Drawing.Size(45, 20)
         Me.s16pim.Name = "s16pim"
+        Me.s16pim.Size = New System.Drawing.Size(45, 20)
         Me.s16pim.TabIndex = 123
         '
         'random17
         '
         Me.random17.Location = New System.Drawing.Point(8, 511)
+        Me.random17.Name = "random17"
         Me.random17.Size = New System.Drawing.Size(15, 17)
+        Me.random17.TabIndex = 124
         Me.random17.Text = ""
         Me.random17.UseVisualStyleBackColor = True
         Me.random17.Visible = False
-        Me.random17.Name = "random17"
-        Me.random17.TabIndex = 124
         '
         's17name
         '
         Me.s17name.Location = New System.Drawing.Point(26, 508)
-        Me.s17name.Size = New System.Drawing.Size(140, 20)
         Me.s17name.Name = "s17name"
+        Me.s17name.Size = New System.Drawing.Size(140, 20)
         Me.s17name.TabIndex = 125
         '
         's17line
@@ -1487,53 +1487,53 @@ Partial Public Class Creator
         Me.s17line.FormattingEnabled = True
         Me.s17line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s17line.Location = New System.Drawing.Point(170, 508)
-        Me.s17line.Size = New System.Drawing.Size(45, 21)
         Me.s17line.Name = "s17line"
+        Me.s17line.Size = New System.Drawing.Size(45, 21)
         Me.s17line.TabIndex = 126
         '
         's17points
         '
         Me.s17points.Location = New System.Drawing.Point(219, 508)
-        Me.s17points.Size = New System.Drawing.Size(45, 20)
         Me.s17points.Name = "s17points"
+        Me.s17points.Size = New System.Drawing.Size(45, 20)
         Me.s17points.TabIndex = 127
         '
         's17shot
         '
         Me.s17shot.Location = New System.Drawing.Point(268, 508)
-        Me.s17shot.Size = New System.Drawing.Size(40, 20)
         Me.s17shot.Name = "s17shot"
+        Me.s17shot.Size = New System.Drawing.Size(40, 20)
         Me.s17shot.TabIndex = 128
         '
         's17plus
         '
         Me.s17plus.Location = New System.Drawing.Point(312, 508)
-        Me.s17plus.Size = New System.Drawing.Size(45, 20)
         Me.s17plus.Name = "s17plus"
+        Me.s17plus.Size = New System.Drawing.Size(45, 20)
         Me.s17plus.TabIndex = 129
         '
         's17pim
         '
         Me.s17pim.Location = New System.Drawing.Point(361, 508)
-        Me.s17pim.Size = New System.Drawing.Size(45, 20)
         Me.s17pim.Name = "s17pim"
+        Me.s17pim.Size = New System.Drawing.Size(45, 20)
         Me.s17pim.TabIndex = 130
         '
         'random18
         '
         Me.random18.Location = New System.Drawing.Point(8, 537)
+        Me.random18.Name = "random18"
         Me.random18.Size = New System.Drawing.Size(15, 17)
+        Me.random18.TabIndex = 131
         Me.random18.Text = ""
         Me.random18.UseVisualStyleBackColor = True
         Me.random18.Visible = False
-        Me.random18.Name = "random18"
-        Me.random18.TabIndex = 131
         '
         's18name
         '
         Me.s18name.Location = New System.Drawing.Point(26, 534)
-        Me.s18name.Size = New System.Drawing.Size(140, 20)
         Me.s18name.Name = "s18name"
+        Me.s18name.Size = New System.Drawing.Size(140, 20)
         Me.s18name.TabIndex = 132
         '
         's18line
@@ -1542,53 +1542,53 @@ Partial Public Class Creator
         Me.s18line.FormattingEnabled = True
         Me.s18line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s18line.Location = New System.Drawing.Point(170, 534)
-        Me.s18line.Size = New System.Drawing.Size(45, 21)
         Me.s18line.Name = "s18line"
+        Me.s18line.Size = New System.Drawing.Size(45, 21)
         Me.s18line.TabIndex = 133
         '
         's18points
         '
         Me.s18points.Location = New System.Drawing.Point(219, 534)
-        Me.s18points.Size = New System.Drawing.Size(45, 20)
         Me.s18points.Name = "s18points"
+        Me.s18points.Size = New System.Drawing.Size(45, 20)
         Me.s18points.TabIndex = 134
         '
         's18shot
         '
         Me.s18shot.Location = New System.Drawing.Point(268, 534)
-        Me.s18shot.Size = New System.Drawing.Size(40, 20)
         Me.s18shot.Name = "s18shot"
+        Me.s18shot.Size = New System.Drawing.Size(40, 20)
         Me.s18shot.TabIndex = 135
         '
         's18plus
         '
         Me.s18plus.Location = New System.Drawing.Point(312, 534)
-        Me.s18plus.Size = New System.Drawing.Size(45, 20)
         Me.s18plus.Name = "s18plus"
+        Me.s18plus.Size = New System.Drawing.Size(45, 20)
         Me.s18plus.TabIndex = 136
         '
         's18pim
         '
         Me.s18pim.Location = New System.Drawing.Point(361, 534)
-        Me.s18pim.Size = New System.Drawing.Size(45, 20)
         Me.s18pim.Name = "s18pim"
+        Me.s18pim.Size = New System.Drawing.Size(45, 20)
         Me.s18pim.TabIndex = 137
         '
         'random19
         '
         Me.random19.Location = New System.Drawing.Point(8, 563)
+        Me.random19.Name = "random19"
         Me.random19.Size = New System.Drawing.Size(15, 17)
+        Me.random19.TabIndex = 138
         Me.random19.Text = ""
         Me.random19.UseVisualStyleBackColor = True
         Me.random19.Visible = False
-        Me.random19.Name = "random19"
-        Me.random19.TabIndex = 138
         '
         's19name
         '
         Me.s19name.Location = New System.Drawing.Point(26, 560)
-        Me.s19name.Size = New System.Drawing.Size(140, 20)
         Me.s19name.Name = "s19name"
+        Me.s19name.Size = New System.Drawing.Size(140, 20)
         Me.s19name.TabIndex = 139
         '
         's19line
@@ -1597,53 +1597,53 @@ Partial Public Class Creator
         Me.s19line.FormattingEnabled = True
         Me.s19line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s19line.Location = New System.Drawing.Point(170, 560)
-        Me.s19line.Size = New System.Drawing.Size(45, 21)
         Me.s19line.Name = "s19line"
+        Me.s19line.Size = New System.Drawing.Size(45, 21)
         Me.s19line.TabIndex = 140
         '
         's19points
         '
         Me.s19points.Location = New System.Drawing.Point(219, 560)
-        Me.s19points.Size = New System.Drawing.Size(45, 20)
         Me.s19points.Name = "s19points"
+        Me.s19points.Size = New System.Drawing.Size(45, 20)
         Me.s19points.TabIndex = 141
         '
         's19shot
         '
         Me.s19shot.Location = New System.Drawing.Point(268, 560)
-        Me.s19shot.Size = New System.Drawing.Size(40, 20)
         Me.s19shot.Name = "s19shot"
+        Me.s19shot.Size = New System.Drawing.Size(40, 20)
         Me.s19shot.TabIndex = 142
         '
         's19plus
         '
         Me.s19plus.Location = New System.Drawing.Point(312, 560)
-        Me.s19plus.Size = New System.Drawing.Size(45, 20)
         Me.s19plus.Name = "s19plus"
+        Me.s19plus.Size = New System.Drawing.Size(45, 20)
         Me.s19plus.TabIndex = 143
         '
         's19pim
         '
         Me.s19pim.Location = New System.Drawing.Point(361, 560)
-        Me.s19pim.Size = New System.Drawing.Size(45, 20)
         Me.s19pim.Name = "s19pim"
+        Me.s19pim.Size = New System.Drawing.Size(45, 20)
         Me.s19pim.TabIndex = 144
         '
         'random20
         '
         Me.random20.Location = New System.Drawing.Point(8, 589)
+        Me.random20.Name = "random20"
         Me.random20.Size = New System.Drawing.Size(15, 17)
+        Me.random20.TabIndex = 145
         Me.random20.Text = ""
         Me.random20.UseVisualStyleBackColor = True
         Me.random20.Visible = False
-        Me.random20.Name = "random20"
-        Me.random20.TabIndex = 145
         '
         's20name
         '
         Me.s20name.Location = New System.Drawing.Point(26, 586)
-        Me.s20name.Size = New System.Drawing.Size(140, 20)
         Me.s20name.Name = "s20name"
+        Me.s20name.Size = New System.Drawing.Size(140, 20)
         Me.s20name.TabIndex = 146
         '
         's20line
@@ -1652,362 +1652,362 @@ Partial Public Class Creator
         Me.s20line.FormattingEnabled = True
         Me.s20line.Items.AddRange(New Object() {"1", "2", "3", "4"})
         Me.s20line.Location = New System.Drawing.Point(170, 586)
-        Me.s20line.Size = New System.Drawing.Size(45, 21)
         Me.s20line.Name = "s20line"
+        Me.s20line.Size = New System.Drawing.Size(45, 21)
         Me.s20line.TabIndex = 147
         '
         's20points
         '
         Me.s20points.Location = New System.Drawing.Point(219, 586)
-        Me.s20points.Size = New System.Drawing.Size(45, 20)
         Me.s20points.Name = "s20points"
+        Me.s20points.Size = New System.Drawing.Size(45, 20)
         Me.s20points.TabIndex = 148
         '
         's20shot
         '
         Me.s20shot.Location = New System.Drawing.Point(268, 586)
-        Me.s20shot.Size = New System.Drawing.Size(40, 20)
         Me.s20shot.Name = "s20shot"
+        Me.s20shot.Size = New System.Drawing.Size(40, 20)
         Me.s20shot.TabIndex = 149
         '
         's20plus
         '
         Me.s20plus.Location = New System.Drawing.Point(312, 586)
-        Me.s20plus.Size = New System.Drawing.Size(45, 20)
         Me.s20plus.Name = "s20plus"
+        Me.s20plus.Size = New System.Drawing.Size(45, 20)
         Me.s20plus.TabIndex = 150
         '
         's20pim
         '
         Me.s20pim.Location = New System.Drawing.Point(361, 586)
-        Me.s20pim.Size = New System.Drawing.Size(45, 20)
         Me.s20pim.Name = "s20pim"
+        Me.s20pim.Size = New System.Drawing.Size(45, 20)
         Me.s20pim.TabIndex = 151
         '
         'Label23
         '
-        Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label23.AutoSize = True
+        Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label23.Location = New System.Drawing.Point(440, 296)
-        Me.Label23.Text = "Goalies"
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Goalies"
         '
         'randomgs
         '
         Me.randomgs.AutoSize = True
         Me.randomgs.Location = New System.Drawing.Point(530, 294)
+        Me.randomgs.Name = "randomgs"
+        Me.randomgs.TabIndex = 152
         Me.randomgs.Text = "Tick all goalies"
         Me.randomgs.UseVisualStyleBackColor = True
         Me.randomgs.Visible = False
-        Me.randomgs.Name = "randomgs"
-        Me.randomgs.TabIndex = 152
         '
         'Label24
         '
         Me.Label24.AutoSize = True
         Me.Label24.Location = New System.Drawing.Point(440, 316)
-        Me.Label24.Text = "Name"
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Name"
         '
         'Label25
         '
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(590, 316)
-        Me.Label25.Text = "Save %"
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Save %"
         '
         'Label35
         '
         Me.Label35.AutoSize = True
         Me.Label35.Location = New System.Drawing.Point(645, 316)
-        Me.Label35.Text = "GP"
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "GP"
         '
         'randomg1
         '
         Me.randomg1.Location = New System.Drawing.Point(420, 339)
+        Me.randomg1.Name = "randomg1"
         Me.randomg1.Size = New System.Drawing.Size(15, 17)
+        Me.randomg1.TabIndex = 153
         Me.randomg1.Text = ""
         Me.randomg1.UseVisualStyleBackColor = True
         Me.randomg1.Visible = False
-        Me.randomg1.Name = "randomg1"
-        Me.randomg1.TabIndex = 153
         '
         'g1name
         '
         Me.g1name.Location = New System.Drawing.Point(440, 336)
-        Me.g1name.Size = New System.Drawing.Size(140, 20)
         Me.g1name.Name = "g1name"
+        Me.g1name.Size = New System.Drawing.Size(140, 20)
         Me.g1name.TabIndex = 154
         '
         'g1save
         '
         Me.g1save.Location = New System.Drawing.Point(590, 336)
-        Me.g1save.Size = New System.Drawing.Size(45, 20)
         Me.g1save.Name = "g1save"
+        Me.g1save.Size = New System.Drawing.Size(45, 20)
         Me.g1save.TabIndex = 155
         '
         'g1gp
         '
         Me.g1gp.Location = New System.Drawing.Point(645, 336)
-        Me.g1gp.Size = New System.Drawing.Size(40, 20)
         Me.g1gp.Name = "g1gp"
+        Me.g1gp.Size = New System.Drawing.Size(40, 20)
         Me.g1gp.TabIndex = 156
         '
         'randomg2
         '
         Me.randomg2.Location = New System.Drawing.Point(420, 365)
+        Me.randomg2.Name = "randomg2"
         Me.randomg2.Size = New System.Drawing.Size(15, 17)
+        Me.randomg2.TabIndex = 157
         Me.randomg2.Text = ""
         Me.randomg2.UseVisualStyleBackColor = True
         Me.randomg2.Visible = False
-        Me.randomg2.Name = "randomg2"
-        Me.randomg2.TabIndex = 157
         '
         'g2name
         '
         Me.g2name.Location = New System.Drawing.Point(440, 362)
-        Me.g2name.Size = New System.Drawing.Size(140, 20)
         Me.g2name.Name = "g2name"
+        Me.g2name.Size = New System.Drawing.Size(140, 20)
         Me.g2name.TabIndex = 158
         '
         'g2save
         '
         Me.g2save.Location = New System.Drawing.Point(590, 362)
-        Me.g2save.Size = New System.Drawing.Size(45, 20)
         Me.g2save.Name = "g2save"
+        Me.g2save.Size = New System.Drawing.Size(45, 20)
         Me.g2save.TabIndex = 159
         '
         'g2gp
         '
         Me.g2gp.Location = New System.Drawing.Point(645, 362)
-        Me.g2gp.Size = New System.Drawing.Size(40, 20)
         Me.g2gp.Name = "g2gp"
+        Me.g2gp.Size = New System.Drawing.Size(40, 20)
         Me.g2gp.TabIndex = 160
         '
         'randomg3
         '
         Me.randomg3.Location = New System.Drawing.Point(420, 391)
+        Me.randomg3.Name = "randomg3"
         Me.randomg3.Size = New System.Drawing.Size(15, 17)
+        Me.randomg3.TabIndex = 161
         Me.randomg3.Text = ""
         Me.randomg3.UseVisualStyleBackColor = True
         Me.randomg3.Visible = False
-        Me.randomg3.Name = "randomg3"
-        Me.randomg3.TabIndex = 161
         '
         'g3name
         '
         Me.g3name.Location = New System.Drawing.Point(440, 388)
-        Me.g3name.Size = New System.Drawing.Size(140, 20)
         Me.g3name.Name = "g3name"
+        Me.g3name.Size = New System.Drawing.Size(140, 20)
         Me.g3name.TabIndex = 162
         '
         'g3save
         '
         Me.g3save.Location = New System.Drawing.Point(590, 388)
-        Me.g3save.Size = New System.Drawing.Size(45, 20)
         Me.g3save.Name = "g3save"
+        Me.g3save.Size = New System.Drawing.Size(45, 20)
         Me.g3save.TabIndex = 163
         '
         'g3gp
         '
         Me.g3gp.Location = New System.Drawing.Point(645, 388)
-        Me.g3gp.Size = New System.Drawing.Size(40, 20)
         Me.g3gp.Name = "g3gp"
+        Me.g3gp.Size = New System.Drawing.Size(40, 20)
         Me.g3gp.TabIndex = 164
         '
         'Label38
         '
-        Me.Label38.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label38.AutoSize = True
+        Me.Label38.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label38.Location = New System.Drawing.Point(420, 426)
-        Me.Label38.Text = "LINE 1"
         Me.Label38.Name = "Label38"
+        Me.Label38.Text = "LINE 1"
         '
         'Label39
         '
-        Me.Label39.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label39.AutoSize = True
+        Me.Label39.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label39.Location = New System.Drawing.Point(590, 426)
-        Me.Label39.Text = "LINE 2"
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "LINE 2"
         '
         'Label41
         '
-        Me.Label41.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label41.AutoSize = True
+        Me.Label41.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label41.Location = New System.Drawing.Point(420, 446)
-        Me.Label41.Text = "LINE 3"
         Me.Label41.Name = "Label41"
+        Me.Label41.Text = "LINE 3"
         '
         'Label40
         '
-        Me.Label40.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label40.AutoSize = True
+        Me.Label40.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label40.Location = New System.Drawing.Point(590, 446)
-        Me.Label40.Text = "LINE 4"
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "LINE 4"
         '
         'Label26
         '
         Me.Label26.AutoSize = True
         Me.Label26.Location = New System.Drawing.Point(700, 7)
-        Me.Label26.Text = "Jersey"
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Jersey"
         '
         'jerseySelector
         '
         Me.jerseySelector.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.jerseySelector.FormattingEnabled = True
         Me.jerseySelector.Location = New System.Drawing.Point(750, 4)
-        Me.jerseySelector.Size = New System.Drawing.Size(110, 21)
         Me.jerseySelector.Name = "jerseySelector"
+        Me.jerseySelector.Size = New System.Drawing.Size(110, 21)
         Me.jerseySelector.TabIndex = 165
         '
         'HasThird
         '
         Me.HasThird.AutoSize = True
         Me.HasThird.Location = New System.Drawing.Point(870, 6)
-        Me.HasThird.Text = "Third jersey"
-        Me.HasThird.UseVisualStyleBackColor = True
         Me.HasThird.Name = "HasThird"
         Me.HasThird.TabIndex = 166
+        Me.HasThird.Text = "Third jersey"
+        Me.HasThird.UseVisualStyleBackColor = True
         '
         'Label28
         '
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(125, 122)
-        Me.Label28.Text = "Red"
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Red"
         '
         'Label30
         '
         Me.Label30.AutoSize = True
         Me.Label30.Location = New System.Drawing.Point(165, 122)
-        Me.Label30.Text = "Green"
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Green"
         '
         'Label32
         '
         Me.Label32.AutoSize = True
         Me.Label32.Location = New System.Drawing.Point(205, 122)
-        Me.Label32.Text = "Blue"
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Blue"
         '
         'roadcolors
         '
         Me.roadcolors.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.roadcolors.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold)
         Me.roadcolors.Location = New System.Drawing.Point(5, 8)
+        Me.roadcolors.Name = "roadcolors"
         Me.roadcolors.Size = New System.Drawing.Size(240, 86)
         Me.roadcolors.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.roadcolors.Name = "roadcolors"
         '
         'roadaccent
         '
         Me.roadaccent.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.roadaccent.Location = New System.Drawing.Point(5, 94)
-        Me.roadaccent.Size = New System.Drawing.Size(240, 18)
         Me.roadaccent.Name = "roadaccent"
+        Me.roadaccent.Size = New System.Drawing.Size(240, 18)
         '
         'Vsweat
         '
         Me.Vsweat.Location = New System.Drawing.Point(5, 138)
+        Me.Vsweat.Name = "Vsweat"
         Me.Vsweat.Size = New System.Drawing.Size(110, 25)
+        Me.Vsweat.TabIndex = 167
         Me.Vsweat.Text = "Sweater colour..."
         Me.Vsweat.UseVisualStyleBackColor = True
-        Me.Vsweat.Name = "Vsweat"
-        Me.Vsweat.TabIndex = 167
         '
         'RsweatR
         '
         Me.RsweatR.Location = New System.Drawing.Point(125, 140)
-        Me.RsweatR.Size = New System.Drawing.Size(36, 20)
-        Me.RsweatR.Text = "255"
         Me.RsweatR.Name = "RsweatR"
+        Me.RsweatR.Size = New System.Drawing.Size(36, 20)
         Me.RsweatR.TabIndex = 168
+        Me.RsweatR.Text = "255"
         '
         'RsweatG
         '
         Me.RsweatG.Location = New System.Drawing.Point(165, 140)
-        Me.RsweatG.Size = New System.Drawing.Size(36, 20)
-        Me.RsweatG.Text = "255"
         Me.RsweatG.Name = "RsweatG"
+        Me.RsweatG.Size = New System.Drawing.Size(36, 20)
         Me.RsweatG.TabIndex = 169
+        Me.RsweatG.Text = "255"
         '
         'RsweatB
         '
         Me.RsweatB.Location = New System.Drawing.Point(205, 140)
-        Me.RsweatB.Size = New System.Drawing.Size(36, 20)
-        Me.RsweatB.Text = "255"
         Me.RsweatB.Name = "RsweatB"
+        Me.RsweatB.Size = New System.Drawing.Size(36, 20)
         Me.RsweatB.TabIndex = 170
+        Me.RsweatB.Text = "255"
         '
         'Vnumber
         '
         Me.Vnumber.Location = New System.Drawing.Point(5, 168)
+        Me.Vnumber.Name = "Vnumber"
         Me.Vnumber.Size = New System.Drawing.Size(110, 25)
+        Me.Vnumber.TabIndex = 171
         Me.Vnumber.Text = "Number colour..."
         Me.Vnumber.UseVisualStyleBackColor = True
-        Me.Vnumber.Name = "Vnumber"
-        Me.Vnumber.TabIndex = 171
         '
         'RcolorR
         '
         Me.RcolorR.Location = New System.Drawing.Point(125, 170)
-        Me.RcolorR.Size = New System.Drawing.Size(36, 20)
-        Me.RcolorR.Text = "0"
         Me.RcolorR.Name = "RcolorR"
+        Me.RcolorR.Size = New System.Drawing.Size(36, 20)
         Me.RcolorR.TabIndex = 172
+        Me.RcolorR.Text = "0"
         '
         'RcolorG
         '
         Me.RcolorG.Location = New System.Drawing.Point(165, 170)
-        Me.RcolorG.Size = New System.Drawing.Size(36, 20)
-        Me.RcolorG.Text = "0"
         Me.RcolorG.Name = "RcolorG"
+        Me.RcolorG.Size = New System.Drawing.Size(36, 20)
         Me.RcolorG.TabIndex = 173
+        Me.RcolorG.Text = "0"
         '
         'RcolorB
         '
         Me.RcolorB.Location = New System.Drawing.Point(205, 170)
-        Me.RcolorB.Size = New System.Drawing.Size(36, 20)
-        Me.RcolorB.Text = "128"
         Me.RcolorB.Name = "RcolorB"
+        Me.RcolorB.Size = New System.Drawing.Size(36, 20)
         Me.RcolorB.TabIndex = 174
+        Me.RcolorB.Text = "128"
         '
         'Vaccent
         '
         Me.Vaccent.Location = New System.Drawing.Point(5, 198)
+        Me.Vaccent.Name = "Vaccent"
         Me.Vaccent.Size = New System.Drawing.Size(110, 25)
+        Me.Vaccent.TabIndex = 175
         Me.Vaccent.Text = "Accent colour..."
         Me.Vaccent.UseVisualStyleBackColor = True
-        Me.Vaccent.Name = "Vaccent"
-        Me.Vaccent.TabIndex = 175
         '
         'RaccentR
         '
         Me.RaccentR.Location = New System.Drawing.Point(125, 200)
-        Me.RaccentR.Size = New System.Drawing.Size(36, 20)
-        Me.RaccentR.Text = "200"
         Me.RaccentR.Name = "RaccentR"
+        Me.RaccentR.Size = New System.Drawing.Size(36, 20)
         Me.RaccentR.TabIndex = 176
+        Me.RaccentR.Text = "200"
         '
         'RaccentG
         '
         Me.RaccentG.Location = New System.Drawing.Point(165, 200)
-        Me.RaccentG.Size = New System.Drawing.Size(36, 20)
-        Me.RaccentG.Text = "16"
         Me.RaccentG.Name = "RaccentG"
+        Me.RaccentG.Size = New System.Drawing.Size(36, 20)
         Me.RaccentG.TabIndex = 177
+        Me.RaccentG.Text = "16"
         '
         'RaccentB
         '
         Me.RaccentB.Location = New System.Drawing.Point(205, 200)
-        Me.RaccentB.Size = New System.Drawing.Size(36, 20)
-        Me.RaccentB.Text = "46"
         Me.RaccentB.Name = "RaccentB"
+        Me.RaccentB.Size = New System.Drawing.Size(36, 20)
         Me.RaccentB.TabIndex = 178
+        Me.RaccentB.Text = "46"
         '
         'roadPanel
         '
@@ -2029,145 +2029,145 @@ Partial Public Class Creator
         Me.roadPanel.Controls.Add(Me.RaccentG)
         Me.roadPanel.Controls.Add(Me.RaccentB)
         Me.roadPanel.Location = New System.Drawing.Point(700, 34)
-        Me.roadPanel.Size = New System.Drawing.Size(255, 232)
         Me.roadPanel.Name = "roadPanel"
+        Me.roadPanel.Size = New System.Drawing.Size(255, 232)
         Me.roadPanel.TabIndex = 179
         '
         'Label33
         '
         Me.Label33.AutoSize = True
         Me.Label33.Location = New System.Drawing.Point(125, 122)
-        Me.Label33.Text = "Red"
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Red"
         '
         'Label34
         '
         Me.Label34.AutoSize = True
         Me.Label34.Location = New System.Drawing.Point(165, 122)
-        Me.Label34.Text = "Green"
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Green"
         '
         'Label36
         '
         Me.Label36.AutoSize = True
         Me.Label36.Location = New System.Drawing.Point(205, 122)
-        Me.Label36.Text = "Blue"
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Blue"
         '
         'homecolors
         '
         Me.homecolors.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.homecolors.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold)
         Me.homecolors.Location = New System.Drawing.Point(5, 8)
+        Me.homecolors.Name = "homecolors"
         Me.homecolors.Size = New System.Drawing.Size(240, 86)
         Me.homecolors.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.homecolors.Name = "homecolors"
         '
         'homeaccent
         '
         Me.homeaccent.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.homeaccent.Location = New System.Drawing.Point(5, 94)
-        Me.homeaccent.Size = New System.Drawing.Size(240, 18)
         Me.homeaccent.Name = "homeaccent"
+        Me.homeaccent.Size = New System.Drawing.Size(240, 18)
         '
         'Hsweat
         '
         Me.Hsweat.Location = New System.Drawing.Point(5, 138)
+        Me.Hsweat.Name = "Hsweat"
         Me.Hsweat.Size = New System.Drawing.Size(110, 25)
+        Me.Hsweat.TabIndex = 180
         Me.Hsweat.Text = "Sweater colour..."
         Me.Hsweat.UseVisualStyleBackColor = True
-        Me.Hsweat.Name = "Hsweat"
-        Me.Hsweat.TabIndex = 180
         '
         'HsweatR
         '
         Me.HsweatR.Location = New System.Drawing.Point(125, 140)
-        Me.HsweatR.Size = New System.Drawing.Size(36, 20)
-        Me.HsweatR.Text = "0"
         Me.HsweatR.Name = "HsweatR"
+        Me.HsweatR.Size = New System.Drawing.Size(36, 20)
         Me.HsweatR.TabIndex = 181
+        Me.HsweatR.Text = "0"
         '
         'HsweatG
         '
         Me.HsweatG.Location = New System.Drawing.Point(165, 140)
-        Me.HsweatG.Size = New System.Drawing.Size(36, 20)
-        Me.HsweatG.Text = "0"
         Me.HsweatG.Name = "HsweatG"
+        Me.HsweatG.Size = New System.Drawing.Size(36, 20)
         Me.HsweatG.TabIndex = 182
+        Me.HsweatG.Text = "0"
         '
         'HsweatB
         '
         Me.HsweatB.Location = New System.Drawing.Point(205, 140)
-        Me.HsweatB.Size = New System.Drawing.Size(36, 20)
-        Me.HsweatB.Text = "128"
         Me.HsweatB.Name = "HsweatB"
+        Me.HsweatB.Size = New System.Drawing.Size(36, 20)
         Me.HsweatB.TabIndex = 183
+        Me.HsweatB.Text = "128"
         '
         'Hnumber
         '
         Me.Hnumber.Location = New System.Drawing.Point(5, 168)
+        Me.Hnumber.Name = "Hnumber"
         Me.Hnumber.Size = New System.Drawing.Size(110, 25)
+        Me.Hnumber.TabIndex = 184
         Me.Hnumber.Text = "Number colour..."
         Me.Hnumber.UseVisualStyleBackColor = True
-        Me.Hnumber.Name = "Hnumber"
-        Me.Hnumber.TabIndex = 184
         '
         'HcolorR
         '
         Me.HcolorR.Location = New System.Drawing.Point(125, 170)
-        Me.HcolorR.Size = New System.Drawing.Size(36, 20)
-        Me.HcolorR.Text = "255"
         Me.HcolorR.Name = "HcolorR"
+        Me.HcolorR.Size = New System.Drawing.Size(36, 20)
         Me.HcolorR.TabIndex = 185
+        Me.HcolorR.Text = "255"
         '
         'HcolorG
         '
         Me.HcolorG.Location = New System.Drawing.Point(165, 170)
-        Me.HcolorG.Size = New System.Drawing.Size(36, 20)
-        Me.HcolorG.Text = "255"
         Me.HcolorG.Name = "HcolorG"
+        Me.HcolorG.Size = New System.Drawing.Size(36, 20)
         Me.HcolorG.TabIndex = 186
+        Me.HcolorG.Text = "255"
         '
         'HcolorB
         '
         Me.HcolorB.Location = New System.Drawing.Point(205, 170)
-        Me.HcolorB.Size = New System.Drawing.Size(36, 20)
-        Me.HcolorB.Text = "255"
         Me.HcolorB.Name = "HcolorB"
+        Me.HcolorB.Size = New System.Drawing.Size(36, 20)
         Me.HcolorB.TabIndex = 187
+        Me.HcolorB.Text = "255"
         '
         'Haccent
         '
         Me.Haccent.Location = New System.Drawing.Point(5, 198)
+        Me.Haccent.Name = "Haccent"
         Me.Haccent.Size = New System.Drawing.Size(110, 25)
+        Me.Haccent.TabIndex = 188
         Me.Haccent.Text = "Accent colour..."
         Me.Haccent.UseVisualStyleBackColor = True
-        Me.Haccent.Name = "Haccent"
-        Me.Haccent.TabIndex = 188
         '
         'HaccentR
         '
         Me.HaccentR.Location = New System.Drawing.Point(125, 200)
-        Me.HaccentR.Size = New System.Drawing.Size(36, 20)
-        Me.HaccentR.Text = "200"
         Me.HaccentR.Name = "HaccentR"
+        Me.HaccentR.Size = New System.Drawing.Size(36, 20)
         Me.HaccentR.TabIndex = 189
+        Me.HaccentR.Text = "200"
         '
         'HaccentG
         '
         Me.HaccentG.Location = New System.Drawing.Point(165, 200)
-        Me.HaccentG.Size = New System.Drawing.Size(36, 20)
-        Me.HaccentG.Text = "16"
         Me.HaccentG.Name = "HaccentG"
+        Me.HaccentG.Size = New System.Drawing.Size(36, 20)
         Me.HaccentG.TabIndex = 190
+        Me.HaccentG.Text = "16"
         '
         'HaccentB
         '
         Me.HaccentB.Location = New System.Drawing.Point(205, 200)
-        Me.HaccentB.Size = New System.Drawing.Size(36, 20)
-        Me.HaccentB.Text = "46"
         Me.HaccentB.Name = "HaccentB"
+        Me.HaccentB.Size = New System.Drawing.Size(36, 20)
         Me.HaccentB.TabIndex = 191
+        Me.HaccentB.Text = "46"
         '
         'homePanel
         '
@@ -2189,146 +2189,146 @@ Partial Public Class Creator
         Me.homePanel.Controls.Add(Me.HaccentG)
         Me.homePanel.Controls.Add(Me.HaccentB)
         Me.homePanel.Location = New System.Drawing.Point(700, 34)
-        Me.homePanel.Size = New System.Drawing.Size(255, 232)
-        Me.homePanel.Visible = False
         Me.homePanel.Name = "homePanel"
+        Me.homePanel.Size = New System.Drawing.Size(255, 232)
         Me.homePanel.TabIndex = 192
+        Me.homePanel.Visible = False
         '
         'Label42
         '
         Me.Label42.AutoSize = True
         Me.Label42.Location = New System.Drawing.Point(125, 122)
-        Me.Label42.Text = "Red"
         Me.Label42.Name = "Label42"
+        Me.Label42.Text = "Red"
         '
         'Label43
         '
         Me.Label43.AutoSize = True
         Me.Label43.Location = New System.Drawing.Point(165, 122)
-        Me.Label43.Text = "Green"
         Me.Label43.Name = "Label43"
+        Me.Label43.Text = "Green"
         '
         'Label44
         '
         Me.Label44.AutoSize = True
         Me.Label44.Location = New System.Drawing.Point(205, 122)
-        Me.Label44.Text = "Blue"
         Me.Label44.Name = "Label44"
+        Me.Label44.Text = "Blue"
         '
         'thirdcolors
         '
         Me.thirdcolors.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.thirdcolors.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold)
         Me.thirdcolors.Location = New System.Drawing.Point(5, 8)
+        Me.thirdcolors.Name = "thirdcolors"
         Me.thirdcolors.Size = New System.Drawing.Size(240, 86)
         Me.thirdcolors.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.thirdcolors.Name = "thirdcolors"
         '
         'thirdaccent
         '
         Me.thirdaccent.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.thirdaccent.Location = New System.Drawing.Point(5, 94)
-        Me.thirdaccent.Size = New System.Drawing.Size(240, 18)
         Me.thirdaccent.Name = "thirdaccent"
+        Me.thirdaccent.Size = New System.Drawing.Size(240, 18)
         '
         'Tsweat
         '
         Me.Tsweat.Location = New System.Drawing.Point(5, 138)
+        Me.Tsweat.Name = "Tsweat"
         Me.Tsweat.Size = New System.Drawing.Size(110, 25)
+        Me.Tsweat.TabIndex = 193
         Me.Tsweat.Text = "Sweater colour..."
         Me.Tsweat.UseVisualStyleBackColor = True
-        Me.Tsweat.Name = "Tsweat"
-        Me.Tsweat.TabIndex = 193
         '
         'TsweatR
         '
         Me.TsweatR.Location = New System.Drawing.Point(125, 140)
-        Me.TsweatR.Size = New System.Drawing.Size(36, 20)
-        Me.TsweatR.Text = "0"
         Me.TsweatR.Name = "TsweatR"
+        Me.TsweatR.Size = New System.Drawing.Size(36, 20)
         Me.TsweatR.TabIndex = 194
+        Me.TsweatR.Text = "0"
         '
         'TsweatG
         '
         Me.TsweatG.Location = New System.Drawing.Point(165, 140)
-        Me.TsweatG.Size = New System.Drawing.Size(36, 20)
-        Me.TsweatG.Text = "0"
         Me.TsweatG.Name = "TsweatG"
+        Me.TsweatG.Size = New System.Drawing.Size(36, 20)
         Me.TsweatG.TabIndex = 195
+        Me.TsweatG.Text = "0"
         '
         'TsweatB
         '
         Me.TsweatB.Location = New System.Drawing.Point(205, 140)
-        Me.TsweatB.Size = New System.Drawing.Size(36, 20)
-        Me.TsweatB.Text = "0"
         Me.TsweatB.Name = "TsweatB"
+        Me.TsweatB.Size = New System.Drawing.Size(36, 20)
         Me.TsweatB.TabIndex = 196
+        Me.TsweatB.Text = "0"
         '
         'Tnumber
         '
         Me.Tnumber.Location = New System.Drawing.Point(5, 168)
+        Me.Tnumber.Name = "Tnumber"
         Me.Tnumber.Size = New System.Drawing.Size(110, 25)
+        Me.Tnumber.TabIndex = 197
         Me.Tnumber.Text = "Number colour..."
         Me.Tnumber.UseVisualStyleBackColor = True
-        Me.Tnumber.Name = "Tnumber"
-        Me.Tnumber.TabIndex = 197
         '
         'TcolorR
         '
         Me.TcolorR.Location = New System.Drawing.Point(125, 170)
-        Me.TcolorR.Size = New System.Drawing.Size(36, 20)
-        Me.TcolorR.Text = "255"
         Me.TcolorR.Name = "TcolorR"
+        Me.TcolorR.Size = New System.Drawing.Size(36, 20)
         Me.TcolorR.TabIndex = 198
+        Me.TcolorR.Text = "255"
         '
         'TcolorG
         '
         Me.TcolorG.Location = New System.Drawing.Point(165, 170)
-        Me.TcolorG.Size = New System.Drawing.Size(36, 20)
-        Me.TcolorG.Text = "215"
         Me.TcolorG.Name = "TcolorG"
+        Me.TcolorG.Size = New System.Drawing.Size(36, 20)
         Me.TcolorG.TabIndex = 199
+        Me.TcolorG.Text = "215"
         '
         'TcolorB
         '
         Me.TcolorB.Location = New System.Drawing.Point(205, 170)
-        Me.TcolorB.Size = New System.Drawing.Size(36, 20)
-        Me.TcolorB.Text = "0"
         Me.TcolorB.Name = "TcolorB"
+        Me.TcolorB.Size = New System.Drawing.Size(36, 20)
         Me.TcolorB.TabIndex = 200
+        Me.TcolorB.Text = "0"
         '
         'Taccent
         '
         Me.Taccent.Location = New System.Drawing.Point(5, 198)
+        Me.Taccent.Name = "Taccent"
         Me.Taccent.Size = New System.Drawing.Size(110, 25)
+        Me.Taccent.TabIndex = 201
         Me.Taccent.Text = "Accent colour..."
         Me.Taccent.UseVisualStyleBackColor = True
-        Me.Taccent.Name = "Taccent"
-        Me.Taccent.TabIndex = 201
         '
         'TaccentR
         '
         Me.TaccentR.Location = New System.Drawing.Point(125, 200)
-        Me.TaccentR.Size = New System.Drawing.Size(36, 20)
-        Me.TaccentR.Text = "255"
         Me.TaccentR.Name = "TaccentR"
+        Me.TaccentR.Size = New System.Drawing.Size(36, 20)
         Me.TaccentR.TabIndex = 202
+        Me.TaccentR.Text = "255"
         '
         'TaccentG
         '
         Me.TaccentG.Location = New System.Drawing.Point(165, 200)
-        Me.TaccentG.Size = New System.Drawing.Size(36, 20)
-        Me.TaccentG.Text = "255"
         Me.TaccentG.Name = "TaccentG"
+        Me.TaccentG.Size = New System.Drawing.Size(36, 20)
         Me.TaccentG.TabIndex = 203
+        Me.TaccentG.Text = "255"
         '
         'TaccentB
         '
         Me.TaccentB.Location = New System.Drawing.Point(205, 200)
-        Me.TaccentB.Size = New System.Drawing.Size(36, 20)
-        Me.TaccentB.Text = "255"
         Me.TaccentB.Name = "TaccentB"
+        Me.TaccentB.Size = New System.Drawing.Size(36, 20)
         Me.TaccentB.TabIndex = 204
+        Me.TaccentB.Text = "255"
         '
         'thirdPanel
         '
@@ -2350,19 +2350,19 @@ Partial Public Class Creator
         Me.thirdPanel.Controls.Add(Me.TaccentG)
         Me.thirdPanel.Controls.Add(Me.TaccentB)
         Me.thirdPanel.Location = New System.Drawing.Point(700, 34)
-        Me.thirdPanel.Size = New System.Drawing.Size(255, 232)
-        Me.thirdPanel.Visible = False
         Me.thirdPanel.Name = "thirdPanel"
+        Me.thirdPanel.Size = New System.Drawing.Size(255, 232)
         Me.thirdPanel.TabIndex = 205
+        Me.thirdPanel.Visible = False
         '
         'randomcheck
         '
         Me.randomcheck.AutoSize = True
         Me.randomcheck.Location = New System.Drawing.Point(700, 290)
-        Me.randomcheck.Text = "Make random players"
-        Me.randomcheck.UseVisualStyleBackColor = True
         Me.randomcheck.Name = "randomcheck"
         Me.randomcheck.TabIndex = 206
+        Me.randomcheck.Text = "Make random players"
+        Me.randomcheck.UseVisualStyleBackColor = True
         '
         'randomtype
         '
@@ -2370,55 +2370,55 @@ Partial Public Class Creator
         Me.randomtype.FormattingEnabled = True
         Me.randomtype.Items.AddRange(New Object() {"Keep names", "Random names"})
         Me.randomtype.Location = New System.Drawing.Point(700, 314)
-        Me.randomtype.Size = New System.Drawing.Size(120, 21)
         Me.randomtype.Name = "randomtype"
-        Me.randomtype.Visible = False
+        Me.randomtype.Size = New System.Drawing.Size(120, 21)
         Me.randomtype.TabIndex = 207
+        Me.randomtype.Visible = False
         '
         'Randomaction
         '
         Me.Randomaction.Location = New System.Drawing.Point(825, 312)
+        Me.Randomaction.Name = "Randomaction"
         Me.Randomaction.Size = New System.Drawing.Size(125, 25)
+        Me.Randomaction.TabIndex = 208
         Me.Randomaction.Text = "Randomize ticked"
         Me.Randomaction.UseVisualStyleBackColor = True
         Me.Randomaction.Visible = False
-        Me.Randomaction.Name = "Randomaction"
-        Me.Randomaction.TabIndex = 208
         '
         'loadbutton
         '
         Me.loadbutton.Location = New System.Drawing.Point(700, 480)
+        Me.loadbutton.Name = "loadbutton"
         Me.loadbutton.Size = New System.Drawing.Size(120, 25)
+        Me.loadbutton.TabIndex = 209
         Me.loadbutton.Text = "Load team..."
         Me.loadbutton.UseVisualStyleBackColor = True
-        Me.loadbutton.Name = "loadbutton"
-        Me.loadbutton.TabIndex = 209
         '
         'savebutton
         '
         Me.savebutton.Location = New System.Drawing.Point(830, 480)
+        Me.savebutton.Name = "savebutton"
         Me.savebutton.Size = New System.Drawing.Size(120, 25)
+        Me.savebutton.TabIndex = 210
         Me.savebutton.Text = "Save team..."
         Me.savebutton.UseVisualStyleBackColor = True
-        Me.savebutton.Name = "savebutton"
-        Me.savebutton.TabIndex = 210
         '
         'Button4
         '
         Me.Button4.Location = New System.Drawing.Point(830, 580)
+        Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(120, 25)
+        Me.Button4.TabIndex = 211
         Me.Button4.Text = "Main menu"
         Me.Button4.UseVisualStyleBackColor = True
-        Me.Button4.Name = "Button4"
-        Me.Button4.TabIndex = 211
         '
         'Label7
         '
         Me.Label7.Location = New System.Drawing.Point(700, 520)
-        Me.Label7.Size = New System.Drawing.Size(250, 40)
-        Me.Label7.Visible = False
-        Me.Label7.Text = ""
         Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(250, 40)
+        Me.Label7.Text = ""
+        Me.Label7.Visible = False
         '
         'Column1
         '
@@ -2461,42 +2461,9 @@ Partial Public Class Creator
         Me.Hiddendatagrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.Hiddendatagrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7})
         Me.Hiddendatagrid.Location = New System.Drawing.Point(700, 620)
+        Me.Hiddendatagrid.Name = "Hiddendatagrid"
         Me.Hiddendatagrid.Size = New System.Drawing.Size(100, 20)
         Me.Hiddendatagrid.Visible = False
-        Me.Hiddendatagrid.Name = "Hiddendatagrid"
-        '
-        'ColorDialog1
-        '
-        '
-        'ColorDialog2
-        '
-        '
-        'ColorDialog3
-        '
-        '
-        'ColorDialog4
-        '
-        '
-        'ColorDialog5
-        '
-        '
-        'ColorDialog6
-        '
-        '
-        'ColorDialog7
-        '
-        '
-        'ColorDialog8
-        '
-        '
-        'ColorDialog9
-        '
-        '
-        'OpenFileDialog1
-        '
-        '
-        'ToolTip1
-        '
         '
         'Creator
         '
