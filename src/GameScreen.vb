@@ -297,7 +297,6 @@ Partial Class GameScreen
         CType(Me.hgscoresheet, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage3.SuspendLayout()
         CType(Me.TeamStatBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
         'SavePanel
@@ -349,7 +348,6 @@ Partial Class GameScreen
         Me.star1TM.Name = "star1TM"
         Me.star1TM.Size = New System.Drawing.Size(60, 22)
         Me.star1TM.TabIndex = 1
-        Me.star1TM.Text = ""
         Me.star1TM.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'star1player
@@ -358,7 +356,6 @@ Partial Class GameScreen
         Me.star1player.Name = "star1player"
         Me.star1player.Size = New System.Drawing.Size(168, 22)
         Me.star1player.TabIndex = 2
-        Me.star1player.Text = ""
         Me.star1player.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label14
@@ -376,7 +373,6 @@ Partial Class GameScreen
         Me.star2TM.Name = "star2TM"
         Me.star2TM.Size = New System.Drawing.Size(60, 22)
         Me.star2TM.TabIndex = 4
-        Me.star2TM.Text = ""
         Me.star2TM.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'star2player
@@ -385,7 +381,6 @@ Partial Class GameScreen
         Me.star2player.Name = "star2player"
         Me.star2player.Size = New System.Drawing.Size(168, 22)
         Me.star2player.TabIndex = 5
-        Me.star2player.Text = ""
         Me.star2player.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label15
@@ -403,7 +398,6 @@ Partial Class GameScreen
         Me.star3TM.Name = "star3TM"
         Me.star3TM.Size = New System.Drawing.Size(60, 22)
         Me.star3TM.TabIndex = 7
-        Me.star3TM.Text = ""
         Me.star3TM.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'star3player
@@ -412,7 +406,6 @@ Partial Class GameScreen
         Me.star3player.Name = "star3player"
         Me.star3player.Size = New System.Drawing.Size(168, 22)
         Me.star3player.TabIndex = 8
-        Me.star3player.Text = ""
         Me.star3player.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'GroupBox1
@@ -599,7 +592,6 @@ Partial Class GameScreen
         Me.UNotes.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.UNotes.Size = New System.Drawing.Size(278, 230)
         Me.UNotes.TabIndex = 0
-        Me.UNotes.Text = ""
         '
         'SAVEback
         '
@@ -816,7 +808,6 @@ Partial Class GameScreen
         Me.Headerline.Name = "Headerline"
         Me.Headerline.Size = New System.Drawing.Size(1248, 24)
         Me.Headerline.TabIndex = 2
-        Me.Headerline.Text = ""
         Me.Headerline.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'LocaleLine
@@ -826,7 +817,6 @@ Partial Class GameScreen
         Me.LocaleLine.Name = "LocaleLine"
         Me.LocaleLine.Size = New System.Drawing.Size(1248, 18)
         Me.LocaleLine.TabIndex = 3
-        Me.LocaleLine.Text = ""
         Me.LocaleLine.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label22
@@ -952,7 +942,6 @@ Partial Class GameScreen
         Me.vppper.Name = "vppper"
         Me.vppper.Size = New System.Drawing.Size(70, 20)
         Me.vppper.TabIndex = 14
-        Me.vppper.Text = ""
         Me.vppper.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'vpp0
@@ -972,7 +961,6 @@ Partial Class GameScreen
         Me.hppper.Name = "hppper"
         Me.hppper.Size = New System.Drawing.Size(70, 20)
         Me.hppper.TabIndex = 16
-        Me.hppper.Text = ""
         Me.hppper.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'vgk
@@ -994,7 +982,6 @@ Partial Class GameScreen
         Me.vhibb.Name = "vhibb"
         Me.vhibb.Size = New System.Drawing.Size(50, 22)
         Me.vhibb.TabIndex = 18
-        Me.vhibb.Text = ""
         Me.vhibb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vhibb.Visible = False
         '
@@ -1006,7 +993,6 @@ Partial Class GameScreen
         Me.vcrease.Name = "vcrease"
         Me.vcrease.Size = New System.Drawing.Size(50, 22)
         Me.vcrease.TabIndex = 19
-        Me.vcrease.Text = ""
         Me.vcrease.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vcrease.Visible = False
         '
@@ -1018,7 +1004,6 @@ Partial Class GameScreen
         Me.vlobb.Name = "vlobb"
         Me.vlobb.Size = New System.Drawing.Size(50, 22)
         Me.vlobb.TabIndex = 20
-        Me.vlobb.Text = ""
         Me.vlobb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vlobb.Visible = False
         '
@@ -1030,7 +1015,6 @@ Partial Class GameScreen
         Me.vhicircle.Name = "vhicircle"
         Me.vhicircle.Size = New System.Drawing.Size(50, 22)
         Me.vhicircle.TabIndex = 21
-        Me.vhicircle.Text = ""
         Me.vhicircle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vhicircle.Visible = False
         '
@@ -1042,7 +1026,6 @@ Partial Class GameScreen
         Me.vlocircle.Name = "vlocircle"
         Me.vlocircle.Size = New System.Drawing.Size(50, 22)
         Me.vlocircle.TabIndex = 22
-        Me.vlocircle.Text = ""
         Me.vlocircle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vlocircle.Visible = False
         '
@@ -1054,7 +1037,6 @@ Partial Class GameScreen
         Me.vhiwin.Name = "vhiwin"
         Me.vhiwin.Size = New System.Drawing.Size(50, 22)
         Me.vhiwin.TabIndex = 23
-        Me.vhiwin.Text = ""
         Me.vhiwin.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vhiwin.Visible = False
         '
@@ -1066,7 +1048,6 @@ Partial Class GameScreen
         Me.vmid.Name = "vmid"
         Me.vmid.Size = New System.Drawing.Size(50, 22)
         Me.vmid.TabIndex = 24
-        Me.vmid.Text = ""
         Me.vmid.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vmid.Visible = False
         '
@@ -1078,7 +1059,6 @@ Partial Class GameScreen
         Me.vlowin.Name = "vlowin"
         Me.vlowin.Size = New System.Drawing.Size(50, 22)
         Me.vlowin.TabIndex = 25
-        Me.vlowin.Text = ""
         Me.vlowin.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.vlowin.Visible = False
         '
@@ -1090,7 +1070,6 @@ Partial Class GameScreen
         Me.v2hibb.Name = "v2hibb"
         Me.v2hibb.Size = New System.Drawing.Size(50, 22)
         Me.v2hibb.TabIndex = 26
-        Me.v2hibb.Text = ""
         Me.v2hibb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2hibb.Visible = False
         '
@@ -1102,7 +1081,6 @@ Partial Class GameScreen
         Me.v2circlehi.Name = "v2circlehi"
         Me.v2circlehi.Size = New System.Drawing.Size(50, 22)
         Me.v2circlehi.TabIndex = 27
-        Me.v2circlehi.Text = ""
         Me.v2circlehi.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2circlehi.Visible = False
         '
@@ -1114,7 +1092,6 @@ Partial Class GameScreen
         Me.v2cwinhi.Name = "v2cwinhi"
         Me.v2cwinhi.Size = New System.Drawing.Size(50, 22)
         Me.v2cwinhi.TabIndex = 28
-        Me.v2cwinhi.Text = ""
         Me.v2cwinhi.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2cwinhi.Visible = False
         '
@@ -1126,7 +1103,6 @@ Partial Class GameScreen
         Me.v2cwinlo.Name = "v2cwinlo"
         Me.v2cwinlo.Size = New System.Drawing.Size(50, 22)
         Me.v2cwinlo.TabIndex = 29
-        Me.v2cwinlo.Text = ""
         Me.v2cwinlo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2cwinlo.Visible = False
         '
@@ -1138,7 +1114,6 @@ Partial Class GameScreen
         Me.v2circlelo.Name = "v2circlelo"
         Me.v2circlelo.Size = New System.Drawing.Size(50, 22)
         Me.v2circlelo.TabIndex = 30
-        Me.v2circlelo.Text = ""
         Me.v2circlelo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2circlelo.Visible = False
         '
@@ -1150,7 +1125,6 @@ Partial Class GameScreen
         Me.v2lobb.Name = "v2lobb"
         Me.v2lobb.Size = New System.Drawing.Size(50, 22)
         Me.v2lobb.TabIndex = 31
-        Me.v2lobb.Text = ""
         Me.v2lobb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.v2lobb.Visible = False
         '
@@ -1175,7 +1149,6 @@ Partial Class GameScreen
         Me.h3hibb.Name = "h3hibb"
         Me.h3hibb.Size = New System.Drawing.Size(50, 22)
         Me.h3hibb.TabIndex = 33
-        Me.h3hibb.Text = ""
         Me.h3hibb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3hibb.Visible = False
         '
@@ -1187,7 +1160,6 @@ Partial Class GameScreen
         Me.h3circlehi.Name = "h3circlehi"
         Me.h3circlehi.Size = New System.Drawing.Size(50, 22)
         Me.h3circlehi.TabIndex = 34
-        Me.h3circlehi.Text = ""
         Me.h3circlehi.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3circlehi.Visible = False
         '
@@ -1199,7 +1171,6 @@ Partial Class GameScreen
         Me.h3cwinhi.Name = "h3cwinhi"
         Me.h3cwinhi.Size = New System.Drawing.Size(50, 22)
         Me.h3cwinhi.TabIndex = 35
-        Me.h3cwinhi.Text = ""
         Me.h3cwinhi.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3cwinhi.Visible = False
         '
@@ -1211,7 +1182,6 @@ Partial Class GameScreen
         Me.h3cwinlo.Name = "h3cwinlo"
         Me.h3cwinlo.Size = New System.Drawing.Size(50, 22)
         Me.h3cwinlo.TabIndex = 36
-        Me.h3cwinlo.Text = ""
         Me.h3cwinlo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3cwinlo.Visible = False
         '
@@ -1223,7 +1193,6 @@ Partial Class GameScreen
         Me.h3circlelo.Name = "h3circlelo"
         Me.h3circlelo.Size = New System.Drawing.Size(50, 22)
         Me.h3circlelo.TabIndex = 37
-        Me.h3circlelo.Text = ""
         Me.h3circlelo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3circlelo.Visible = False
         '
@@ -1235,7 +1204,6 @@ Partial Class GameScreen
         Me.h3lobb.Name = "h3lobb"
         Me.h3lobb.Size = New System.Drawing.Size(50, 22)
         Me.h3lobb.TabIndex = 38
-        Me.h3lobb.Text = ""
         Me.h3lobb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.h3lobb.Visible = False
         '
@@ -1247,7 +1215,6 @@ Partial Class GameScreen
         Me.hhiwin.Name = "hhiwin"
         Me.hhiwin.Size = New System.Drawing.Size(50, 22)
         Me.hhiwin.TabIndex = 39
-        Me.hhiwin.Text = ""
         Me.hhiwin.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hhiwin.Visible = False
         '
@@ -1259,7 +1226,6 @@ Partial Class GameScreen
         Me.hmid.Name = "hmid"
         Me.hmid.Size = New System.Drawing.Size(50, 22)
         Me.hmid.TabIndex = 40
-        Me.hmid.Text = ""
         Me.hmid.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hmid.Visible = False
         '
@@ -1271,7 +1237,6 @@ Partial Class GameScreen
         Me.hlowin.Name = "hlowin"
         Me.hlowin.Size = New System.Drawing.Size(50, 22)
         Me.hlowin.TabIndex = 41
-        Me.hlowin.Text = ""
         Me.hlowin.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hlowin.Visible = False
         '
@@ -1283,7 +1248,6 @@ Partial Class GameScreen
         Me.hhicircle.Name = "hhicircle"
         Me.hhicircle.Size = New System.Drawing.Size(50, 22)
         Me.hhicircle.TabIndex = 42
-        Me.hhicircle.Text = ""
         Me.hhicircle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hhicircle.Visible = False
         '
@@ -1295,7 +1259,6 @@ Partial Class GameScreen
         Me.hlocircle.Name = "hlocircle"
         Me.hlocircle.Size = New System.Drawing.Size(50, 22)
         Me.hlocircle.TabIndex = 43
-        Me.hlocircle.Text = ""
         Me.hlocircle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hlocircle.Visible = False
         '
@@ -1307,7 +1270,6 @@ Partial Class GameScreen
         Me.hhibb.Name = "hhibb"
         Me.hhibb.Size = New System.Drawing.Size(50, 22)
         Me.hhibb.TabIndex = 44
-        Me.hhibb.Text = ""
         Me.hhibb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hhibb.Visible = False
         '
@@ -1319,7 +1281,6 @@ Partial Class GameScreen
         Me.hcrease.Name = "hcrease"
         Me.hcrease.Size = New System.Drawing.Size(50, 22)
         Me.hcrease.TabIndex = 45
-        Me.hcrease.Text = ""
         Me.hcrease.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hcrease.Visible = False
         '
@@ -1331,7 +1292,6 @@ Partial Class GameScreen
         Me.hlobb.Name = "hlobb"
         Me.hlobb.Size = New System.Drawing.Size(50, 22)
         Me.hlobb.TabIndex = 46
-        Me.hlobb.Text = ""
         Me.hlobb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.hlobb.Visible = False
         '
@@ -1355,7 +1315,6 @@ Partial Class GameScreen
         Me.pxp.Name = "pxp"
         Me.pxp.Size = New System.Drawing.Size(634, 72)
         Me.pxp.TabIndex = 48
-        Me.pxp.Text = ""
         '
         'reddiceshow
         '
@@ -1367,7 +1326,6 @@ Partial Class GameScreen
         Me.reddiceshow.Name = "reddiceshow"
         Me.reddiceshow.Size = New System.Drawing.Size(40, 40)
         Me.reddiceshow.TabIndex = 49
-        Me.reddiceshow.Text = ""
         Me.reddiceshow.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'whitediceshow
@@ -1380,7 +1338,6 @@ Partial Class GameScreen
         Me.whitediceshow.Name = "whitediceshow"
         Me.whitediceshow.Size = New System.Drawing.Size(40, 40)
         Me.whitediceshow.TabIndex = 50
-        Me.whitediceshow.Text = ""
         Me.whitediceshow.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'yellowdiceshow
@@ -1393,7 +1350,6 @@ Partial Class GameScreen
         Me.yellowdiceshow.Name = "yellowdiceshow"
         Me.yellowdiceshow.Size = New System.Drawing.Size(40, 40)
         Me.yellowdiceshow.TabIndex = 51
-        Me.yellowdiceshow.Text = ""
         Me.yellowdiceshow.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'ROLLBUTTON
@@ -1445,7 +1401,6 @@ Partial Class GameScreen
         Me.vnametempo.Name = "vnametempo"
         Me.vnametempo.Size = New System.Drawing.Size(250, 20)
         Me.vnametempo.TabIndex = 0
-        Me.vnametempo.Text = ""
         '
         'VSTRATEGYBOX
         '
@@ -1498,7 +1453,6 @@ Partial Class GameScreen
         Me.hnametempo.Name = "hnametempo"
         Me.hnametempo.Size = New System.Drawing.Size(250, 20)
         Me.hnametempo.TabIndex = 0
-        Me.hnametempo.Text = ""
         '
         'HSTRATEGYBOX
         '
@@ -1593,7 +1547,6 @@ Partial Class GameScreen
         Me.vbox1.Name = "vbox1"
         Me.vbox1.Size = New System.Drawing.Size(313, 17)
         Me.vbox1.TabIndex = 62
-        Me.vbox1.Text = ""
         '
         'vbox2
         '
@@ -1604,7 +1557,6 @@ Partial Class GameScreen
         Me.vbox2.Name = "vbox2"
         Me.vbox2.Size = New System.Drawing.Size(313, 17)
         Me.vbox2.TabIndex = 63
-        Me.vbox2.Text = ""
         '
         'vbox3
         '
@@ -1615,7 +1567,6 @@ Partial Class GameScreen
         Me.vbox3.Name = "vbox3"
         Me.vbox3.Size = New System.Drawing.Size(313, 17)
         Me.vbox3.TabIndex = 64
-        Me.vbox3.Text = ""
         '
         'vbox4
         '
@@ -1626,7 +1577,6 @@ Partial Class GameScreen
         Me.vbox4.Name = "vbox4"
         Me.vbox4.Size = New System.Drawing.Size(313, 17)
         Me.vbox4.TabIndex = 65
-        Me.vbox4.Text = ""
         '
         'hboxtitle
         '
@@ -1649,7 +1599,6 @@ Partial Class GameScreen
         Me.hbox1.Name = "hbox1"
         Me.hbox1.Size = New System.Drawing.Size(313, 17)
         Me.hbox1.TabIndex = 67
-        Me.hbox1.Text = ""
         '
         'hbox2
         '
@@ -1660,7 +1609,6 @@ Partial Class GameScreen
         Me.hbox2.Name = "hbox2"
         Me.hbox2.Size = New System.Drawing.Size(313, 17)
         Me.hbox2.TabIndex = 68
-        Me.hbox2.Text = ""
         '
         'hbox3
         '
@@ -1671,7 +1619,6 @@ Partial Class GameScreen
         Me.hbox3.Name = "hbox3"
         Me.hbox3.Size = New System.Drawing.Size(313, 17)
         Me.hbox3.TabIndex = 69
-        Me.hbox3.Text = ""
         '
         'hbox4
         '
@@ -1682,7 +1629,6 @@ Partial Class GameScreen
         Me.hbox4.Name = "hbox4"
         Me.hbox4.Size = New System.Drawing.Size(313, 17)
         Me.hbox4.TabIndex = 70
-        Me.hbox4.Text = ""
         '
         'Button2
         '
@@ -1783,7 +1729,6 @@ Partial Class GameScreen
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(584, 6)
         Me.Label3.TabIndex = 1
-        Me.Label3.Text = ""
         '
         'Label17
         '
@@ -2250,7 +2195,6 @@ Partial Class GameScreen
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(584, 6)
         Me.Label7.TabIndex = 1
-        Me.Label7.Text = ""
         '
         'Label21
         '
@@ -2788,7 +2732,6 @@ Partial Class GameScreen
         Me.Scoresummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.Scoresummary.Size = New System.Drawing.Size(322, 196)
         Me.Scoresummary.TabIndex = 1
-        Me.Scoresummary.Text = ""
         '
         'gamesummary
         '
@@ -2800,7 +2743,6 @@ Partial Class GameScreen
         Me.gamesummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.gamesummary.Size = New System.Drawing.Size(584, 290)
         Me.gamesummary.TabIndex = 2
-        Me.gamesummary.Text = ""
         '
         'Pensummary
         '
@@ -2812,7 +2754,6 @@ Partial Class GameScreen
         Me.Pensummary.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.Pensummary.Size = New System.Drawing.Size(584, 166)
         Me.Pensummary.TabIndex = 3
-        Me.Pensummary.Text = ""
         '
         'Panel1
         '
@@ -2950,9 +2891,8 @@ Partial Class GameScreen
         Me.TabPage3.ResumeLayout(False)
         Me.TabPage3.PerformLayout()
         CType(Me.TeamStatBox, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.Panel1.ResumeLayout(False)
-        Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 
