@@ -603,7 +603,7 @@ Partial Public Class GameScreen
                     Else
 
 
-                        pxp.Text = "Also, " & vpenname & " is down on the ice, injured for " & hraw(129) & "..."
+                        pxp.Text = "Also, " & vpenname & " is down on the ice, injured for " & vraw(129) & "..."
                         vinjurytwo = True
                         fightorinjury = True
                     End If
