@@ -23,8 +23,11 @@ Partial Public Class GameScreen
         yellowdice = Dice.Next(0, 10) : yellowdiceshow.Text = yellowdice
         vCPUstrategy()
         hCPUstrategy()
-        ' A CPU side pulls its goalie in the last two minutes while the pull is offered, and puts
-        ' him back at a whistle once it no longer trails.
+        ' A CPU side sends in its next goalie when the one in net is hurt, pulls its goalie in the
+        ' last two minutes while the pull is offered, and puts him back at a whistle once it no
+        ' longer trails.
+        If vcpucontrol And vgoalieishurt Then changevgoalie_Click(changevgoalie, EventArgs.Empty)
+        If hcpucontrol And hgoalieishurt Then Changehgoalie_Click(Changehgoalie, EventArgs.Empty)
         If vcpucontrol And vpulltime And vpull.Text = "PULL GOALIE" And vgk.Visible And time < "02:00" Then vpull_Click(vpull, EventArgs.Empty)
         If vcpucontrol And vpull.Text = "RETURN G" And whistle And (Not vpulltime Or vscore >= hscore) Then vpull_Click(vpull, EventArgs.Empty)
         If hcpucontrol And hpulltime And hpull.Text = "PULL GOALIE" And hgk.Visible And time < "02:00" Then hpull_Click(hpull, EventArgs.Empty)
