@@ -66,8 +66,8 @@ Partial Public Class GameScreen
         ElseIf shotaction Then
             shotroll(True)
         ElseIf shotchance Then
-            ' The red die decides between a shot and one more move; an aggressive tempo shoots
-            ' more, a conservative one less.
+            ' A low red die shoots (an aggressive tempo shoots more, a conservative one less); a
+            ' high one goes to the action roll, where it is a board battle or one of the rare plays.
             Dim tempo As String = If(vpossession, VSTRATEGYBOX.Text, HSTRATEGYBOX.Text)
             shotchance = False
             If reddice < 8 + If(tempo = "A", 1, If(tempo = "C", -1, 0)) Then shotroll(False) Else actionroll()
