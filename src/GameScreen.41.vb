@@ -101,8 +101,13 @@ Partial Public Class GameScreen
         Timer1.Enabled = CheckBox1.Checked
     End Sub
 
+    ''' <summary>
+    ''' Logs the play line as vpull_Click logs its own; a line that is already the last one logged
+    ''' (a pull or goalie change logs itself) is not logged twice.
+    ''' </summary>
     Private Sub logplay()
-        gamesummary.AppendText(System.Environment.NewLine & "(" & period & ") " & antitime & " " & pxp.Text)
+        Dim line As String = System.Environment.NewLine & "(" & period & ") " & antitime & " " & pxp.Text
+        If Not gamesummary.Text.EndsWith(line) Then gamesummary.AppendText(line)
     End Sub
 
     ''' <summary>

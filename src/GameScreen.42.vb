@@ -18,8 +18,8 @@ Partial Public Class GameScreen
     ''' <summary>
     ''' Puts the next visiting goalie in net. He gets his game played, so the stars and the text
     ''' summary count him, and the shot and goal code charges him through vgoalie1in..3in. The
-    ''' change is logged as vpull_Click logs a pull. With no other goalie to send in nothing
-    ''' changes.
+    ''' change is logged as vpull_Click logs a pull, after the play it replaces. With no other
+    ''' goalie to send in nothing changes.
     ''' </summary>
     Private Sub changevgoalie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changevgoalie.Click
         Dim g As Integer = nextgoalie(vgoalie1in, vgoalie2in, vgoalie3in, vgoaliewas, vgstatus, visitorgoalie)
@@ -34,8 +34,9 @@ Partial Public Class GameScreen
         ' A pulled net is filled again, so the pull button offers a pull.
         vgk.Visible = True
         vpull.Text = "PULL GOALIE"
+        logplay()
         pxp.Text = visitorgoalie(0, g - 1).Value & " takes over in goal for " & vraw(129) & "..."
-        gamesummary.AppendText(System.Environment.NewLine & "(" & period & ") " & antitime & " " & pxp.Text)
+        logplay()
     End Sub
 
     Private Sub Changehgoalie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Changehgoalie.Click
@@ -51,8 +52,9 @@ Partial Public Class GameScreen
         hgoalieishurt = False
         hgk.Visible = True
         hpull.Text = "PULL GOALIE"
+        logplay()
         pxp.Text = Homegoalie(0, g - 1).Value & " takes over in goal for " & hraw(129) & "..."
-        gamesummary.AppendText(System.Environment.NewLine & "(" & period & ") " & antitime & " " & pxp.Text)
+        logplay()
     End Sub
 
     ''' <summary>
