@@ -22,7 +22,9 @@ Public Module Dialogs
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
-                    If done.Contains(f) OrElse Not f.Visible Then Continue For
+                    If Not f.Visible Then Continue For
+                    ' An answer given before the dialog went modal is given again.
+                    If done.Contains(f) Then f.DialogResult = f.DialogResult : Continue For
                     Dim text = Field(f, "msgbox_text")?.GetValue(f)
                     Dim fileDialog = TryCast(Field(f, "owner")?.GetValue(f), FileDialog)
                     If text Is Nothing AndAlso fileDialog Is Nothing Then Continue For
