@@ -1,25 +1,5 @@
 Public Class GameScreenSaveTests
 
-    ' Starts a game from TeamSelect with two teams as Creator writes them (as GameScreenTests
-    ' does); the Rovers' second goalie slot is blank.
-    Private Function StartGame() As BrasaDex.GameScreen
-        Dim ts = BrasaDex.My.Forms.TeamSelect
-        ts.Show()
-        For Each team In {"Rovers", "Hosts"}
-            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), team & "42.pelnorix")
-            IO.File.WriteAllLines(path, {
-                team & "," & Left(team, 3) & ",LG,Arena,82,",
-                "255,255,255,0,0,128,255,0,0,0,0,128,255,255,255,0,0,255,",
-                String.Concat(Enumerable.Range(0, 20).Select(Function(i) team & " " & i & "," & (i Mod 4 + 1) & ",10,0,10,")),
-                team & " G1,-3," & If(team = "Rovers", " , ,", team & " G2,0,") & team & " G3,2,",
-                team & ",12," & String.Concat(Enumerable.Repeat("1,", 23)) & "15000,12000,0,"})
-            Dim load = If(team = "Rovers", ts.Button1, ts.Button2)
-            Dialogs.Answer(Sub() load.PerformClick(), path)
-        Next
-        ts.Button3.PerformClick()
-        Return BrasaDex.My.Forms.GameScreen
-    End Function
-
     <Fact>
     Public Sub SoundButtonSwitchesSoundAndCaption()
         Dim gs = StartGame()
@@ -35,7 +15,7 @@ Public Class GameScreenSaveTests
 
     <Fact>
     Public Sub ChangeGoalieSendsInTheNextOneWhoCanPlay()
-        Dim gs = StartGame()
+        Dim gs = StartGame(blankGoalie:=2) ' the Rovers' second goalie slot is blank
         gs.changevgoalie.Visible = True : gs.Changehgoalie.Visible = True ' as at a stoppage
         vgoalieishurt = True
         gs.changevgoalie.PerformClick()
@@ -59,7 +39,7 @@ Public Class GameScreenSaveTests
 
     <Fact>
     Public Sub SaveCsvWritesTheChosenTeams()
-        Dim gs = StartGame()
+        Dim gs = StartGame(blankGoalie:=2)
         gs.Button4.PerformClick()
         h20PIM = 4
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "stats42.csv")

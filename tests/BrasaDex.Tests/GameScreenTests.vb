@@ -2,29 +2,6 @@ Imports System.Drawing
 
 Public Class GameScreenTests
 
-    ' A team file as Creator writes it. Road: colour white, sweater navy, accent red; skaters
-    ' "<name> 0".."<name> 19", goalies "<name> G1".."G3".
-    Private Function TeamFile(name As String) As String
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pelnorix")
-        IO.File.WriteAllLines(path, {
-            name & "," & Left(name, 3).ToUpper & ",LG,Arena,82,",
-            "255,255,255,0,0,128,255,0,0,0,0,128,255,255,255,0,0,255,",
-            String.Concat(Enumerable.Range(0, 20).Select(Function(i) name & " " & i & "," & (i Mod 4 + 1) & ",10,0,10,")),
-            name & " G1,-3," & name & " G2,0," & name & " G3,2,",
-            name & ",12," & String.Concat(Enumerable.Repeat("1,", 23)) & "15000,12000,0,"})
-        Return path
-    End Function
-
-    Private Function StartGame(periodLength As Integer) As BrasaDex.GameScreen
-        Dim ts = BrasaDex.My.Forms.TeamSelect
-        ts.Show()
-        Dialogs.Answer(Sub() ts.Button1.PerformClick(), TeamFile("Rovers"))
-        Dialogs.Answer(Sub() ts.Button2.PerformClick(), TeamFile("Hosts"))
-        ts.ComboBox3.SelectedIndex = periodLength
-        ts.Button3.PerformClick()
-        Return BrasaDex.My.Forms.GameScreen
-    End Function
-
     Private Sub Scroll(bar As TrackBar, value As Integer)
         bar.Value = value
         GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {EventArgs.Empty})
@@ -32,7 +9,7 @@ Public Class GameScreenTests
 
     <Fact>
     Public Sub StartFromTeamSelectOpensTheGameScreen()
-        Dim gs = StartGame(1)
+        Dim gs = StartGame(Sub(ts) ts.ComboBox3.SelectedIndex = 1)
         Assert.True(gs.Visible)
         Assert.Equal("Rovers 0", gs.visitoroffense(0, 0).Value)
         Assert.Equal("Hosts 19", gs.Homedefense(0, 9).Value)
@@ -53,7 +30,7 @@ Public Class GameScreenTests
 
     <Fact>
     Public Sub BackAndExitAskFirst()
-        Dim gs = StartGame(0)
+        Dim gs = StartGame()
         gs.CheckBox1.Checked = True
         Dim shown = Dialogs.Answer(Sub() gs.Button2.PerformClick(), "No")
         Assert.Contains("Team Select", shown(0))
@@ -76,7 +53,7 @@ Public Class GameScreenTests
 
     <Fact>
     Public Sub OptionPanelControls()
-        Dim gs = StartGame(0)
+        Dim gs = StartGame()
         gs.CheckBox1.Checked = True
         gs.Button5.PerformClick()
         Assert.True(gs.optionpanel.Visible)
@@ -116,7 +93,7 @@ Public Class GameScreenTests
 
     <Fact>
     Public Sub VolumeSliderSetsTheVolumeTheNextGameReads()
-        Dim gs = StartGame(0)
+        Dim gs = StartGame()
         Scroll(gs.TrackBar1, 40)
         gs.Dispose()
         BrasaDex.My.Forms.TeamSelect.Show()

@@ -16,27 +16,12 @@ Public Class RollTests
         End Function
     End Class
 
-    Private Shared Function Team(name As String) As String
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pelnorix")
-        IO.File.WriteAllLines(path, {
-            name & "," & name.Substring(0, 3) & ",LG,Arena,82,",
-            "255,255,0,0,0,128,255,0,0,0,0,128,255,255,255,0,0,255,",
-            String.Concat(Enumerable.Range(0, 20).Select(Function(i) name & i & "," & (i Mod 4 + 1) & ",10,0,10,")),
-            name & " G1,-3," & name & " G2,0," & name & " G3,0,",
-            name & ",8," & String.Concat(Enumerable.Repeat("1,", 23)) & "15000,12000,0,"})
-        Return path
-    End Function
-
     ' Menu path: Team Select, two teams, overtime rule, fastest speed, Start.
     Private Shared Function StartGame(overtime As Integer) As BrasaDex.GameScreen
-        Dim ts = BrasaDex.My.Forms.TeamSelect
-        ts.Show()
-        Dialogs.Answer(Sub() ts.Button1.PerformClick(), Team("Visitors"))
-        Dialogs.Answer(Sub() ts.Button2.PerformClick(), Team("Homers"))
-        ts.ComboBox4.SelectedIndex = overtime
-        ts.TrackBar1.Value = 10
-        ts.Button3.PerformClick()
-        Return BrasaDex.My.Forms.GameScreen
+        Return Teams.StartGame(Sub(ts)
+                                   ts.ComboBox4.SelectedIndex = overtime
+                                   ts.TrackBar1.Value = 10
+                               End Sub)
     End Function
 
     ' Back to Team Select through GameScreen's own reset of the shared game state.
@@ -184,7 +169,7 @@ Public Class RollTests
             End While
             Assert.True(gameend)
             Assert.Equal("1-0 2-1 5", vscore & "-" & hscore & " " & vshootoutscore & "-" & hshootoutscore & " " & shootoutturn)
-            Assert.Equal("(SO) Vis wins the shootout 2-1", gs.Scoresummary.Lines.Last())
+            Assert.Equal("(SO) Rov wins the shootout 2-1", gs.Scoresummary.Lines.Last())
             Assert.Equal(3, vg1shootoutSV)
             Assert.Equal(3, Enumerable.Range(1, 10).Sum(Function(i) CInt(GetType(Module1).GetField("v" & i & "shootoutG").GetValue(Nothing)) + CInt(GetType(Module1).GetField("h" & i & "shootoutG").GetValue(Nothing))))
         Finally

@@ -1,24 +1,11 @@
 Public Class TeamSelectTests
 
-    ' A team file as Creator writes it: every line ends with ",", 158 fields once joined.
-    ' Road: colour yellow, sweater navy, accent red. Home: colour navy, sweater white, accent blue.
-    Private Function TeamFile(name As String, goalie3 As String) As String
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pelnorix")
-        IO.File.WriteAllLines(path, {
-            name & ",ABB,LG,Arena,82,",
-            "255,255,0,0,0,128,255,0,0,0,0,128,255,255,255,0,0,255,",
-            String.Concat(Enumerable.Range(0, 20).Select(Function(i) "Skater " & i & "," & (i Mod 4 + 1) & ",10,0,10,")),
-            "Goalie One,-3,Goalie Two,0," & goalie3,
-            "PXP,12," & String.Concat(Enumerable.Repeat("1,", 23)) & "15000,12000,0,"})
-        Return path
-    End Function
-
     <Fact>
     Public Sub LoadsBothTeamsInTheirJerseysAndStartsTheGame()
         Dim ts = BrasaDex.My.Forms.TeamSelect
         ts.Show()
-        Dialogs.Answer(Sub() ts.Button1.PerformClick(), TeamFile("Visitors", "Goalie Three,2,"))
-        Dialogs.Answer(Sub() ts.Button2.PerformClick(), TeamFile("Homers", "Goalie Three,2,"))
+        Dialogs.Answer(Sub() ts.Button1.PerformClick(), TeamFile("Visitors"))
+        Dialogs.Answer(Sub() ts.Button2.PerformClick(), TeamFile("Homers"))
         Assert.Equal(158, vraw.Length)
         Assert.Equal("Homers", hraw(0))
         Assert.Equal("Visitors", ts.visitorname.Text)
@@ -28,7 +15,7 @@ Public Class TeamSelectTests
         Assert.Equal(Drawing.Color.FromArgb(255, 255, 255), ts.homename.BackColor)
         Assert.Equal(Drawing.Color.FromArgb(0, 0, 255), ts.Label7.BackColor)
         Assert.Equal("21%", ts.vppper.Text)
-        Assert.Equal("Goalie Two", ts.CheckBox5.Text)
+        Assert.Equal("Homers G2", ts.CheckBox5.Text)
         Assert.True(ts.CheckBox7.Checked And ts.CheckBox4.Checked)
         Assert.Equal(2, hgoalie3rating)
 
@@ -43,7 +30,7 @@ Public Class TeamSelectTests
     Public Sub BlankGoalieRates100AndOneTeamStartsNoGame()
         Dim ts = BrasaDex.My.Forms.TeamSelect
         ts.Show()
-        Dialogs.Answer(Sub() ts.Button1.PerformClick(), TeamFile("Visitors", " , ,"))
+        Dialogs.Answer(Sub() ts.Button1.PerformClick(), TeamFile("Visitors", 3))
         Assert.Equal(-3, vgoalie1rating)
         Assert.Equal(100, vgoalie3rating)
 
