@@ -279,9 +279,10 @@ Partial Public Class GameScreen
                 Case 0 To 13
                     ' Frozen: postsave stops play and sets the faceoff in this end.
                     pxp.Text &= " He covers it up"
-                    Select Case Dice.Next(0, 3)
+                    Select Case Dice.Next(0, 4)
                         Case 0 : glovewhistle()
                         Case 1 : savewhistle()
+                        Case 2 : shortwhistle()
                         Case Else : aftersavepenwhistle()
                     End Select
                     postsave()
