@@ -78,13 +78,8 @@ Partial Class Creator
     Private Sub RsweatR_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RsweatR.KeyPress, RsweatG.KeyPress, RsweatB.KeyPress, RcolorR.KeyPress, RcolorG.KeyPress, RcolorB.KeyPress, RaccentR.KeyPress, RaccentG.KeyPress, RaccentB.KeyPress, _
             HsweatR.KeyPress, HsweatG.KeyPress, HsweatB.KeyPress, HcolorR.KeyPress, HcolorG.KeyPress, HcolorB.KeyPress, HaccentR.KeyPress, HaccentG.KeyPress, HaccentB.KeyPress, _
             TsweatR.KeyPress, TsweatG.KeyPress, TsweatB.KeyPress, TcolorR.KeyPress, TcolorG.KeyPress, TcolorB.KeyPress, TaccentR.KeyPress, TaccentG.KeyPress, TaccentB.KeyPress
-        If Asc(e.KeyChar) = 8 Then
-        Else
-            If Not (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57) Then
-                e.KeyChar = Chr(0)
-                e.Handled = True
-            End If
-        End If
+        ' The colour boxes take the digit-only rule of s15shot_KeyPress.
+        s15shot_KeyPress(sender, e)
     End Sub
 
     ''' <summary>
