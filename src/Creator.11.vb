@@ -18,7 +18,7 @@ Partial Public Class Creator
 #Region "Home Colors and Accent Code"
     ''' <summary>
     ''' The home handlers follow the same empty-to-0 and over-255-to-255 rule as the third-jersey
-    ''' ones. None of them has a Handles clause here.
+    ''' ones.
     ''' </summary>
     Private Sub HsweatG_TextChanged(sender As Object, e As System.EventArgs) Handles HsweatG.TextChanged
         If HsweatG.Text = "" Then
