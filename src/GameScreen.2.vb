@@ -2533,17 +2533,7 @@ Partial Public Class GameScreen
         perscoreboard.Text = CStr(period)
 
 
-        ' Period length comes from ComboBox3: indexes 0, 1 and 2 give 20, 15 and 12 minutes. Any
-        ' other index, including -1 for no selection, gives 5 minutes.
-        If TeamSelect.ComboBox3.SelectedIndex = 0 Then
-            time = "20:00"
-        ElseIf TeamSelect.ComboBox3.SelectedIndex = 1 Then
-            time = "15:00"
-        ElseIf TeamSelect.ComboBox3.SelectedIndex = 2 Then
-            time = "12:00"
-        Else
-            time = "05:00"
-        End If
+        time = periodlength()
 
         voneshots = 0
         honeshots = 0
@@ -2942,5 +2932,19 @@ Partial Public Class GameScreen
 
 
 
+
+    ' Period length comes from ComboBox3: indexes 0, 1 and 2 give 20, 15 and 12 minutes. Any
+    ' other index, including -1 for no selection, gives 5 minutes.
+    Function periodlength() As String
+        If TeamSelect.ComboBox3.SelectedIndex = 0 Then
+            Return "20:00"
+        ElseIf TeamSelect.ComboBox3.SelectedIndex = 1 Then
+            Return "15:00"
+        ElseIf TeamSelect.ComboBox3.SelectedIndex = 2 Then
+            Return "12:00"
+        Else
+            Return "05:00"
+        End If
+    End Function
 
 End Class

@@ -447,17 +447,7 @@ Partial Public Class GameScreen
         End If
         period += 1
         perscoreboard.Text = If(period > 3, "OT", CStr(period))
-        If period > 3 And ot > 1 Then
-            time = "05:00"
-        ElseIf TeamSelect.ComboBox3.SelectedIndex = 0 Then
-            time = "20:00"
-        ElseIf TeamSelect.ComboBox3.SelectedIndex = 1 Then
-            time = "15:00"
-        ElseIf TeamSelect.ComboBox3.SelectedIndex = 2 Then
-            time = "12:00"
-        Else
-            time = "05:00"
-        End If
+        time = If(period > 3 And ot > 1, "05:00", periodlength())
         clock.Text = time
         antitime = "00:00"
         If vpull.Text = "RETURN G" Then vpull_Click(vpull, EventArgs.Empty)
