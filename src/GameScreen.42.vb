@@ -22,7 +22,7 @@ Partial Public Class GameScreen
     ''' goalie to send in nothing changes.
     ''' </summary>
     Private Sub changevgoalie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changevgoalie.Click
-        Dim g As Integer = nextgoalie(vgoalie1in, vgoalie2in, vgoalie3in, vgoaliewas, vgstatus, visitorgoalie)
+        Dim g As Integer = nextgoalie(False, vgoaliewas, vgstatus, visitorgoalie)
         If g = 0 Then Exit Sub
         vgoalie1in = (g = 1) : vgoalie2in = (g = 2) : vgoalie3in = (g = 3)
         Select Case g
@@ -41,7 +41,7 @@ Partial Public Class GameScreen
 
     Private Sub Changehgoalie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Changehgoalie.Click
         ' Same as the visitor side, with the home flags, counters and grid.
-        Dim g As Integer = nextgoalie(hgoalie1in, hgoalie2in, hgoalie3in, hgoaliewas, hgstatus, Homegoalie)
+        Dim g As Integer = nextgoalie(True, hgoaliewas, hgstatus, Homegoalie)
         If g = 0 Then Exit Sub
         hgoalie1in = (g = 1) : hgoalie2in = (g = 2) : hgoalie3in = (g = 3)
         Select Case g
@@ -61,8 +61,9 @@ Partial Public Class GameScreen
     ''' The goalie (1 to 3) that follows the one in net, or the one pulled when the net is empty,
     ''' skipping goalies marked OUT and blank names; 0 when there is none.
     ''' </summary>
-    Private Function nextgoalie(ByVal in1 As Boolean, ByVal in2 As Boolean, ByVal in3 As Boolean, ByVal was As Integer, ByVal status() As String, ByVal grid As DataGridView) As Integer
-        Dim cur As Integer = If(in1, 1, If(in2, 2, If(in3, 3, was)))
+    Private Function nextgoalie(ByVal home As Boolean, ByVal was As Integer, ByVal status() As String, ByVal grid As DataGridView) As Integer
+        Dim cur As Integer = goalierow(home) + 1
+        If cur = 0 Then cur = was
         For k As Integer = 1 To 3
             Dim g As Integer = (cur + k - 1) Mod 3 + 1
             If g <> cur And status(g - 1) <> "OUT" And Trim(CStr(grid(0, g - 1).Value)) <> "" Then Return g
