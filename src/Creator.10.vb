@@ -17,9 +17,8 @@ Partial Public Class Creator
         If System.IO.File.Exists(openpath) = True Then
 
             Dim openfiletype As String = Path.GetExtension(openpath)
-            ' The comparison is case sensitive; a file ending in ".PELNORIX" is skipped without a
-            ' message.
-            If openfiletype = ".pelnorix" Then
+            ' The comparison ignores case, so a file ending in ".PELNORIX" is loaded as well.
+            If String.Equals(openfiletype, ".pelnorix", StringComparison.OrdinalIgnoreCase) Then
                 Dim objReader As New System.IO.StreamReader(openpath)
                 If System.IO.File.Exists(openpath) Then
                     Do While objReader.Peek() <> -1
