@@ -641,10 +641,10 @@ Partial Public Class Creator
         ElseIf Not IsNumeric(s11plus.Text) Or Not IsNumeric(s12plus.Text) Or Not IsNumeric(s13plus.Text) Or Not IsNumeric(s14plus.Text) Or Not IsNumeric(s15plus.Text) Or Not IsNumeric(s16plus.Text) Or Not IsNumeric(s17plus.Text) Or Not IsNumeric(s18plus.Text) Or Not IsNumeric(s19plus.Text) Or Not IsNumeric(s20plus.Text) Then
             'check for plus/minus data
             MsgBox("Check your +/- data. Something isn't right in one of those fields. Remember negative +/- has the - on the left, like -10", 0, "PELNORIX Hockey")
-        ElseIf ArenaAttendance.Text = "" Or ArenaAttendance.Text = "" Then
+        ElseIf ArenaAttendance.Text = "" Or ArenaAttendance.Text = " " Then
             'check for team attendance
             MsgBox("Please add the team's average attendance.", 0, "PELNORIX Hockey")
-        ElseIf ArenaCapacity.Text = "" Or ArenaCapacity.Text = "" Then
+        ElseIf ArenaCapacity.Text = "" Or ArenaCapacity.Text = " " Then
             'check for arena capacity for hockey
             MsgBox("Please add the arena's hockey capacity.", 0, "PELNORIX Hockey")
         Else
@@ -878,7 +878,7 @@ Partial Public Class Creator
             Else
                 ' This branch is also used when goalie 3 is blank, so the comparison falls
                 ' back to goalie 2.
-                If g2sv >= g1sv Then
+                If g2sv >= g1sv And g2name.Text <> " " Then
                     newg1sv = g2sv + 1
                 Else
                     newg1sv = g1sv
@@ -994,64 +994,64 @@ Partial Public Class Creator
                 ' This scales penalty minutes to an 82-game season. For example, 15 minutes
                 ' over a 56-game season gives 15 × 82 / 56 = 21.96, written as 22.
                 ' Seasonlength.Text must parse as a nonzero whole number.
-                s1gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 0).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s1gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 0).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s2gtext <> "" And s2gtext <> " " And s2gtext <> "0" Then
-                s2gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 1).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s2gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 1).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s3gtext <> "" And s3gtext <> " " And s3gtext <> "0" Then
-                s3gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 2).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s3gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 2).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s4gtext <> "" And s4gtext <> " " And s4gtext <> "0" Then
-                s4gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 3).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s4gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 3).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s5gtext <> "" And s5gtext <> " " And s5gtext <> "0" Then
-                s5gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 4).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s5gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 4).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s6gtext <> "" And s6gtext <> " " And s6gtext <> "0" Then
-                s6gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 5).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s6gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 5).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s7gtext <> "" And s7gtext <> " " And s7gtext <> "0" Then
-                s7gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 6).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s7gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 6).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s8gtext <> "" And s8gtext <> " " And s8gtext <> "0" Then
-                s8gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 7).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s8gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 7).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s9gtext <> "" And s9gtext <> " " And s9gtext <> "0" Then
-                s9gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 8).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s9gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 8).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s10gtext <> "" And s10gtext <> " " And s10gtext <> "0" Then
-                s10gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 9).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s10gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 9).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s11gtext <> "" And s11gtext <> " " And s11gtext <> "0" Then
-                s11gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 10).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s11gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 10).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s12gtext <> "" And s12gtext <> " " And s12gtext <> "0" Then
-                s12gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 11).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s12gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 11).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s13gtext <> "" And s13gtext <> " " And s13gtext <> "0" Then
-                s13gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 12).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s13gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 12).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s14gtext <> "" And s14gtext <> " " And s14gtext <> "0" Then
-                s14gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 13).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s14gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 13).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s15gtext <> "" And s15gtext <> " " And s15gtext <> "0" Then
-                s15gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 14).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s15gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 14).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s16gtext <> "" And s16gtext <> " " And s16gtext <> "0" Then
-                s16gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 15).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s16gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 15).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s17gtext <> "" And s17gtext <> " " And s17gtext <> "0" Then
-                s17gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 16).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s17gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 16).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s18gtext <> "" And s18gtext <> " " And s18gtext <> "0" Then
-                s18gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 17).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s18gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 17).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s19gtext <> "" And s19gtext <> " " And s19gtext <> "0" Then
-                s19gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 18).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s19gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 18).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
             If s20gtext <> "" And s20gtext <> " " And s20gtext <> "0" Then
-                s20gtext = Math.Round(CInt(Hiddendatagrid.Item(5, 19).Value * (NORMAL / CInt(Seasonlength.Text))), 0, MidpointRounding.AwayFromZero).ToString
+                s20gtext = Math.Round(CDbl(Hiddendatagrid.Item(5, 19).Value) * NORMAL / CInt(Seasonlength.Text), 0, MidpointRounding.AwayFromZero).ToString
             End If
 
             ' The dialog only offers the team file type.
