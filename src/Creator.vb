@@ -341,7 +341,7 @@ Partial Public Class Creator
         RaccentG.Text = Y
         RaccentB.Text = Z
 
-        roadaccent.ForeColor = Color.FromArgb(X, Y, Z)
+        roadaccent.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
     Private Sub Hsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Hsweat.Click
         ColorDialog4.ShowDialog()
@@ -375,7 +375,7 @@ Partial Public Class Creator
         HaccentG.Text = Y
         HaccentB.Text = Z
 
-        homeaccent.ForeColor = Color.FromArgb(X, Y, Z)
+        homeaccent.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
 
     Private Sub Tsweat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tsweat.Click
@@ -411,7 +411,7 @@ Partial Public Class Creator
         TaccentG.Text = Y
         TaccentB.Text = Z
 
-        thirdaccent.ForeColor = Color.FromArgb(X, Y, Z)
+        thirdaccent.BackColor = Color.FromArgb(X, Y, Z)
     End Sub
 
     Private Sub Teamabb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Teamabb.KeyPress
