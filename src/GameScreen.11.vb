@@ -498,10 +498,10 @@ Partial Public Class GameScreen
             If penison = "n" Or penaltyname = "injurylo" Or vpenaltyname = "injurybo" Then
 
             ElseIf penison = "v" Then
-                If penaltyname = "fighting" Then
-                    ' A fight sends both skaters off, so it is dropped when either team has all
-                    ' four box slots filled. Other single-team calls check only the penalized
-                    ' team.
+                If penaltyname = "fighting" Or penaltytype = "cmin" Then
+                    ' A fight or coincidental roughing ("cmin") sends both skaters off, so it is
+                    ' dropped when either team has all four box slots filled. Other single-team
+                    ' calls check only the penalized team.
                     If vpen1check <> "---" And vpen2check <> "---" And vpen3check <> "---" And vpen4check <> "---" Then
                         penison = "n"
                     End If
@@ -519,7 +519,7 @@ Partial Public Class GameScreen
 
 
             ElseIf penison = "h" Then
-                If penaltyname = "fighting" Then
+                If penaltyname = "fighting" Or penaltytype = "cmin" Then
                     If vpen1check <> "---" And vpen2check <> "---" And vpen3check <> "---" And vpen4check <> "---" Then
                         penison = "n"
                     End If
