@@ -408,9 +408,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -447,9 +451,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -483,9 +491,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -519,9 +531,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -555,9 +571,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -591,9 +611,13 @@ Partial Public Class GameScreen
             If vscore > hscore And hscore + 3 > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And vscore + 3 > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
