@@ -528,9 +528,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 ' A tie, a gap of three or more, or any period other than 3 clears and hides both
                 ' offers. An offer is therefore withdrawn on the next tick once neither side
@@ -560,9 +564,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -589,9 +597,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -618,9 +630,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -647,9 +663,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
@@ -677,9 +697,13 @@ Partial Public Class GameScreen
             If vscore > hscore And (hscore + 3) > vscore And period = 3 Then
                 hpulltime = True
                 hpull.Visible = True
+                vpulltime = False
+                vpull.Visible = False
             ElseIf hscore > vscore And (vscore + 3) > hscore And period = 3 Then
                 vpulltime = True
                 vpull.Visible = True
+                hpulltime = False
+                hpull.Visible = False
             Else
                 vpulltime = False
                 hpulltime = False
