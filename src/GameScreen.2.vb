@@ -2256,11 +2256,11 @@ Partial Public Class GameScreen
         row = {CStr(h20sh), CStr(h20g), CStr(h20a), CStr(h20p), CStr(h20pm), CStr(h20PIM), h20notes}
         hdscoresheet.Rows.Add(row)
 
-        row = {CStr(hg1ga), CStr(hg1sh), CStr(hg1sh), CStr(hg1svp)}
+        row = {CStr(hg1ga), CStr(hg1sh), CStr(hg1sv), CStr(hg1svp)}
         hgscoresheet.Rows.Add(row)
-        row = {CStr(hg2ga), CStr(hg2sh), CStr(hg2sh), CStr(hg2svp)}
+        row = {CStr(hg2ga), CStr(hg2sh), CStr(hg2sv), CStr(hg2svp)}
         hgscoresheet.Rows.Add(row)
-        row = {CStr(hg3ga), CStr(hg3sh), CStr(hg3sh), CStr(hg3svp)}
+        row = {CStr(hg3ga), CStr(hg3sh), CStr(hg3sv), CStr(hg3svp)}
         hgscoresheet.Rows.Add(row)
 
         SwitchTab2()
