@@ -977,8 +977,9 @@ Partial Public Class GameScreen
                 hoscoresheet(4, 9).Value = h10pm
             End If
             ' The second assister is found by the same slot search and handled the same way as the
-            ' first.
-            If assist2 = Homedefense(0, 0).Value Then
+            ' first, unless it holds the same value as assist1.
+            If assist2 = assist1 Then
+            ElseIf assist2 = Homedefense(0, 0).Value Then
                 sound -= 1
                 h11pm += 1
                 hdscoresheet(4, 0).Value = h11pm
