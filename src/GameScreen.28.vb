@@ -337,10 +337,10 @@ Partial Public Class GameScreen
         'check that the penalty is applicable at the moment
         If penison = "n" Then
         ElseIf penison = "v" Then
-            ' Each team has four box slots. A fight involves one player from each side, so it is
-            ' dropped if either side is full. Other single penalties need a free slot only on the
-            ' penalized side.
-            If penaltyname = "fighting" Then
+            ' Each team has four box slots. A fight or a "cmin" involves one player from each side,
+            ' so it is dropped if either side is full. Other single penalties need a free slot only
+            ' on the penalized side.
+            If penaltyname = "fighting" Or penaltytype = "cmin" Then
                 If vpen1check <> "---" And vpen2check <> "---" And vpen3check <> "---" And vpen4check <> "---" Then
                     penison = "n"
                 End If
@@ -353,7 +353,7 @@ Partial Public Class GameScreen
                 End If
             End If
         ElseIf penison = "h" Then
-            If penaltyname = "fighting" Then
+            If penaltyname = "fighting" Or penaltytype = "cmin" Then
                 If vpen1check <> "---" And vpen2check <> "---" And vpen3check <> "---" And vpen4check <> "---" Then
                     penison = "n"
                 End If
