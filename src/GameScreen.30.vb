@@ -77,51 +77,51 @@ Partial Public Class GameScreen
             End If
 
             aftershot = True
-            ' The rating comes from matching puckcarrier against row 0 of the offense grid, then
+            ' The rating comes from matching xplayer against row 0 of the offense grid, then
             ' the defense grid, columns 0-9. Row 2 of the first matching column is used. If
             ' nothing matches, shotrating keeps its previous value. puckcarrier is still the
             ' carrier from before this rebound, because xplayer takes over only at zone placement
             ' below.
             If vpossession = True Then
-                If puckcarrier = visitoroffense(0, 0).Value Then
+                If xplayer = visitoroffense(0, 0).Value Then
                     shotrating = visitoroffense(2, 0).Value
-                ElseIf puckcarrier = visitoroffense(0, 1).Value Then
+                ElseIf xplayer = visitoroffense(0, 1).Value Then
                     shotrating = visitoroffense(2, 1).Value
-                ElseIf puckcarrier = visitoroffense(0, 2).Value Then
+                ElseIf xplayer = visitoroffense(0, 2).Value Then
                     shotrating = visitoroffense(2, 2).Value
-                ElseIf puckcarrier = visitoroffense(0, 3).Value Then
+                ElseIf xplayer = visitoroffense(0, 3).Value Then
                     shotrating = visitoroffense(2, 3).Value
-                ElseIf puckcarrier = visitoroffense(0, 4).Value Then
+                ElseIf xplayer = visitoroffense(0, 4).Value Then
                     shotrating = visitoroffense(2, 4).Value
-                ElseIf puckcarrier = visitoroffense(0, 5).Value Then
+                ElseIf xplayer = visitoroffense(0, 5).Value Then
                     shotrating = visitoroffense(2, 5).Value
-                ElseIf puckcarrier = visitoroffense(0, 6).Value Then
+                ElseIf xplayer = visitoroffense(0, 6).Value Then
                     shotrating = visitoroffense(2, 6).Value
-                ElseIf puckcarrier = visitoroffense(0, 7).Value Then
+                ElseIf xplayer = visitoroffense(0, 7).Value Then
                     shotrating = visitoroffense(2, 7).Value
-                ElseIf puckcarrier = visitoroffense(0, 8).Value Then
+                ElseIf xplayer = visitoroffense(0, 8).Value Then
                     shotrating = visitoroffense(2, 8).Value
-                ElseIf puckcarrier = visitoroffense(0, 9).Value Then
+                ElseIf xplayer = visitoroffense(0, 9).Value Then
                     shotrating = visitoroffense(2, 9).Value
-                ElseIf puckcarrier = visitordefense(0, 0).Value Then
+                ElseIf xplayer = visitordefense(0, 0).Value Then
                     shotrating = visitordefense(2, 0).Value
-                ElseIf puckcarrier = visitordefense(0, 1).Value Then
+                ElseIf xplayer = visitordefense(0, 1).Value Then
                     shotrating = visitordefense(2, 1).Value
-                ElseIf puckcarrier = visitordefense(0, 2).Value Then
+                ElseIf xplayer = visitordefense(0, 2).Value Then
                     shotrating = visitordefense(2, 2).Value
-                ElseIf puckcarrier = visitordefense(0, 3).Value Then
+                ElseIf xplayer = visitordefense(0, 3).Value Then
                     shotrating = visitordefense(2, 3).Value
-                ElseIf puckcarrier = visitordefense(0, 4).Value Then
+                ElseIf xplayer = visitordefense(0, 4).Value Then
                     shotrating = visitordefense(2, 4).Value
-                ElseIf puckcarrier = visitordefense(0, 5).Value Then
+                ElseIf xplayer = visitordefense(0, 5).Value Then
                     shotrating = visitordefense(2, 5).Value
-                ElseIf puckcarrier = visitordefense(0, 6).Value Then
+                ElseIf xplayer = visitordefense(0, 6).Value Then
                     shotrating = visitordefense(2, 6).Value
-                ElseIf puckcarrier = visitordefense(0, 7).Value Then
+                ElseIf xplayer = visitordefense(0, 7).Value Then
                     shotrating = visitordefense(2, 7).Value
-                ElseIf puckcarrier = visitordefense(0, 8).Value Then
+                ElseIf xplayer = visitordefense(0, 8).Value Then
                     shotrating = visitordefense(2, 8).Value
-                ElseIf puckcarrier = visitordefense(0, 9).Value Then
+                ElseIf xplayer = visitordefense(0, 9).Value Then
                     shotrating = visitordefense(2, 9).Value
                 End If
                 ' A hidden goalie adds the bonus in vraw(130). CInt throws InvalidCastException if
@@ -310,45 +310,45 @@ Partial Public Class GameScreen
                 If VPOWERPLAY = True And VPOWERPLAY2 = False Then shotrating = shotrating + CInt(vraw(130))
                 If VPOWERPLAY2 = True And VPOWERPLAY = False Then shotrating = shotrating + CInt(vraw(130)) + CInt(vraw(130))
             Else
-                If puckcarrier = Homeoffense(0, 0).Value Then
+                If xplayer = Homeoffense(0, 0).Value Then
                     shotrating = Homeoffense(2, 0).Value
-                ElseIf puckcarrier = Homeoffense(0, 1).Value Then
+                ElseIf xplayer = Homeoffense(0, 1).Value Then
                     shotrating = Homeoffense(2, 1).Value
-                ElseIf puckcarrier = Homeoffense(0, 2).Value Then
+                ElseIf xplayer = Homeoffense(0, 2).Value Then
                     shotrating = Homeoffense(2, 2).Value
-                ElseIf puckcarrier = Homeoffense(0, 3).Value Then
+                ElseIf xplayer = Homeoffense(0, 3).Value Then
                     shotrating = Homeoffense(2, 3).Value
-                ElseIf puckcarrier = Homeoffense(0, 4).Value Then
+                ElseIf xplayer = Homeoffense(0, 4).Value Then
                     shotrating = Homeoffense(2, 4).Value
-                ElseIf puckcarrier = Homeoffense(0, 5).Value Then
+                ElseIf xplayer = Homeoffense(0, 5).Value Then
                     shotrating = Homeoffense(2, 5).Value
-                ElseIf puckcarrier = Homeoffense(0, 6).Value Then
+                ElseIf xplayer = Homeoffense(0, 6).Value Then
                     shotrating = Homeoffense(2, 6).Value
-                ElseIf puckcarrier = Homeoffense(0, 7).Value Then
+                ElseIf xplayer = Homeoffense(0, 7).Value Then
                     shotrating = Homeoffense(2, 7).Value
-                ElseIf puckcarrier = Homeoffense(0, 8).Value Then
+                ElseIf xplayer = Homeoffense(0, 8).Value Then
                     shotrating = Homeoffense(2, 8).Value
-                ElseIf puckcarrier = Homeoffense(0, 9).Value Then
+                ElseIf xplayer = Homeoffense(0, 9).Value Then
                     shotrating = Homeoffense(2, 9).Value
-                ElseIf puckcarrier = Homedefense(0, 0).Value Then
+                ElseIf xplayer = Homedefense(0, 0).Value Then
                     shotrating = Homedefense(2, 0).Value
-                ElseIf puckcarrier = Homedefense(0, 1).Value Then
+                ElseIf xplayer = Homedefense(0, 1).Value Then
                     shotrating = Homedefense(2, 1).Value
-                ElseIf puckcarrier = Homedefense(0, 2).Value Then
+                ElseIf xplayer = Homedefense(0, 2).Value Then
                     shotrating = Homedefense(2, 2).Value
-                ElseIf puckcarrier = Homedefense(0, 3).Value Then
+                ElseIf xplayer = Homedefense(0, 3).Value Then
                     shotrating = Homedefense(2, 3).Value
-                ElseIf puckcarrier = Homedefense(0, 4).Value Then
+                ElseIf xplayer = Homedefense(0, 4).Value Then
                     shotrating = Homedefense(2, 4).Value
-                ElseIf puckcarrier = Homedefense(0, 5).Value Then
+                ElseIf xplayer = Homedefense(0, 5).Value Then
                     shotrating = Homedefense(2, 5).Value
-                ElseIf puckcarrier = Homedefense(0, 6).Value Then
+                ElseIf xplayer = Homedefense(0, 6).Value Then
                     shotrating = Homedefense(2, 6).Value
-                ElseIf puckcarrier = Homedefense(0, 7).Value Then
+                ElseIf xplayer = Homedefense(0, 7).Value Then
                     shotrating = Homedefense(2, 7).Value
-                ElseIf puckcarrier = Homedefense(0, 8).Value Then
+                ElseIf xplayer = Homedefense(0, 8).Value Then
                     shotrating = Homedefense(2, 8).Value
-                ElseIf puckcarrier = Homedefense(0, 9).Value Then
+                ElseIf xplayer = Homedefense(0, 9).Value Then
                     shotrating = Homedefense(2, 9).Value
                 End If
                 ' Home empty-net and power-play bonuses, with the same rules and the same CInt
