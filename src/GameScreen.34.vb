@@ -26,14 +26,14 @@ Partial Public Class GameScreen
             Exit Sub
         End If
 
-        ' Any exception from here on jumps to the empty Catch. The export stops at that point,
-        ' nothing is shown to the user, and the folder setting at 1972 is not updated.
+        ' Any exception from here on jumps to the Catch. The export stops at that point, the
+        ' error message is shown to the user, and the folder setting at 1972 is not updated.
         Try
             ' This constructor creates the file, or replaces an existing file of the same name,
             ' and writes UTF-8 text.
-            Dim Writer As New StreamWriter(saveTXT.FileName)
+            Using Writer As New StreamWriter(saveTXT.FileName)
             ' With AutoFlush on, every write reaches the file at once. Lines written before a
-            ' failure therefore stay in the file even though Close at 1974 is then not reached.
+            ' failure therefore stay in the file, which End Using closes either way.
             Writer.AutoFlush = True
             If TXTnotes.Checked = True Then 'Add notes
 
@@ -2138,9 +2138,10 @@ Partial Public Class GameScreen
             ' The folder is stored before Close, so an error raised by Close itself still leaves
             ' the new folder remembered.
             Writer.Close()
+            End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Save")
         End Try
     End Sub
 
