@@ -136,7 +136,8 @@ Partial Public Class GameScreen
             ' Same steps as vCPUstrategy with the sides swapped. The zone reactions are swapped
             ' too: zone 1 against conservative and zone 4 against aggressive.
             htempobox.SelectedIndex = 0
-            If VSTRATEGYBOX.Text = "C" Then
+            If faceoff = True Then 'during a face off the strategy is normal
+            ElseIf VSTRATEGYBOX.Text = "C" Then
                 If zone = 1 Then
                     htempobox.SelectedIndex = 1
                 Else
