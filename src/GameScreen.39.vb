@@ -2229,6 +2229,7 @@ Partial Public Class GameScreen
                     ' A steal on the home long pass gives the visitor the puck in zone 1, its own
                     ' end.
                     passsound()
+                    aftershot = False
                     delpengo = True
                     If h3hibb.Visible = True Or h3circlehi.Visible = True Or hhibb.Visible = True Or hhicircle.Visible = True Or hhiwin.Visible = True Then
                         h3hibb.Visible = False
