@@ -3219,7 +3219,7 @@ Partial Public Class GameScreen
                 ' straight into zone 1 with shotchance set, skipping zone 2.
                 If (passdefender = vpen1check Or passdefender = vpen2check Or passdefender = vpen3check Or passdefender = vpen4check) And (hometemp <> hpen1check And hometemp <> hpen2check And hometemp <> hpen3check And hometemp <> hpen4check) Then
                     'visitor penalize at far point...Home has the puck...
-                    If h3hibb.Visible = True Or h3circlehi.Visible = True Or vhibb.Visible = True Or vhicircle.Visible = True Or vhiwin.Visible = True Then
+                    If h3hibb.Visible = True Or h3circlehi.Visible = True Or hhibb.Visible = True Or hhicircle.Visible = True Or hhiwin.Visible = True Then
                         h3hibb.Visible = False
                         h3circlehi.Visible = False
                         hhibb.Visible = False
@@ -3236,7 +3236,7 @@ Partial Public Class GameScreen
                             pxp.Text = puckcarrier + " skates free with the puck, through an opening up the right wing, all the way in!..."
                             skatesound()
                         End If
-                    ElseIf h3cwinhi.Visible = True Or h3cwinlo.Visible = True Or center.Visible = True Or vcrease.Visible = True Or vmid.Visible = True Then
+                    ElseIf h3cwinhi.Visible = True Or h3cwinlo.Visible = True Or center.Visible = True Or hcrease.Visible = True Or hmid.Visible = True Then
                         h3cwinhi.Visible = False
                         h3cwinlo.Visible = False
                         center.Visible = False
