@@ -209,6 +209,7 @@ Partial Public Class GameScreen
                             h3circlelo.ForeColor = visitorname.ForeColor
                             h3circlelo.Visible = True
                             pxp.Text = Module1.puckcarrier & " fires a long pass down the wing for " & x & " across center ice..."
+                            passsound()
                         End If
                         ' When the carrier was drawn as his own receiver, the pass text is
                         ' replaced by a skate and skatesound plays after passsound has already
@@ -2956,7 +2957,7 @@ Partial Public Class GameScreen
 
                     ' Origin markers are grouped into high, middle and low. Each group goes to the
                     ' matching spot in zone 1: vhiwin, vmid or vlowin.
-                    If h3hibb.Visible = True Or h3circlehi.Visible = True Or vhibb.Visible = True Or vhicircle.Visible = True Or vhiwin.Visible = True Then
+                    If h3hibb.Visible = True Or h3circlehi.Visible = True Or hhibb.Visible = True Or hhicircle.Visible = True Or hhiwin.Visible = True Then
                         h3hibb.Visible = False
                         h3circlehi.Visible = False
                         hhibb.Visible = False
@@ -2968,7 +2969,7 @@ Partial Public Class GameScreen
                         vhiwin.Visible = True
                         If Not Module1.puckcarrier = x Then : pxp.Text = Module1.puckcarrier & " fires a long pass deep to " & x & ", who attacks down the right wing..." : passsound() : Else : pxp.Text = Module1.puckcarrier & " skates free with the puck, all the way up the right wing, watch out!..." : skatesound() : End If
 
-                    ElseIf h3cwinhi.Visible = True Or h3cwinlo.Visible = True Or center.Visible = True Or vcrease.Visible = True Or vmid.Visible = True Then
+                    ElseIf h3cwinhi.Visible = True Or h3cwinlo.Visible = True Or center.Visible = True Or hcrease.Visible = True Or hmid.Visible = True Then
                         h3cwinhi.Visible = False
                         h3cwinlo.Visible = False
                         center.Visible = False
@@ -3156,8 +3157,7 @@ Partial Public Class GameScreen
                             vlowin.Visible = True
                             pxp.Text = Module1.puckcarrier & " fires a long pass deep for " & x & ", but " & passdefender & " steals the pass in his own end..."
                         End If
-                        If Module1.puckcarrier = x Then :
-                        Else : pxp.Text = Module1.puckcarrier & " sends the puck very deep, but " & passdefender & " comes away with it..." : End If
+                        If Module1.puckcarrier = x Then : pxp.Text = Module1.puckcarrier & " sends the puck very deep, but " & passdefender & " comes away with it..." : End If
                         ' The visitors gain the puck in zone 1 after the failed long pass.
                         Module1.zone = 1
                         Module1.actiondice = True
