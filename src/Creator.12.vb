@@ -1159,9 +1159,8 @@ Partial Public Class Creator
                 ' The reload runs only when the file exists after writing.
                 If System.IO.File.Exists(filum) = True Then
                     Dim extensioneb As String = Path.GetExtension(filum)
-                    ' Only the exact lower-case extension triggers the reload; any other
-                    ' spelling skips it after writing.
-                    If extensioneb = ".pelnorix" Then
+                    ' The extension is compared ignoring case, as loadbutton_Click compares it.
+                    If String.Equals(extensioneb, ".pelnorix", StringComparison.OrdinalIgnoreCase) Then
                         ' The Using block above has already closed the writer, so everything
                         ' written is in the file when it is read back here.
                         Dim viewer As New IO.StreamReader(filum)
