@@ -1265,8 +1265,9 @@ Partial Public Class GameScreen
             End If
 
             ' assist2 is matched on its own in this chain and takes one more from the count when
-            ' it names a visiting skater.
-            If assist2 = visitordefense(0, 0).Value Then
+            ' it names a visiting skater, unless it holds the same value as assist1.
+            If assist2 = assist1 Then
+            ElseIf assist2 = visitordefense(0, 0).Value Then
                 pmexpire -= 1
                 v11pm += 1
                 vdscoresheet(4, 0).Value = v11pm
