@@ -91,7 +91,7 @@ Partial Public Class GameScreen
         If CSVvis.Checked Then sides = {"v"}
         If CSVhome.Checked Then sides = {"h"}
         Try
-            Dim Writer As New IO.StreamWriter(saveCSV.FileName)
+            Using Writer As New IO.StreamWriter(saveCSV.FileName)
             ' Rows 0-9 of the forwards grid go with counters 1-10, rows 0-9 of the defense grid
             ' with 11-20. A blank name skips its slot, as in the text summary.
             Writer.WriteLine("TEAM,PLAYER,GP,SH,G,A,P,+/-,PIM,PPG,SHG,GWG")
@@ -117,10 +117,10 @@ Partial Public Class GameScreen
                 Next
             Next
             My.Settings.InitialSave = System.IO.Path.GetDirectoryName(saveCSV.FileName)
-            Writer.Close()
+            End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Save")
         End Try
     End Sub
 
