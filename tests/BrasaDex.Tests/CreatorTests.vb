@@ -42,6 +42,7 @@ Public Class CreatorTests
         IO.File.Delete(path)
         Dim f = Opened()
         f.Playlevel.SelectedIndex = 2
+        f.g1gp.Text = "" ' the only goalie, games left blank: his save rating stays
         Dialogs.Answer(Sub() f.savebutton.PerformClick(), path)
         Dim saved = Fields(f)
         f.Dispose()
@@ -53,6 +54,13 @@ Public Class CreatorTests
         Assert.Equal("Player A", g.s1name.Text)
         Assert.Equal("91", g.g1save.Text)
         g.Dispose()
+        Dim upper = IO.Path.Combine(IO.Path.GetTempPath(), "CREATORTEST.PELNORIX")
+        IO.File.Copy(path, upper, True)
+        Dim h As New Creator
+        h.Show()
+        Dialogs.Answer(Sub() h.loadbutton.PerformClick(), upper)
+        Assert.Equal("Harbour Gulls", h.Teamname.Text)
+        h.Dispose()
     End Sub
 
     <Fact>

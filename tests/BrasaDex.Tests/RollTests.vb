@@ -137,7 +137,13 @@ Public Class RollTests
             Assert.Equal("0", CStr(gs.TeamStatBox(3, 2).Value))
             Assert.True(faceoff And faceofflocation = 5)
 
-            period = 3
+            ' Three minutes left in the third: only the side now behind is offered the pull.
+            period = 3 : time = "03:30" : hscore = 1
+            hpulltime = True : gs.hpull.Visible = True
+            gs.checkclock()
+            Assert.True(vpulltime And gs.vpull.Visible)
+            Assert.False(hpulltime Or gs.hpull.Visible)
+            hscore = 0
             periodend = True
             gs.ROLLBUTTON.PerformClick()
             gs.ROLLBUTTON.PerformClick()
