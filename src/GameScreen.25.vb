@@ -761,134 +761,134 @@ Partial Public Class GameScreen
             vgscoresheet(3, 2).Value = savep
         Else : End If
 
-        Dim sound As Integer
+        Dim skatersleft As Integer
         ' Plus-minus changes only when the home team is not on a power play. A home power-play
         ' goal changes no one's plus-minus, while even-strength and short-handed goals do. The
         ' visitor minus section further down sits inside this same If.
         If Not HPOWERPLAY And Not HPOWERPLAY2 Then
-            ' sound counts the home skaters on the ice who should get a plus. It starts at 5. In
+            ' skatersleft counts the home skaters on the ice who should get a plus. It starts at 5. In
             ' period 4 it is 4 when TeamSelect.ComboBox4 has index 2 selected, and 3 when it has
             ' index 3.
             If period = 4 And TeamSelect.ComboBox4.SelectedIndex = 2 Then
-                sound = 4
+                skatersleft = 4
             ElseIf period = 4 And TeamSelect.ComboBox4.SelectedIndex = 3 Then
-                sound = 3
-            Else : sound = 5
+                skatersleft = 3
+            Else : skatersleft = 5
             End If
             ' A hidden home goalie adds one skater to the count, for example 5 becomes 6.
-            If Not hgk.Visible Then sound += 1
+            If Not hgk.Visible Then skatersleft += 1
             ' A home penalty lowers the count by one only if its time is not "00:00" and matches
             ' none of the four visitor penalty times. Equal times are treated as offsetting and
             ' leave the count alone. Example: hpen1time "2:00" with vpen3time "2:00" changes
             ' nothing.
-            If hpen1time <> "00:00" And hpen1time <> vpen1time And hpen1time <> vpen2time And hpen1time <> vpen3time And hpen1time <> vpen4time Then sound -= 1
-            If hpen2time <> "00:00" And hpen2time <> vpen1time And hpen2time <> vpen2time And hpen2time <> vpen3time And hpen2time <> vpen4time Then sound -= 1
-            If hpen3time <> "00:00" And hpen3time <> vpen1time And hpen3time <> vpen2time And hpen3time <> vpen3time And hpen3time <> vpen4time Then sound -= 1
-            If hpen4time <> "00:00" And hpen4time <> vpen1time And hpen4time <> vpen2time And hpen4time <> vpen3time And hpen4time <> vpen4time Then sound -= 1
+            If hpen1time <> "00:00" And hpen1time <> vpen1time And hpen1time <> vpen2time And hpen1time <> vpen3time And hpen1time <> vpen4time Then skatersleft -= 1
+            If hpen2time <> "00:00" And hpen2time <> vpen1time And hpen2time <> vpen2time And hpen2time <> vpen3time And hpen2time <> vpen4time Then skatersleft -= 1
+            If hpen3time <> "00:00" And hpen3time <> vpen1time And hpen3time <> vpen2time And hpen3time <> vpen3time And hpen3time <> vpen4time Then skatersleft -= 1
+            If hpen4time <> "00:00" And hpen4time <> vpen1time And hpen4time <> vpen2time And hpen4time <> vpen3time And hpen4time <> vpen4time Then skatersleft -= 1
             ' The floor of 3 means the scorer and two assisters, which take at most 3 off below,
             ' can never push the count below 0 before the loop. Example: base 5 with two unmatched
             ' home penalties gives 3. A third unmatched penalty would give 2, which is raised back
             ' to 3.
-            If sound < 3 Then sound = 3
+            If skatersleft < 3 Then skatersleft = 3
             Dim ii As Integer
             If puckcarrier = Homedefense(0, 0).Value Then
                 ii = Homedefense(1, 0).Value
-                sound -= 1
+                skatersleft -= 1
                 h11pm += 1
                 hdscoresheet(4, 0).Value = h11pm
             ElseIf puckcarrier = Homedefense(0, 1).Value Then
                 ii = Homedefense(1, 1).Value
-                sound -= 1
+                skatersleft -= 1
                 h12pm += 1
                 hdscoresheet(4, 1).Value = h12pm
             ElseIf puckcarrier = Homedefense(0, 2).Value Then
                 ii = Homedefense(1, 2).Value
-                sound -= 1
+                skatersleft -= 1
                 h13pm += 1
                 hdscoresheet(4, 2).Value = h13pm
             ElseIf puckcarrier = Homedefense(0, 3).Value Then
                 ii = Homedefense(1, 3).Value
-                sound -= 1
+                skatersleft -= 1
                 h14pm += 1
                 hdscoresheet(4, 3).Value = h14pm
             ElseIf puckcarrier = Homedefense(0, 4).Value Then
                 ii = Homedefense(1, 4).Value
-                sound -= 1
+                skatersleft -= 1
                 h15pm += 1
                 hdscoresheet(4, 4).Value = h15pm
             ElseIf puckcarrier = Homedefense(0, 5).Value Then
                 ii = Homedefense(1, 5).Value
-                sound -= 1
+                skatersleft -= 1
                 h16pm += 1
                 hdscoresheet(4, 5).Value = h16pm
             ElseIf puckcarrier = Homedefense(0, 6).Value Then
                 ii = Homedefense(1, 6).Value
-                sound -= 1
+                skatersleft -= 1
                 h17pm += 1
                 hdscoresheet(4, 6).Value = h17pm
             ElseIf puckcarrier = Homedefense(0, 7).Value Then
                 ii = Homedefense(1, 7).Value
-                sound -= 1
+                skatersleft -= 1
                 h18pm += 1
                 hdscoresheet(4, 7).Value = h18pm
             ElseIf puckcarrier = Homedefense(0, 8).Value Then
                 ii = Homedefense(1, 8).Value
-                sound -= 1
+                skatersleft -= 1
                 h19pm += 1
                 hdscoresheet(4, 8).Value = h19pm
             ElseIf puckcarrier = Homedefense(0, 9).Value Then
                 ii = Homedefense(1, 9).Value
-                sound -= 1
+                skatersleft -= 1
                 h20pm += 1
                 hdscoresheet(4, 9).Value = h20pm
             ElseIf puckcarrier = Homeoffense(0, 0).Value Then
                 ii = Homeoffense(1, 0).Value
-                sound -= 1
+                skatersleft -= 1
                 h1pm += 1
                 hoscoresheet(4, 0).Value = h1pm
             ElseIf puckcarrier = Homeoffense(0, 1).Value Then
                 ii = Homeoffense(1, 1).Value
-                sound -= 1
+                skatersleft -= 1
                 h2pm += 1
                 hoscoresheet(4, 1).Value = h2pm
             ElseIf puckcarrier = Homeoffense(0, 2).Value Then
                 ii = Homeoffense(1, 2).Value
-                sound -= 1
+                skatersleft -= 1
                 h3pm += 1
                 hoscoresheet(4, 2).Value = h3pm
             ElseIf puckcarrier = Homeoffense(0, 3).Value Then
                 ii = Homeoffense(1, 3).Value
-                sound -= 1
+                skatersleft -= 1
                 h4pm += 1
                 hoscoresheet(4, 3).Value = h4pm
             ElseIf puckcarrier = Homeoffense(0, 4).Value Then
                 ii = Homeoffense(1, 4).Value
-                sound -= 1
+                skatersleft -= 1
                 h5pm += 1
                 hoscoresheet(4, 4).Value = h5pm
             ElseIf puckcarrier = Homeoffense(0, 5).Value Then
                 ii = Homeoffense(1, 5).Value
-                sound -= 1
+                skatersleft -= 1
                 h6pm += 1
                 hoscoresheet(4, 5).Value = h6pm
             ElseIf puckcarrier = Homeoffense(0, 6).Value Then
                 ii = Homeoffense(1, 6).Value
-                sound -= 1
+                skatersleft -= 1
                 h7pm += 1
                 hoscoresheet(4, 6).Value = h7pm
             ElseIf puckcarrier = Homeoffense(0, 7).Value Then
                 ii = Homeoffense(1, 7).Value
-                sound -= 1
+                skatersleft -= 1
                 h8pm += 1
                 hoscoresheet(4, 7).Value = h8pm
             ElseIf puckcarrier = Homeoffense(0, 8).Value Then
                 ii = Homeoffense(1, 8).Value
-                sound -= 1
+                skatersleft -= 1
                 h9pm += 1
                 hoscoresheet(4, 8).Value = h9pm
             ElseIf puckcarrier = Homeoffense(0, 9).Value Then
                 ii = Homeoffense(1, 9).Value
-                sound -= 1
+                skatersleft -= 1
                 h10pm += 1
                 hoscoresheet(4, 9).Value = h10pm
             End If
@@ -896,83 +896,83 @@ Partial Public Class GameScreen
             ' unassisted goal, leaves the count unchanged so one more on-ice skater is credited by
             ' the loop.
             If assist1 = Homedefense(0, 0).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h11pm += 1
                 hdscoresheet(4, 0).Value = h11pm
             ElseIf assist1 = Homedefense(0, 1).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h12pm += 1
                 hdscoresheet(4, 1).Value = h12pm
             ElseIf assist1 = Homedefense(0, 2).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h13pm += 1
                 hdscoresheet(4, 2).Value = h13pm
             ElseIf assist1 = Homedefense(0, 3).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h14pm += 1
                 hdscoresheet(4, 3).Value = h14pm
             ElseIf assist1 = Homedefense(0, 4).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h15pm += 1
                 hdscoresheet(4, 4).Value = h15pm
             ElseIf assist1 = Homedefense(0, 5).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h16pm += 1
                 hdscoresheet(4, 5).Value = h16pm
             ElseIf assist1 = Homedefense(0, 6).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h17pm += 1
                 hdscoresheet(4, 6).Value = h17pm
             ElseIf assist1 = Homedefense(0, 7).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h18pm += 1
                 hdscoresheet(4, 7).Value = h18pm
             ElseIf assist1 = Homedefense(0, 8).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h19pm += 1
                 hdscoresheet(4, 8).Value = h19pm
             ElseIf assist1 = Homedefense(0, 9).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h20pm += 1
                 hdscoresheet(4, 9).Value = h20pm
             ElseIf assist1 = Homeoffense(0, 0).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h1pm += 1
                 hoscoresheet(4, 0).Value = h1pm
             ElseIf assist1 = Homeoffense(0, 1).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h2pm += 1
                 hoscoresheet(4, 1).Value = h2pm
             ElseIf assist1 = Homeoffense(0, 2).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h3pm += 1
                 hoscoresheet(4, 2).Value = h3pm
             ElseIf assist1 = Homeoffense(0, 3).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h4pm += 1
                 hoscoresheet(4, 3).Value = h4pm
             ElseIf assist1 = Homeoffense(0, 4).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h5pm += 1
                 hoscoresheet(4, 4).Value = h5pm
             ElseIf assist1 = Homeoffense(0, 5).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h6pm += 1
                 hoscoresheet(4, 5).Value = h6pm
             ElseIf assist1 = Homeoffense(0, 6).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h7pm += 1
                 hoscoresheet(4, 6).Value = h7pm
             ElseIf assist1 = Homeoffense(0, 7).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h8pm += 1
                 hoscoresheet(4, 7).Value = h8pm
             ElseIf assist1 = Homeoffense(0, 8).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h9pm += 1
                 hoscoresheet(4, 8).Value = h9pm
             ElseIf assist1 = Homeoffense(0, 9).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h10pm += 1
                 hoscoresheet(4, 9).Value = h10pm
             End If
@@ -980,83 +980,83 @@ Partial Public Class GameScreen
             ' first, unless it holds the same value as assist1.
             If assist2 = assist1 Then
             ElseIf assist2 = Homedefense(0, 0).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h11pm += 1
                 hdscoresheet(4, 0).Value = h11pm
             ElseIf assist2 = Homedefense(0, 1).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h12pm += 1
                 hdscoresheet(4, 1).Value = h12pm
             ElseIf assist2 = Homedefense(0, 2).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h13pm += 1
                 hdscoresheet(4, 2).Value = h13pm
             ElseIf assist2 = Homedefense(0, 3).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h14pm += 1
                 hdscoresheet(4, 3).Value = h14pm
             ElseIf assist2 = Homedefense(0, 4).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h15pm += 1
                 hdscoresheet(4, 4).Value = h15pm
             ElseIf assist2 = Homedefense(0, 5).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h16pm += 1
                 hdscoresheet(4, 5).Value = h16pm
             ElseIf assist2 = Homedefense(0, 6).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h17pm += 1
                 hdscoresheet(4, 6).Value = h17pm
             ElseIf assist2 = Homedefense(0, 7).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h18pm += 1
                 hdscoresheet(4, 7).Value = h18pm
             ElseIf assist2 = Homedefense(0, 8).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h19pm += 1
                 hdscoresheet(4, 8).Value = h19pm
             ElseIf assist2 = Homedefense(0, 9).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h20pm += 1
                 hdscoresheet(4, 9).Value = h20pm
             ElseIf assist2 = Homeoffense(0, 0).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h1pm += 1
                 hoscoresheet(4, 0).Value = h1pm
             ElseIf assist2 = Homeoffense(0, 1).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h2pm += 1
                 hoscoresheet(4, 1).Value = h2pm
             ElseIf assist2 = Homeoffense(0, 2).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h3pm += 1
                 hoscoresheet(4, 2).Value = h3pm
             ElseIf assist2 = Homeoffense(0, 3).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h4pm += 1
                 hoscoresheet(4, 3).Value = h4pm
             ElseIf assist2 = Homeoffense(0, 4).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h5pm += 1
                 hoscoresheet(4, 4).Value = h5pm
             ElseIf assist2 = Homeoffense(0, 5).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h6pm += 1
                 hoscoresheet(4, 5).Value = h6pm
             ElseIf assist2 = Homeoffense(0, 6).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h7pm += 1
                 hoscoresheet(4, 6).Value = h7pm
             ElseIf assist2 = Homeoffense(0, 7).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h8pm += 1
                 hoscoresheet(4, 7).Value = h8pm
             ElseIf assist2 = Homeoffense(0, 8).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h9pm += 1
                 hoscoresheet(4, 8).Value = h9pm
             ElseIf assist2 = Homeoffense(0, 9).Value Then
-                sound -= 1
+                skatersleft -= 1
                 h10pm += 1
                 hoscoresheet(4, 9).Value = h10pm
             End If
@@ -1064,100 +1064,100 @@ Partial Public Class GameScreen
             ' Example: ComboBox4 index 3 in period 4 gives 3, the goalie is visible and no
             ' penalties are running, so the count stays 3. A scorer plus two assists brings it to
             ' 0 and no one else is credited.
-            If sound <> Nothing Then
+            If skatersleft <> Nothing Then
                 ' Loops until every skater still owed on the ice has been credited. For an
                 ' Integer, comparing to Nothing is comparing to 0. Each pass credits every
                 ' eligible home skater whose line number (column 1) equals ii, then moves on to
-                ' the next line. The sound > 0 test inside each condition stops crediting partway
+                ' the next line. The skatersleft > 0 test inside each condition stops crediting partway
                 ' through a pass once the count reaches 0, so no more skaters than counted get a
                 ' plus.
-                Do While sound <> Nothing
+                Do While skatersleft <> Nothing
                     ' A slot is credited only if all of these hold. Its line equals ii. It is not
                     ' the scorer or either assister, who were credited above. It matches none of
                     ' hpen1check to hpen4check. The count is still above 0. Its name does not
                     ' start with a space, since blank slots start with one. Its hostatus is not
                     ' "OUT". Offense slots are scanned before defense slots, so within a line
                     ' offense players are filled first.
-                    If Homeoffense(1, 0).Value = ii And Homeoffense(0, 0).Value <> puckcarrier And Homeoffense(0, 0).Value <> assist1 And Homeoffense(0, 0).Value <> assist2 And Homeoffense(0, 0).Value <> hpen1check And Homeoffense(0, 0).Value <> hpen2check And Homeoffense(0, 0).Value <> hpen3check And Homeoffense(0, 0).Value <> hpen4check And sound > 0 And Homeoffense(0, 0).Value.substring(0, 1) <> " " And hostatus(0) <> "OUT" Then
-                        sound -= 1 : h1pm += 1 : hoscoresheet(4, 0).Value = h1pm
+                    If Homeoffense(1, 0).Value = ii And Homeoffense(0, 0).Value <> puckcarrier And Homeoffense(0, 0).Value <> assist1 And Homeoffense(0, 0).Value <> assist2 And Homeoffense(0, 0).Value <> hpen1check And Homeoffense(0, 0).Value <> hpen2check And Homeoffense(0, 0).Value <> hpen3check And Homeoffense(0, 0).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 0).Value.substring(0, 1) <> " " And hostatus(0) <> "OUT" Then
+                        skatersleft -= 1 : h1pm += 1 : hoscoresheet(4, 0).Value = h1pm
                         hoscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 1).Value = ii And Homeoffense(0, 1).Value <> puckcarrier And Homeoffense(0, 1).Value <> assist1 And Homeoffense(0, 1).Value <> assist2 And Homeoffense(0, 1).Value <> hpen1check And Homeoffense(0, 1).Value <> hpen2check And Homeoffense(0, 1).Value <> hpen3check And Homeoffense(0, 1).Value <> hpen4check And sound > 0 And Homeoffense(0, 1).Value.substring(0, 1) <> " " And hostatus(1) <> "OUT" Then
-                        sound -= 1 : h2pm += 1 : hoscoresheet(4, 1).Value = h2pm
+                    If Homeoffense(1, 1).Value = ii And Homeoffense(0, 1).Value <> puckcarrier And Homeoffense(0, 1).Value <> assist1 And Homeoffense(0, 1).Value <> assist2 And Homeoffense(0, 1).Value <> hpen1check And Homeoffense(0, 1).Value <> hpen2check And Homeoffense(0, 1).Value <> hpen3check And Homeoffense(0, 1).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 1).Value.substring(0, 1) <> " " And hostatus(1) <> "OUT" Then
+                        skatersleft -= 1 : h2pm += 1 : hoscoresheet(4, 1).Value = h2pm
                         hoscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 2).Value = ii And Homeoffense(0, 2).Value <> puckcarrier And Homeoffense(0, 2).Value <> assist1 And Homeoffense(0, 2).Value <> assist2 And Homeoffense(0, 2).Value <> hpen1check And Homeoffense(0, 2).Value <> hpen2check And Homeoffense(0, 2).Value <> hpen3check And Homeoffense(0, 2).Value <> hpen4check And sound > 0 And Homeoffense(0, 2).Value.substring(0, 1) <> " " And hostatus(2) <> "OUT" Then
-                        sound -= 1 : h3pm += 1 : hoscoresheet(4, 2).Value = h3pm
+                    If Homeoffense(1, 2).Value = ii And Homeoffense(0, 2).Value <> puckcarrier And Homeoffense(0, 2).Value <> assist1 And Homeoffense(0, 2).Value <> assist2 And Homeoffense(0, 2).Value <> hpen1check And Homeoffense(0, 2).Value <> hpen2check And Homeoffense(0, 2).Value <> hpen3check And Homeoffense(0, 2).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 2).Value.substring(0, 1) <> " " And hostatus(2) <> "OUT" Then
+                        skatersleft -= 1 : h3pm += 1 : hoscoresheet(4, 2).Value = h3pm
                         hoscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 3).Value = ii And Homeoffense(0, 3).Value <> puckcarrier And Homeoffense(0, 3).Value <> assist1 And Homeoffense(0, 3).Value <> assist2 And Homeoffense(0, 3).Value <> hpen1check And Homeoffense(0, 3).Value <> hpen2check And Homeoffense(0, 3).Value <> hpen3check And Homeoffense(0, 3).Value <> hpen4check And sound > 0 And Homeoffense(0, 3).Value.substring(0, 1) <> " " And hostatus(3) <> "OUT" Then
-                        sound -= 1 : h4pm += 1 : hoscoresheet(4, 3).Value = h4pm
+                    If Homeoffense(1, 3).Value = ii And Homeoffense(0, 3).Value <> puckcarrier And Homeoffense(0, 3).Value <> assist1 And Homeoffense(0, 3).Value <> assist2 And Homeoffense(0, 3).Value <> hpen1check And Homeoffense(0, 3).Value <> hpen2check And Homeoffense(0, 3).Value <> hpen3check And Homeoffense(0, 3).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 3).Value.substring(0, 1) <> " " And hostatus(3) <> "OUT" Then
+                        skatersleft -= 1 : h4pm += 1 : hoscoresheet(4, 3).Value = h4pm
                         hoscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 4).Value = ii And Homeoffense(0, 4).Value <> puckcarrier And Homeoffense(0, 4).Value <> assist1 And Homeoffense(0, 4).Value <> assist2 And Homeoffense(0, 4).Value <> hpen1check And Homeoffense(0, 4).Value <> hpen2check And Homeoffense(0, 4).Value <> hpen3check And Homeoffense(0, 4).Value <> hpen4check And sound > 0 And Homeoffense(0, 4).Value.substring(0, 1) <> " " And hostatus(4) <> "OUT" Then
-                        sound -= 1 : h5pm += 1 : hoscoresheet(4, 4).Value = h5pm
+                    If Homeoffense(1, 4).Value = ii And Homeoffense(0, 4).Value <> puckcarrier And Homeoffense(0, 4).Value <> assist1 And Homeoffense(0, 4).Value <> assist2 And Homeoffense(0, 4).Value <> hpen1check And Homeoffense(0, 4).Value <> hpen2check And Homeoffense(0, 4).Value <> hpen3check And Homeoffense(0, 4).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 4).Value.substring(0, 1) <> " " And hostatus(4) <> "OUT" Then
+                        skatersleft -= 1 : h5pm += 1 : hoscoresheet(4, 4).Value = h5pm
                         hoscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 5).Value = ii And Homeoffense(0, 5).Value <> puckcarrier And Homeoffense(0, 5).Value <> assist1 And Homeoffense(0, 5).Value <> assist2 And Homeoffense(0, 5).Value <> hpen1check And Homeoffense(0, 5).Value <> hpen2check And Homeoffense(0, 5).Value <> hpen3check And Homeoffense(0, 5).Value <> hpen4check And sound > 0 And Homeoffense(0, 5).Value.substring(0, 1) <> " " And hostatus(5) <> "OUT" Then
-                        sound -= 1 : h6pm += 1 : hoscoresheet(4, 5).Value = h6pm
+                    If Homeoffense(1, 5).Value = ii And Homeoffense(0, 5).Value <> puckcarrier And Homeoffense(0, 5).Value <> assist1 And Homeoffense(0, 5).Value <> assist2 And Homeoffense(0, 5).Value <> hpen1check And Homeoffense(0, 5).Value <> hpen2check And Homeoffense(0, 5).Value <> hpen3check And Homeoffense(0, 5).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 5).Value.substring(0, 1) <> " " And hostatus(5) <> "OUT" Then
+                        skatersleft -= 1 : h6pm += 1 : hoscoresheet(4, 5).Value = h6pm
                         hoscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 6).Value = ii And Homeoffense(0, 6).Value <> puckcarrier And Homeoffense(0, 6).Value <> assist1 And Homeoffense(0, 6).Value <> assist2 And Homeoffense(0, 6).Value <> hpen1check And Homeoffense(0, 6).Value <> hpen2check And Homeoffense(0, 6).Value <> hpen3check And Homeoffense(0, 6).Value <> hpen4check And sound > 0 And Homeoffense(0, 6).Value.substring(0, 1) <> " " And hostatus(6) <> "OUT" Then
-                        sound -= 1 : h7pm += 1 : hoscoresheet(4, 6).Value = h7pm
+                    If Homeoffense(1, 6).Value = ii And Homeoffense(0, 6).Value <> puckcarrier And Homeoffense(0, 6).Value <> assist1 And Homeoffense(0, 6).Value <> assist2 And Homeoffense(0, 6).Value <> hpen1check And Homeoffense(0, 6).Value <> hpen2check And Homeoffense(0, 6).Value <> hpen3check And Homeoffense(0, 6).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 6).Value.substring(0, 1) <> " " And hostatus(6) <> "OUT" Then
+                        skatersleft -= 1 : h7pm += 1 : hoscoresheet(4, 6).Value = h7pm
                         hoscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 7).Value = ii And Homeoffense(0, 7).Value <> puckcarrier And Homeoffense(0, 7).Value <> assist1 And Homeoffense(0, 7).Value <> assist2 And Homeoffense(0, 7).Value <> hpen1check And Homeoffense(0, 7).Value <> hpen2check And Homeoffense(0, 7).Value <> hpen3check And Homeoffense(0, 7).Value <> hpen4check And sound > 0 And Homeoffense(0, 7).Value.substring(0, 1) <> " " And hostatus(7) <> "OUT" Then
-                        sound -= 1 : h8pm += 1 : hoscoresheet(4, 7).Value = h8pm
+                    If Homeoffense(1, 7).Value = ii And Homeoffense(0, 7).Value <> puckcarrier And Homeoffense(0, 7).Value <> assist1 And Homeoffense(0, 7).Value <> assist2 And Homeoffense(0, 7).Value <> hpen1check And Homeoffense(0, 7).Value <> hpen2check And Homeoffense(0, 7).Value <> hpen3check And Homeoffense(0, 7).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 7).Value.substring(0, 1) <> " " And hostatus(7) <> "OUT" Then
+                        skatersleft -= 1 : h8pm += 1 : hoscoresheet(4, 7).Value = h8pm
                         hoscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 8).Value = ii And Homeoffense(0, 8).Value <> puckcarrier And Homeoffense(0, 8).Value <> assist1 And Homeoffense(0, 8).Value <> assist2 And Homeoffense(0, 8).Value <> hpen1check And Homeoffense(0, 8).Value <> hpen2check And Homeoffense(0, 8).Value <> hpen3check And Homeoffense(0, 8).Value <> hpen4check And sound > 0 And Homeoffense(0, 8).Value.substring(0, 1) <> " " And hostatus(8) <> "OUT" Then
-                        sound -= 1 : h9pm += 1 : hoscoresheet(4, 8).Value = h9pm
+                    If Homeoffense(1, 8).Value = ii And Homeoffense(0, 8).Value <> puckcarrier And Homeoffense(0, 8).Value <> assist1 And Homeoffense(0, 8).Value <> assist2 And Homeoffense(0, 8).Value <> hpen1check And Homeoffense(0, 8).Value <> hpen2check And Homeoffense(0, 8).Value <> hpen3check And Homeoffense(0, 8).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 8).Value.substring(0, 1) <> " " And hostatus(8) <> "OUT" Then
+                        skatersleft -= 1 : h9pm += 1 : hoscoresheet(4, 8).Value = h9pm
                         hoscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homeoffense(1, 9).Value = ii And Homeoffense(0, 9).Value <> puckcarrier And Homeoffense(0, 9).Value <> assist1 And Homeoffense(0, 9).Value <> assist2 And Homeoffense(0, 9).Value <> hpen1check And Homeoffense(0, 9).Value <> hpen2check And Homeoffense(0, 9).Value <> hpen3check And Homeoffense(0, 9).Value <> hpen4check And sound > 0 And Homeoffense(0, 9).Value.substring(0, 1) <> " " And hostatus(9) <> "OUT" Then
-                        sound -= 1 : h10pm += 1 : hoscoresheet(4, 9).Value = h10pm
+                    If Homeoffense(1, 9).Value = ii And Homeoffense(0, 9).Value <> puckcarrier And Homeoffense(0, 9).Value <> assist1 And Homeoffense(0, 9).Value <> assist2 And Homeoffense(0, 9).Value <> hpen1check And Homeoffense(0, 9).Value <> hpen2check And Homeoffense(0, 9).Value <> hpen3check And Homeoffense(0, 9).Value <> hpen4check And skatersleft > 0 And Homeoffense(0, 9).Value.substring(0, 1) <> " " And hostatus(9) <> "OUT" Then
+                        skatersleft -= 1 : h10pm += 1 : hoscoresheet(4, 9).Value = h10pm
                         hoscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : hoscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
                     ' Defense slots on the same line are only reached after all ten offense slots
                     ' have been checked in this pass.
-                    If Homedefense(1, 0).Value = ii And Homedefense(0, 0).Value <> puckcarrier And Homedefense(0, 0).Value <> assist1 And Homedefense(0, 0).Value <> assist2 And Homedefense(0, 0).Value <> hpen1check And Homedefense(0, 0).Value <> hpen2check And Homedefense(0, 0).Value <> hpen3check And Homedefense(0, 0).Value <> hpen4check And sound > 0 And Homedefense(0, 0).Value.substring(0, 1) <> " " And hdstatus(0) <> "OUT" Then
-                        sound -= 1 : h11pm += 1 : hdscoresheet(4, 0).Value = h11pm
+                    If Homedefense(1, 0).Value = ii And Homedefense(0, 0).Value <> puckcarrier And Homedefense(0, 0).Value <> assist1 And Homedefense(0, 0).Value <> assist2 And Homedefense(0, 0).Value <> hpen1check And Homedefense(0, 0).Value <> hpen2check And Homedefense(0, 0).Value <> hpen3check And Homedefense(0, 0).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 0).Value.substring(0, 1) <> " " And hdstatus(0) <> "OUT" Then
+                        skatersleft -= 1 : h11pm += 1 : hdscoresheet(4, 0).Value = h11pm
                         hdscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 1).Value = ii And Homedefense(0, 1).Value <> puckcarrier And Homedefense(0, 1).Value <> assist1 And Homedefense(0, 1).Value <> assist2 And Homedefense(0, 1).Value <> hpen1check And Homedefense(0, 1).Value <> hpen2check And Homedefense(0, 1).Value <> hpen3check And Homedefense(0, 1).Value <> hpen4check And sound > 0 And Homedefense(0, 1).Value.substring(0, 1) <> " " And hdstatus(1) <> "OUT" Then
-                        sound -= 1 : h12pm += 1 : hdscoresheet(4, 1).Value = h12pm
+                    If Homedefense(1, 1).Value = ii And Homedefense(0, 1).Value <> puckcarrier And Homedefense(0, 1).Value <> assist1 And Homedefense(0, 1).Value <> assist2 And Homedefense(0, 1).Value <> hpen1check And Homedefense(0, 1).Value <> hpen2check And Homedefense(0, 1).Value <> hpen3check And Homedefense(0, 1).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 1).Value.substring(0, 1) <> " " And hdstatus(1) <> "OUT" Then
+                        skatersleft -= 1 : h12pm += 1 : hdscoresheet(4, 1).Value = h12pm
                         hdscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 2).Value = ii And Homedefense(0, 2).Value <> puckcarrier And Homedefense(0, 2).Value <> assist1 And Homedefense(0, 2).Value <> assist2 And Homedefense(0, 2).Value <> hpen1check And Homedefense(0, 2).Value <> hpen2check And Homedefense(0, 2).Value <> hpen3check And Homedefense(0, 2).Value <> hpen4check And sound > 0 And Homedefense(0, 2).Value.substring(0, 1) <> " " And hdstatus(2) <> "OUT" Then
-                        sound -= 1 : h13pm += 1 : hdscoresheet(4, 2).Value = h13pm
+                    If Homedefense(1, 2).Value = ii And Homedefense(0, 2).Value <> puckcarrier And Homedefense(0, 2).Value <> assist1 And Homedefense(0, 2).Value <> assist2 And Homedefense(0, 2).Value <> hpen1check And Homedefense(0, 2).Value <> hpen2check And Homedefense(0, 2).Value <> hpen3check And Homedefense(0, 2).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 2).Value.substring(0, 1) <> " " And hdstatus(2) <> "OUT" Then
+                        skatersleft -= 1 : h13pm += 1 : hdscoresheet(4, 2).Value = h13pm
                         hdscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 3).Value = ii And Homedefense(0, 3).Value <> puckcarrier And Homedefense(0, 3).Value <> assist1 And Homedefense(0, 3).Value <> assist2 And Homedefense(0, 3).Value <> hpen1check And Homedefense(0, 3).Value <> hpen2check And Homedefense(0, 3).Value <> hpen3check And Homedefense(0, 3).Value <> hpen4check And sound > 0 And Homedefense(0, 3).Value.substring(0, 1) <> " " And hdstatus(3) <> "OUT" Then
-                        sound -= 1 : h14pm += 1 : hdscoresheet(4, 3).Value = h14pm
+                    If Homedefense(1, 3).Value = ii And Homedefense(0, 3).Value <> puckcarrier And Homedefense(0, 3).Value <> assist1 And Homedefense(0, 3).Value <> assist2 And Homedefense(0, 3).Value <> hpen1check And Homedefense(0, 3).Value <> hpen2check And Homedefense(0, 3).Value <> hpen3check And Homedefense(0, 3).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 3).Value.substring(0, 1) <> " " And hdstatus(3) <> "OUT" Then
+                        skatersleft -= 1 : h14pm += 1 : hdscoresheet(4, 3).Value = h14pm
                         hdscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 4).Value = ii And Homedefense(0, 4).Value <> puckcarrier And Homedefense(0, 4).Value <> assist1 And Homedefense(0, 4).Value <> assist2 And Homedefense(0, 4).Value <> hpen1check And Homedefense(0, 4).Value <> hpen2check And Homedefense(0, 4).Value <> hpen3check And Homedefense(0, 4).Value <> hpen4check And sound > 0 And Homedefense(0, 4).Value.substring(0, 1) <> " " And hdstatus(4) <> "OUT" Then
-                        sound -= 1 : h15pm += 1 : hdscoresheet(4, 4).Value = h15pm
+                    If Homedefense(1, 4).Value = ii And Homedefense(0, 4).Value <> puckcarrier And Homedefense(0, 4).Value <> assist1 And Homedefense(0, 4).Value <> assist2 And Homedefense(0, 4).Value <> hpen1check And Homedefense(0, 4).Value <> hpen2check And Homedefense(0, 4).Value <> hpen3check And Homedefense(0, 4).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 4).Value.substring(0, 1) <> " " And hdstatus(4) <> "OUT" Then
+                        skatersleft -= 1 : h15pm += 1 : hdscoresheet(4, 4).Value = h15pm
                         hdscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 5).Value = ii And Homedefense(0, 5).Value <> puckcarrier And Homedefense(0, 5).Value <> assist1 And Homedefense(0, 5).Value <> assist2 And Homedefense(0, 5).Value <> hpen1check And Homedefense(0, 5).Value <> hpen2check And Homedefense(0, 5).Value <> hpen3check And Homedefense(0, 5).Value <> hpen4check And sound > 0 And Homedefense(0, 5).Value.substring(0, 1) <> " " And hdstatus(5) <> "OUT" Then
-                        sound -= 1 : h16pm += 1 : hdscoresheet(4, 5).Value = h16pm
+                    If Homedefense(1, 5).Value = ii And Homedefense(0, 5).Value <> puckcarrier And Homedefense(0, 5).Value <> assist1 And Homedefense(0, 5).Value <> assist2 And Homedefense(0, 5).Value <> hpen1check And Homedefense(0, 5).Value <> hpen2check And Homedefense(0, 5).Value <> hpen3check And Homedefense(0, 5).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 5).Value.substring(0, 1) <> " " And hdstatus(5) <> "OUT" Then
+                        skatersleft -= 1 : h16pm += 1 : hdscoresheet(4, 5).Value = h16pm
                         hdscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 6).Value = ii And Homedefense(0, 6).Value <> puckcarrier And Homedefense(0, 6).Value <> assist1 And Homedefense(0, 6).Value <> assist2 And Homedefense(0, 6).Value <> hpen1check And Homedefense(0, 6).Value <> hpen2check And Homedefense(0, 6).Value <> hpen3check And Homedefense(0, 6).Value <> hpen4check And sound > 0 And Homedefense(0, 6).Value.substring(0, 1) <> " " And hdstatus(6) <> "OUT" Then
-                        sound -= 1 : h17pm += 1 : hdscoresheet(4, 6).Value = h17pm
+                    If Homedefense(1, 6).Value = ii And Homedefense(0, 6).Value <> puckcarrier And Homedefense(0, 6).Value <> assist1 And Homedefense(0, 6).Value <> assist2 And Homedefense(0, 6).Value <> hpen1check And Homedefense(0, 6).Value <> hpen2check And Homedefense(0, 6).Value <> hpen3check And Homedefense(0, 6).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 6).Value.substring(0, 1) <> " " And hdstatus(6) <> "OUT" Then
+                        skatersleft -= 1 : h17pm += 1 : hdscoresheet(4, 6).Value = h17pm
                         hdscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 7).Value = ii And Homedefense(0, 7).Value <> puckcarrier And Homedefense(0, 7).Value <> assist1 And Homedefense(0, 7).Value <> assist2 And Homedefense(0, 7).Value <> hpen1check And Homedefense(0, 7).Value <> hpen2check And Homedefense(0, 7).Value <> hpen3check And Homedefense(0, 7).Value <> hpen4check And sound > 0 And Homedefense(0, 7).Value.substring(0, 1) <> " " And hdstatus(7) <> "OUT" Then
-                        sound -= 1 : h18pm += 1 : hdscoresheet(4, 7).Value = h18pm
+                    If Homedefense(1, 7).Value = ii And Homedefense(0, 7).Value <> puckcarrier And Homedefense(0, 7).Value <> assist1 And Homedefense(0, 7).Value <> assist2 And Homedefense(0, 7).Value <> hpen1check And Homedefense(0, 7).Value <> hpen2check And Homedefense(0, 7).Value <> hpen3check And Homedefense(0, 7).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 7).Value.substring(0, 1) <> " " And hdstatus(7) <> "OUT" Then
+                        skatersleft -= 1 : h18pm += 1 : hdscoresheet(4, 7).Value = h18pm
                         hdscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 8).Value = ii And Homedefense(0, 8).Value <> puckcarrier And Homedefense(0, 8).Value <> assist1 And Homedefense(0, 8).Value <> assist2 And Homedefense(0, 8).Value <> hpen1check And Homedefense(0, 8).Value <> hpen2check And Homedefense(0, 8).Value <> hpen3check And Homedefense(0, 8).Value <> hpen4check And sound > 0 And Homedefense(0, 8).Value.substring(0, 1) <> " " And hdstatus(8) <> "OUT" Then
-                        sound -= 1 : h19pm += 1 : hdscoresheet(4, 8).Value = h19pm
+                    If Homedefense(1, 8).Value = ii And Homedefense(0, 8).Value <> puckcarrier And Homedefense(0, 8).Value <> assist1 And Homedefense(0, 8).Value <> assist2 And Homedefense(0, 8).Value <> hpen1check And Homedefense(0, 8).Value <> hpen2check And Homedefense(0, 8).Value <> hpen3check And Homedefense(0, 8).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 8).Value.substring(0, 1) <> " " And hdstatus(8) <> "OUT" Then
+                        skatersleft -= 1 : h19pm += 1 : hdscoresheet(4, 8).Value = h19pm
                         hdscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If Homedefense(1, 9).Value = ii And Homedefense(0, 9).Value <> puckcarrier And Homedefense(0, 9).Value <> assist1 And Homedefense(0, 9).Value <> assist2 And Homedefense(0, 9).Value <> hpen1check And Homedefense(0, 9).Value <> hpen2check And Homedefense(0, 9).Value <> hpen3check And Homedefense(0, 9).Value <> hpen4check And sound > 0 And Homedefense(0, 9).Value.substring(0, 1) <> " " And hdstatus(9) <> "OUT" Then
-                        sound -= 1 : h20pm += 1 : hdscoresheet(4, 9).Value = h20pm
+                    If Homedefense(1, 9).Value = ii And Homedefense(0, 9).Value <> puckcarrier And Homedefense(0, 9).Value <> assist1 And Homedefense(0, 9).Value <> assist2 And Homedefense(0, 9).Value <> hpen1check And Homedefense(0, 9).Value <> hpen2check And Homedefense(0, 9).Value <> hpen3check And Homedefense(0, 9).Value <> hpen4check And skatersleft > 0 And Homedefense(0, 9).Value.substring(0, 1) <> " " And hdstatus(9) <> "OUT" Then
+                        skatersleft -= 1 : h20pm += 1 : hdscoresheet(4, 9).Value = h20pm
                         hdscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : hdscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
                     ' Move on to the next line for the next pass.
@@ -1170,231 +1170,231 @@ Partial Public Class GameScreen
             ' goalie's visibility (vgk) and the visitor penalties whose times match no home
             ' penalty.
             If period = 4 And TeamSelect.ComboBox4.SelectedIndex = 2 Then
-                sound = 4
+                skatersleft = 4
             ElseIf period = 4 And TeamSelect.ComboBox4.SelectedIndex = 3 Then
-                sound = 3
-            Else : sound = 5
+                skatersleft = 3
+            Else : skatersleft = 5
             End If
             ' A hidden visitor goalie adds one skater to be charged.
-            If Not vgk.Visible Then sound += 1
+            If Not vgk.Visible Then skatersleft += 1
             ' Visitor penalties with a time equal to any home penalty time are treated as
             ' offsetting and do not lower the count.
-            If vpen1time <> "00:00" And vpen1time <> hpen1time And vpen1time <> hpen2time And vpen1time <> hpen3time And vpen1time <> hpen4time Then sound -= 1
-            If vpen2time <> "00:00" And vpen2time <> hpen1time And vpen2time <> hpen2time And vpen2time <> hpen3time And vpen2time <> hpen4time Then sound -= 1
-            If vpen3time <> "00:00" And vpen3time <> hpen1time And vpen3time <> hpen2time And vpen3time <> hpen3time And vpen3time <> hpen4time Then sound -= 1
-            If vpen4time <> "00:00" And vpen4time <> hpen1time And vpen4time <> hpen2time And vpen4time <> hpen3time And vpen4time <> hpen4time Then sound -= 1
+            If vpen1time <> "00:00" And vpen1time <> hpen1time And vpen1time <> hpen2time And vpen1time <> hpen3time And vpen1time <> hpen4time Then skatersleft -= 1
+            If vpen2time <> "00:00" And vpen2time <> hpen1time And vpen2time <> hpen2time And vpen2time <> hpen3time And vpen2time <> hpen4time Then skatersleft -= 1
+            If vpen3time <> "00:00" And vpen3time <> hpen1time And vpen3time <> hpen2time And vpen3time <> hpen3time And vpen3time <> hpen4time Then skatersleft -= 1
+            If vpen4time <> "00:00" And vpen4time <> hpen1time And vpen4time <> hpen2time And vpen4time <> hpen3time And vpen4time <> hpen4time Then skatersleft -= 1
             ' After this floor the count is at least 3. The passdefender step below takes at most
             ' one, so the visitor loop always runs and charges at least two more visitors.
-            If sound < 3 Then sound = 3
+            If skatersleft < 3 Then skatersleft = 3
             ' passdefender is charged -1 first and sets the starting line ii. If passdefender
             ' matches no visitor slot, the count is not reduced here, and ii keeps whatever value
             ' the home loop left it at.
             If passdefender = visitordefense(0, 0).Value Then
                 ii = visitordefense(1, 0).Value
-                sound -= 1
+                skatersleft -= 1
                 v11pm -= 1
                 vdscoresheet(4, 0).Value = v11pm
                 vdscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 1).Value Then
                 ii = visitordefense(1, 1).Value
-                sound -= 1
+                skatersleft -= 1
                 v12pm -= 1
                 vdscoresheet(4, 1).Value = v12pm
                 vdscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 2).Value Then
                 ii = visitordefense(1, 2).Value
-                sound -= 1
+                skatersleft -= 1
                 v13pm -= 1
                 vdscoresheet(4, 2).Value = v13pm
                 vdscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 3).Value Then
                 ii = visitordefense(1, 3).Value
-                sound -= 1
+                skatersleft -= 1
                 v14pm -= 1
                 vdscoresheet(4, 3).Value = v14pm
                 vdscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 4).Value Then
                 ii = visitordefense(1, 4).Value
-                sound -= 1
+                skatersleft -= 1
                 v15pm -= 1
                 vdscoresheet(4, 4).Value = v15pm
                 vdscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 5).Value Then
                 ii = visitordefense(1, 5).Value
-                sound -= 1
+                skatersleft -= 1
                 v16pm -= 1
                 vdscoresheet(4, 5).Value = v16pm
                 vdscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 6).Value Then
                 ii = visitordefense(1, 6).Value
-                sound -= 1
+                skatersleft -= 1
                 v17pm -= 1
                 vdscoresheet(4, 6).Value = v17pm
                 vdscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 7).Value Then
                 ii = visitordefense(1, 7).Value
-                sound -= 1
+                skatersleft -= 1
                 v18pm -= 1
                 vdscoresheet(4, 7).Value = v18pm
                 vdscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 8).Value Then
                 ii = visitordefense(1, 8).Value
-                sound -= 1
+                skatersleft -= 1
                 v19pm -= 1
                 vdscoresheet(4, 8).Value = v19pm
                 vdscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitordefense(0, 9).Value Then
                 ii = visitordefense(1, 9).Value
-                sound -= 1
+                skatersleft -= 1
                 v20pm -= 1
                 vdscoresheet(4, 9).Value = v20pm
                 vdscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 0).Value Then
                 ii = visitoroffense(1, 0).Value
-                sound -= 1
+                skatersleft -= 1
                 v1pm -= 1
                 voscoresheet(4, 0).Value = v1pm
                 voscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 1).Value Then
                 ii = visitoroffense(1, 1).Value
-                sound -= 1
+                skatersleft -= 1
                 v2pm -= 1
                 voscoresheet(4, 1).Value = v2pm
                 voscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 2).Value Then
                 ii = visitoroffense(1, 2).Value
-                sound -= 1
+                skatersleft -= 1
                 v3pm -= 1
                 voscoresheet(4, 2).Value = v3pm
                 voscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 3).Value Then
                 ii = visitoroffense(1, 3).Value
-                sound -= 1
+                skatersleft -= 1
                 v4pm -= 1
                 voscoresheet(4, 3).Value = v4pm
                 voscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 4).Value Then
                 ii = visitoroffense(1, 4).Value
-                sound -= 1
+                skatersleft -= 1
                 v5pm -= 1
                 voscoresheet(4, 4).Value = v5pm
                 voscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 5).Value Then
                 ii = visitoroffense(1, 5).Value
-                sound -= 1
+                skatersleft -= 1
                 v6pm -= 1
                 voscoresheet(4, 5).Value = v6pm
                 voscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 6).Value Then
                 ii = visitoroffense(1, 6).Value
-                sound -= 1
+                skatersleft -= 1
                 v7pm -= 1
                 voscoresheet(4, 6).Value = v7pm
                 voscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 7).Value Then
                 ii = visitoroffense(1, 7).Value
-                sound -= 1
+                skatersleft -= 1
                 v8pm -= 1
                 voscoresheet(4, 7).Value = v8pm
                 voscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 8).Value Then
                 ii = visitoroffense(1, 8).Value
-                sound -= 1
+                skatersleft -= 1
                 v9pm -= 1
                 voscoresheet(4, 8).Value = v9pm
                 voscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             ElseIf passdefender = visitoroffense(0, 9).Value Then
                 ii = visitoroffense(1, 9).Value
-                sound -= 1
+                skatersleft -= 1
                 v10pm -= 1
                 voscoresheet(4, 9).Value = v10pm
                 voscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
             End If
             ' The same line-by-line cycle as the home loop, but it subtracts one from each
             ' eligible visitor's plus-minus.
-            If sound <> Nothing Then
-                Do While sound <> Nothing
+            If skatersleft <> Nothing Then
+                Do While skatersleft <> Nothing
                     ' Visitor eligibility mirrors the home rules. It uses vpen1check to vpen4check
                     ' and vostatus or vdstatus, and also skips passdefender, who was already
                     ' charged above.
-                    If visitoroffense(1, 0).Value = ii And visitoroffense(0, 0).Value <> puckcarrier And visitoroffense(0, 0).Value <> assist1 And visitoroffense(0, 0).Value <> assist2 And visitoroffense(0, 0).Value <> vpen1check And visitoroffense(0, 0).Value <> vpen2check And visitoroffense(0, 0).Value <> vpen3check And visitoroffense(0, 0).Value <> vpen4check And sound > 0 And visitoroffense(0, 0).Value <> passdefender And visitoroffense(0, 0).Value.substring(0, 1) <> " " And vostatus(0) <> "OUT" Then
-                        sound -= 1 : v1pm -= 1 : voscoresheet(4, 0).Value = v1pm
+                    If visitoroffense(1, 0).Value = ii And visitoroffense(0, 0).Value <> puckcarrier And visitoroffense(0, 0).Value <> assist1 And visitoroffense(0, 0).Value <> assist2 And visitoroffense(0, 0).Value <> vpen1check And visitoroffense(0, 0).Value <> vpen2check And visitoroffense(0, 0).Value <> vpen3check And visitoroffense(0, 0).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 0).Value <> passdefender And visitoroffense(0, 0).Value.substring(0, 1) <> " " And vostatus(0) <> "OUT" Then
+                        skatersleft -= 1 : v1pm -= 1 : voscoresheet(4, 0).Value = v1pm
                         voscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 1).Value = ii And visitoroffense(0, 1).Value <> puckcarrier And visitoroffense(0, 1).Value <> assist1 And visitoroffense(0, 1).Value <> assist2 And visitoroffense(0, 1).Value <> vpen1check And visitoroffense(0, 1).Value <> vpen2check And visitoroffense(0, 1).Value <> vpen3check And visitoroffense(0, 1).Value <> vpen4check And sound > 0 And visitoroffense(0, 1).Value <> passdefender And visitoroffense(0, 1).Value.substring(0, 1) <> " " And vostatus(1) <> "OUT" Then
-                        sound -= 1 : v2pm -= 1 : voscoresheet(4, 1).Value = v2pm
+                    If visitoroffense(1, 1).Value = ii And visitoroffense(0, 1).Value <> puckcarrier And visitoroffense(0, 1).Value <> assist1 And visitoroffense(0, 1).Value <> assist2 And visitoroffense(0, 1).Value <> vpen1check And visitoroffense(0, 1).Value <> vpen2check And visitoroffense(0, 1).Value <> vpen3check And visitoroffense(0, 1).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 1).Value <> passdefender And visitoroffense(0, 1).Value.substring(0, 1) <> " " And vostatus(1) <> "OUT" Then
+                        skatersleft -= 1 : v2pm -= 1 : voscoresheet(4, 1).Value = v2pm
                         voscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 2).Value = ii And visitoroffense(0, 2).Value <> puckcarrier And visitoroffense(0, 2).Value <> assist1 And visitoroffense(0, 2).Value <> assist2 And visitoroffense(0, 2).Value <> vpen1check And visitoroffense(0, 2).Value <> vpen2check And visitoroffense(0, 2).Value <> vpen3check And visitoroffense(0, 2).Value <> vpen4check And sound > 0 And visitoroffense(0, 2).Value <> passdefender And visitoroffense(0, 2).Value.substring(0, 1) <> " " And vostatus(2) <> "OUT" Then
-                        sound -= 1 : v3pm -= 1 : voscoresheet(4, 2).Value = v3pm
+                    If visitoroffense(1, 2).Value = ii And visitoroffense(0, 2).Value <> puckcarrier And visitoroffense(0, 2).Value <> assist1 And visitoroffense(0, 2).Value <> assist2 And visitoroffense(0, 2).Value <> vpen1check And visitoroffense(0, 2).Value <> vpen2check And visitoroffense(0, 2).Value <> vpen3check And visitoroffense(0, 2).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 2).Value <> passdefender And visitoroffense(0, 2).Value.substring(0, 1) <> " " And vostatus(2) <> "OUT" Then
+                        skatersleft -= 1 : v3pm -= 1 : voscoresheet(4, 2).Value = v3pm
                         voscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 3).Value = ii And visitoroffense(0, 3).Value <> puckcarrier And visitoroffense(0, 3).Value <> assist1 And visitoroffense(0, 3).Value <> assist2 And visitoroffense(0, 3).Value <> vpen1check And visitoroffense(0, 3).Value <> vpen2check And visitoroffense(0, 3).Value <> vpen3check And visitoroffense(0, 3).Value <> vpen4check And sound > 0 And visitoroffense(0, 3).Value <> passdefender And visitoroffense(0, 3).Value.substring(0, 1) <> " " And vostatus(3) <> "OUT" Then
-                        sound -= 1 : v4pm -= 1 : voscoresheet(4, 3).Value = v4pm
+                    If visitoroffense(1, 3).Value = ii And visitoroffense(0, 3).Value <> puckcarrier And visitoroffense(0, 3).Value <> assist1 And visitoroffense(0, 3).Value <> assist2 And visitoroffense(0, 3).Value <> vpen1check And visitoroffense(0, 3).Value <> vpen2check And visitoroffense(0, 3).Value <> vpen3check And visitoroffense(0, 3).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 3).Value <> passdefender And visitoroffense(0, 3).Value.substring(0, 1) <> " " And vostatus(3) <> "OUT" Then
+                        skatersleft -= 1 : v4pm -= 1 : voscoresheet(4, 3).Value = v4pm
                         voscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 4).Value = ii And visitoroffense(0, 4).Value <> puckcarrier And visitoroffense(0, 4).Value <> assist1 And visitoroffense(0, 4).Value <> assist2 And visitoroffense(0, 4).Value <> vpen1check And visitoroffense(0, 4).Value <> vpen2check And visitoroffense(0, 4).Value <> vpen3check And visitoroffense(0, 4).Value <> vpen4check And sound > 0 And visitoroffense(0, 4).Value <> passdefender And visitoroffense(0, 4).Value.substring(0, 1) <> " " And vostatus(4) <> "OUT" Then
-                        sound -= 1 : v5pm -= 1 : voscoresheet(4, 4).Value = v5pm
+                    If visitoroffense(1, 4).Value = ii And visitoroffense(0, 4).Value <> puckcarrier And visitoroffense(0, 4).Value <> assist1 And visitoroffense(0, 4).Value <> assist2 And visitoroffense(0, 4).Value <> vpen1check And visitoroffense(0, 4).Value <> vpen2check And visitoroffense(0, 4).Value <> vpen3check And visitoroffense(0, 4).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 4).Value <> passdefender And visitoroffense(0, 4).Value.substring(0, 1) <> " " And vostatus(4) <> "OUT" Then
+                        skatersleft -= 1 : v5pm -= 1 : voscoresheet(4, 4).Value = v5pm
                         voscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 5).Value = ii And visitoroffense(0, 5).Value <> puckcarrier And visitoroffense(0, 5).Value <> assist1 And visitoroffense(0, 5).Value <> assist2 And visitoroffense(0, 5).Value <> vpen1check And visitoroffense(0, 5).Value <> vpen2check And visitoroffense(0, 5).Value <> vpen3check And visitoroffense(0, 5).Value <> vpen4check And sound > 0 And visitoroffense(0, 5).Value <> passdefender And visitoroffense(0, 5).Value.substring(0, 1) <> " " And vostatus(5) <> "OUT" Then
-                        sound -= 1 : v6pm -= 1 : voscoresheet(4, 5).Value = v6pm
+                    If visitoroffense(1, 5).Value = ii And visitoroffense(0, 5).Value <> puckcarrier And visitoroffense(0, 5).Value <> assist1 And visitoroffense(0, 5).Value <> assist2 And visitoroffense(0, 5).Value <> vpen1check And visitoroffense(0, 5).Value <> vpen2check And visitoroffense(0, 5).Value <> vpen3check And visitoroffense(0, 5).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 5).Value <> passdefender And visitoroffense(0, 5).Value.substring(0, 1) <> " " And vostatus(5) <> "OUT" Then
+                        skatersleft -= 1 : v6pm -= 1 : voscoresheet(4, 5).Value = v6pm
                         voscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 6).Value = ii And visitoroffense(0, 6).Value <> puckcarrier And visitoroffense(0, 6).Value <> assist1 And visitoroffense(0, 6).Value <> assist2 And visitoroffense(0, 6).Value <> vpen1check And visitoroffense(0, 6).Value <> vpen2check And visitoroffense(0, 6).Value <> vpen3check And visitoroffense(0, 6).Value <> vpen4check And sound > 0 And visitoroffense(0, 6).Value <> passdefender And visitoroffense(0, 6).Value.substring(0, 1) <> " " And vostatus(6) <> "OUT" Then
-                        sound -= 1 : v7pm -= 1 : voscoresheet(4, 6).Value = v7pm
+                    If visitoroffense(1, 6).Value = ii And visitoroffense(0, 6).Value <> puckcarrier And visitoroffense(0, 6).Value <> assist1 And visitoroffense(0, 6).Value <> assist2 And visitoroffense(0, 6).Value <> vpen1check And visitoroffense(0, 6).Value <> vpen2check And visitoroffense(0, 6).Value <> vpen3check And visitoroffense(0, 6).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 6).Value <> passdefender And visitoroffense(0, 6).Value.substring(0, 1) <> " " And vostatus(6) <> "OUT" Then
+                        skatersleft -= 1 : v7pm -= 1 : voscoresheet(4, 6).Value = v7pm
                         voscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 7).Value = ii And visitoroffense(0, 7).Value <> puckcarrier And visitoroffense(0, 7).Value <> assist1 And visitoroffense(0, 7).Value <> assist2 And visitoroffense(0, 7).Value <> vpen1check And visitoroffense(0, 7).Value <> vpen2check And visitoroffense(0, 7).Value <> vpen3check And visitoroffense(0, 7).Value <> vpen4check And sound > 0 And visitoroffense(0, 7).Value <> passdefender And visitoroffense(0, 7).Value.substring(0, 1) <> " " And vostatus(7) <> "OUT" Then
-                        sound -= 1 : v8pm -= 1 : voscoresheet(4, 7).Value = v8pm
+                    If visitoroffense(1, 7).Value = ii And visitoroffense(0, 7).Value <> puckcarrier And visitoroffense(0, 7).Value <> assist1 And visitoroffense(0, 7).Value <> assist2 And visitoroffense(0, 7).Value <> vpen1check And visitoroffense(0, 7).Value <> vpen2check And visitoroffense(0, 7).Value <> vpen3check And visitoroffense(0, 7).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 7).Value <> passdefender And visitoroffense(0, 7).Value.substring(0, 1) <> " " And vostatus(7) <> "OUT" Then
+                        skatersleft -= 1 : v8pm -= 1 : voscoresheet(4, 7).Value = v8pm
                         voscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 8).Value = ii And visitoroffense(0, 8).Value <> puckcarrier And visitoroffense(0, 8).Value <> assist1 And visitoroffense(0, 8).Value <> assist2 And visitoroffense(0, 8).Value <> vpen1check And visitoroffense(0, 8).Value <> vpen2check And visitoroffense(0, 8).Value <> vpen3check And visitoroffense(0, 8).Value <> vpen4check And sound > 0 And visitoroffense(0, 8).Value <> passdefender And visitoroffense(0, 8).Value.substring(0, 1) <> " " And vostatus(8) <> "OUT" Then
-                        sound -= 1 : v9pm -= 1 : voscoresheet(4, 8).Value = v9pm
+                    If visitoroffense(1, 8).Value = ii And visitoroffense(0, 8).Value <> puckcarrier And visitoroffense(0, 8).Value <> assist1 And visitoroffense(0, 8).Value <> assist2 And visitoroffense(0, 8).Value <> vpen1check And visitoroffense(0, 8).Value <> vpen2check And visitoroffense(0, 8).Value <> vpen3check And visitoroffense(0, 8).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 8).Value <> passdefender And visitoroffense(0, 8).Value.substring(0, 1) <> " " And vostatus(8) <> "OUT" Then
+                        skatersleft -= 1 : v9pm -= 1 : voscoresheet(4, 8).Value = v9pm
                         voscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 9).Value = ii And visitoroffense(0, 9).Value <> puckcarrier And visitoroffense(0, 9).Value <> assist1 And visitoroffense(0, 9).Value <> assist2 And visitoroffense(0, 9).Value <> vpen1check And visitoroffense(0, 9).Value <> vpen2check And visitoroffense(0, 9).Value <> vpen3check And visitoroffense(0, 9).Value <> vpen4check And sound > 0 And visitoroffense(0, 9).Value <> passdefender And visitoroffense(0, 9).Value.substring(0, 1) <> " " And vostatus(9) <> "OUT" Then
-                        sound -= 1 : v10pm -= 1 : voscoresheet(4, 9).Value = v10pm
+                    If visitoroffense(1, 9).Value = ii And visitoroffense(0, 9).Value <> puckcarrier And visitoroffense(0, 9).Value <> assist1 And visitoroffense(0, 9).Value <> assist2 And visitoroffense(0, 9).Value <> vpen1check And visitoroffense(0, 9).Value <> vpen2check And visitoroffense(0, 9).Value <> vpen3check And visitoroffense(0, 9).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 9).Value <> passdefender And visitoroffense(0, 9).Value.substring(0, 1) <> " " And vostatus(9) <> "OUT" Then
+                        skatersleft -= 1 : v10pm -= 1 : voscoresheet(4, 9).Value = v10pm
                         voscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : voscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 0).Value = ii And visitordefense(0, 0).Value <> puckcarrier And visitordefense(0, 0).Value <> assist1 And visitordefense(0, 0).Value <> assist2 And visitordefense(0, 0).Value <> vpen1check And visitordefense(0, 0).Value <> vpen2check And visitordefense(0, 0).Value <> vpen3check And visitordefense(0, 0).Value <> vpen4check And sound > 0 And visitordefense(0, 0).Value <> passdefender And visitordefense(0, 0).Value.substring(0, 1) <> " " And vdstatus(0) <> "OUT" Then
-                        sound -= 1 : v11pm -= 1 : vdscoresheet(4, 0).Value = v11pm
+                    If visitordefense(1, 0).Value = ii And visitordefense(0, 0).Value <> puckcarrier And visitordefense(0, 0).Value <> assist1 And visitordefense(0, 0).Value <> assist2 And visitordefense(0, 0).Value <> vpen1check And visitordefense(0, 0).Value <> vpen2check And visitordefense(0, 0).Value <> vpen3check And visitordefense(0, 0).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 0).Value <> passdefender And visitordefense(0, 0).Value.substring(0, 1) <> " " And vdstatus(0) <> "OUT" Then
+                        skatersleft -= 1 : v11pm -= 1 : vdscoresheet(4, 0).Value = v11pm
                         vdscoresheet.Rows(0).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 1).Value = ii And visitordefense(0, 1).Value <> puckcarrier And visitordefense(0, 1).Value <> assist1 And visitordefense(0, 1).Value <> assist2 And visitordefense(0, 1).Value <> vpen1check And visitordefense(0, 1).Value <> vpen2check And visitordefense(0, 1).Value <> vpen3check And visitordefense(0, 1).Value <> vpen4check And sound > 0 And visitordefense(0, 1).Value <> passdefender And visitordefense(0, 1).Value.substring(0, 1) <> " " And vdstatus(1) <> "OUT" Then
-                        sound -= 1 : v12pm -= 1 : vdscoresheet(4, 1).Value = v12pm
+                    If visitordefense(1, 1).Value = ii And visitordefense(0, 1).Value <> puckcarrier And visitordefense(0, 1).Value <> assist1 And visitordefense(0, 1).Value <> assist2 And visitordefense(0, 1).Value <> vpen1check And visitordefense(0, 1).Value <> vpen2check And visitordefense(0, 1).Value <> vpen3check And visitordefense(0, 1).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 1).Value <> passdefender And visitordefense(0, 1).Value.substring(0, 1) <> " " And vdstatus(1) <> "OUT" Then
+                        skatersleft -= 1 : v12pm -= 1 : vdscoresheet(4, 1).Value = v12pm
                         vdscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 2).Value = ii And visitordefense(0, 2).Value <> puckcarrier And visitordefense(0, 2).Value <> assist1 And visitordefense(0, 2).Value <> assist2 And visitordefense(0, 2).Value <> vpen1check And visitordefense(0, 2).Value <> vpen2check And visitordefense(0, 2).Value <> vpen3check And visitordefense(0, 2).Value <> vpen4check And sound > 0 And visitordefense(0, 2).Value <> passdefender And visitordefense(0, 2).Value.substring(0, 1) <> " " And vdstatus(2) <> "OUT" Then
-                        sound -= 1 : v13pm -= 1 : vdscoresheet(4, 2).Value = v13pm
+                    If visitordefense(1, 2).Value = ii And visitordefense(0, 2).Value <> puckcarrier And visitordefense(0, 2).Value <> assist1 And visitordefense(0, 2).Value <> assist2 And visitordefense(0, 2).Value <> vpen1check And visitordefense(0, 2).Value <> vpen2check And visitordefense(0, 2).Value <> vpen3check And visitordefense(0, 2).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 2).Value <> passdefender And visitordefense(0, 2).Value.substring(0, 1) <> " " And vdstatus(2) <> "OUT" Then
+                        skatersleft -= 1 : v13pm -= 1 : vdscoresheet(4, 2).Value = v13pm
                         vdscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 3).Value = ii And visitordefense(0, 3).Value <> puckcarrier And visitordefense(0, 3).Value <> assist1 And visitordefense(0, 3).Value <> assist2 And visitordefense(0, 3).Value <> vpen1check And visitordefense(0, 3).Value <> vpen2check And visitordefense(0, 3).Value <> vpen3check And visitordefense(0, 3).Value <> vpen4check And sound > 0 And visitordefense(0, 3).Value <> passdefender And visitordefense(0, 3).Value.substring(0, 1) <> " " And vdstatus(3) <> "OUT" Then
-                        sound -= 1 : v14pm -= 1 : vdscoresheet(4, 3).Value = v14pm
+                    If visitordefense(1, 3).Value = ii And visitordefense(0, 3).Value <> puckcarrier And visitordefense(0, 3).Value <> assist1 And visitordefense(0, 3).Value <> assist2 And visitordefense(0, 3).Value <> vpen1check And visitordefense(0, 3).Value <> vpen2check And visitordefense(0, 3).Value <> vpen3check And visitordefense(0, 3).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 3).Value <> passdefender And visitordefense(0, 3).Value.substring(0, 1) <> " " And vdstatus(3) <> "OUT" Then
+                        skatersleft -= 1 : v14pm -= 1 : vdscoresheet(4, 3).Value = v14pm
                         vdscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 4).Value = ii And visitordefense(0, 4).Value <> puckcarrier And visitordefense(0, 4).Value <> assist1 And visitordefense(0, 4).Value <> assist2 And visitordefense(0, 4).Value <> vpen1check And visitordefense(0, 4).Value <> vpen2check And visitordefense(0, 4).Value <> vpen3check And visitordefense(0, 4).Value <> vpen4check And sound > 0 And visitordefense(0, 4).Value <> passdefender And visitordefense(0, 4).Value.substring(0, 1) <> " " And vdstatus(4) <> "OUT" Then
-                        sound -= 1 : v15pm -= 1 : vdscoresheet(4, 4).Value = v15pm
+                    If visitordefense(1, 4).Value = ii And visitordefense(0, 4).Value <> puckcarrier And visitordefense(0, 4).Value <> assist1 And visitordefense(0, 4).Value <> assist2 And visitordefense(0, 4).Value <> vpen1check And visitordefense(0, 4).Value <> vpen2check And visitordefense(0, 4).Value <> vpen3check And visitordefense(0, 4).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 4).Value <> passdefender And visitordefense(0, 4).Value.substring(0, 1) <> " " And vdstatus(4) <> "OUT" Then
+                        skatersleft -= 1 : v15pm -= 1 : vdscoresheet(4, 4).Value = v15pm
                         vdscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 5).Value = ii And visitordefense(0, 5).Value <> puckcarrier And visitordefense(0, 5).Value <> assist1 And visitordefense(0, 5).Value <> assist2 And visitordefense(0, 5).Value <> vpen1check And visitordefense(0, 5).Value <> vpen2check And visitordefense(0, 5).Value <> vpen3check And visitordefense(0, 5).Value <> vpen4check And sound > 0 And visitordefense(0, 5).Value <> passdefender And visitordefense(0, 5).Value.substring(0, 1) <> " " And vdstatus(5) <> "OUT" Then
-                        sound -= 1 : v16pm -= 1 : vdscoresheet(4, 5).Value = v16pm
+                    If visitordefense(1, 5).Value = ii And visitordefense(0, 5).Value <> puckcarrier And visitordefense(0, 5).Value <> assist1 And visitordefense(0, 5).Value <> assist2 And visitordefense(0, 5).Value <> vpen1check And visitordefense(0, 5).Value <> vpen2check And visitordefense(0, 5).Value <> vpen3check And visitordefense(0, 5).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 5).Value <> passdefender And visitordefense(0, 5).Value.substring(0, 1) <> " " And vdstatus(5) <> "OUT" Then
+                        skatersleft -= 1 : v16pm -= 1 : vdscoresheet(4, 5).Value = v16pm
                         vdscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 6).Value = ii And visitordefense(0, 6).Value <> puckcarrier And visitordefense(0, 6).Value <> assist1 And visitordefense(0, 6).Value <> assist2 And visitordefense(0, 6).Value <> vpen1check And visitordefense(0, 6).Value <> vpen2check And visitordefense(0, 6).Value <> vpen3check And visitordefense(0, 6).Value <> vpen4check And sound > 0 And visitordefense(0, 6).Value <> passdefender And visitordefense(0, 6).Value.substring(0, 1) <> " " And vdstatus(6) <> "OUT" Then
-                        sound -= 1 : v17pm -= 1 : vdscoresheet(4, 6).Value = v17pm
+                    If visitordefense(1, 6).Value = ii And visitordefense(0, 6).Value <> puckcarrier And visitordefense(0, 6).Value <> assist1 And visitordefense(0, 6).Value <> assist2 And visitordefense(0, 6).Value <> vpen1check And visitordefense(0, 6).Value <> vpen2check And visitordefense(0, 6).Value <> vpen3check And visitordefense(0, 6).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 6).Value <> passdefender And visitordefense(0, 6).Value.substring(0, 1) <> " " And vdstatus(6) <> "OUT" Then
+                        skatersleft -= 1 : v17pm -= 1 : vdscoresheet(4, 6).Value = v17pm
                         vdscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 7).Value = ii And visitordefense(0, 7).Value <> puckcarrier And visitordefense(0, 7).Value <> assist1 And visitordefense(0, 7).Value <> assist2 And visitordefense(0, 7).Value <> vpen1check And visitordefense(0, 7).Value <> vpen2check And visitordefense(0, 7).Value <> vpen3check And visitordefense(0, 7).Value <> vpen4check And sound > 0 And visitordefense(0, 7).Value <> passdefender And visitordefense(0, 7).Value.substring(0, 1) <> " " And vdstatus(7) <> "OUT" Then
-                        sound -= 1 : v18pm -= 1 : vdscoresheet(4, 7).Value = v18pm
+                    If visitordefense(1, 7).Value = ii And visitordefense(0, 7).Value <> puckcarrier And visitordefense(0, 7).Value <> assist1 And visitordefense(0, 7).Value <> assist2 And visitordefense(0, 7).Value <> vpen1check And visitordefense(0, 7).Value <> vpen2check And visitordefense(0, 7).Value <> vpen3check And visitordefense(0, 7).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 7).Value <> passdefender And visitordefense(0, 7).Value.substring(0, 1) <> " " And vdstatus(7) <> "OUT" Then
+                        skatersleft -= 1 : v18pm -= 1 : vdscoresheet(4, 7).Value = v18pm
                         vdscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 8).Value = ii And visitordefense(0, 8).Value <> puckcarrier And visitordefense(0, 8).Value <> assist1 And visitordefense(0, 8).Value <> assist2 And visitordefense(0, 8).Value <> vpen1check And visitordefense(0, 8).Value <> vpen2check And visitordefense(0, 8).Value <> vpen3check And visitordefense(0, 8).Value <> vpen4check And sound > 0 And visitordefense(0, 8).Value <> passdefender And visitordefense(0, 8).Value.substring(0, 1) <> " " And vdstatus(8) <> "OUT" Then
-                        sound -= 1 : v19pm -= 1 : vdscoresheet(4, 8).Value = v19pm
+                    If visitordefense(1, 8).Value = ii And visitordefense(0, 8).Value <> puckcarrier And visitordefense(0, 8).Value <> assist1 And visitordefense(0, 8).Value <> assist2 And visitordefense(0, 8).Value <> vpen1check And visitordefense(0, 8).Value <> vpen2check And visitordefense(0, 8).Value <> vpen3check And visitordefense(0, 8).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 8).Value <> passdefender And visitordefense(0, 8).Value.substring(0, 1) <> " " And vdstatus(8) <> "OUT" Then
+                        skatersleft -= 1 : v19pm -= 1 : vdscoresheet(4, 8).Value = v19pm
                         vdscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 9).Value = ii And visitordefense(0, 9).Value <> puckcarrier And visitordefense(0, 9).Value <> assist1 And visitordefense(0, 9).Value <> assist2 And visitordefense(0, 9).Value <> vpen1check And visitordefense(0, 9).Value <> vpen2check And visitordefense(0, 9).Value <> vpen3check And visitordefense(0, 9).Value <> vpen4check And sound > 0 And visitordefense(0, 9).Value <> passdefender And visitordefense(0, 9).Value.substring(0, 1) <> " " And vdstatus(9) <> "OUT" Then
-                        sound -= 1 : v20pm -= 1 : vdscoresheet(4, 9).Value = v20pm
+                    If visitordefense(1, 9).Value = ii And visitordefense(0, 9).Value <> puckcarrier And visitordefense(0, 9).Value <> assist1 And visitordefense(0, 9).Value <> assist2 And visitordefense(0, 9).Value <> vpen1check And visitordefense(0, 9).Value <> vpen2check And visitordefense(0, 9).Value <> vpen3check And visitordefense(0, 9).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 9).Value <> passdefender And visitordefense(0, 9).Value.substring(0, 1) <> " " And vdstatus(9) <> "OUT" Then
+                        skatersleft -= 1 : v20pm -= 1 : vdscoresheet(4, 9).Value = v20pm
                         vdscoresheet.Rows(9).DefaultCellStyle.ForeColor = Color.LightYellow : vdscoresheet.Rows(9).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
                     ii += 1

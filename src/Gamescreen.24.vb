@@ -1009,23 +1009,23 @@ Partial Public Class GameScreen
         If VPOWERPLAY = False And VPOWERPLAY2 = False Then
             ' Plus/minus applies only when neither VPOWERPLAY flag is set. A short-handed visitor
             ' goal, scored during a home power play, is still counted here.
-            Dim pmexpire As Integer
+            Dim skatersleft As Integer
             Dim i As Integer
-            ' pmexpire starts as the number of visiting skaters to credit. It is 5 by default, 4
+            ' skatersleft starts as the number of visiting skaters to credit. It is 5 by default, 4
             ' in period 4 when ComboBox4 on TeamSelect has index 2, and 3 in period 4 when that
             ' index is 3.
             If period = 4 And TeamSelect.ComboBox4.SelectedIndex = 2 Then
-                pmexpire = 4
+                skatersleft = 4
             ElseIf period = 4 And TeamSelect.ComboBox4.SelectedIndex = 3 Then
-                pmexpire = 3
+                skatersleft = 3
             Else
-                pmexpire = 5
+                skatersleft = 5
 
             End If
 
             ' One more skater is counted whenever vgk is not visible.
             If vgk.Visible = False Then
-                pmexpire += 1
+                skatersleft += 1
             End If
 
             ' A running visitor penalty lowers the count by one unless its time equals any of the
@@ -1035,231 +1035,231 @@ Partial Public Class GameScreen
             ' visitor timers "1:45" and "00:00" and no home timer at "1:45", the count goes from 5
             ' to 4.
             If vpen1time <> "00:00" And vpen1time <> hpen1time And vpen1time <> hpen2time And vpen1time <> hpen3time And vpen1time <> hpen4time Then
-                pmexpire -= 1
+                skatersleft -= 1
             End If
             If vpen2time <> "00:00" And vpen2time <> hpen1time And vpen2time <> hpen2time And vpen2time <> hpen3time And vpen2time <> hpen4time Then
-                pmexpire -= 1
+                skatersleft -= 1
             End If
             If vpen3time <> "00:00" And vpen3time <> hpen1time And vpen3time <> hpen2time And vpen3time <> hpen3time And vpen3time <> hpen4time Then
-                pmexpire -= 1
+                skatersleft -= 1
             End If
             If vpen4time <> "00:00" And vpen4time <> hpen1time And vpen4time <> hpen2time And vpen4time <> hpen3time And vpen4time <> hpen4time Then
-                pmexpire -= 1
+                skatersleft -= 1
             End If
             ' The floor of 3 means the scorer and two assisters, who each take one below, can
             ' never push the count under zero before the search loop. Penalties therefore stop
             ' lowering the count once it reaches 3, so three unmatched visitor penalties give the
             ' same result as two.
-            If pmexpire < 3 Then
-                pmexpire = 3
+            If skatersleft < 3 Then
+                skatersleft = 3
             End If
             ' i takes the scorer's line number from column 1 of the matched row, so that column
             ' must convert to Integer. If puckcarrier matches no row, i stays 0 and nothing is
-            ' taken from pmexpire.
+            ' taken from skatersleft.
             If puckcarrier = visitordefense(0, 0).Value Then
                 i = visitordefense(1, 0).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v11pm += 1
                 vdscoresheet(4, 0).Value = v11pm
             ElseIf puckcarrier = visitordefense(0, 1).Value Then
                 i = visitordefense(1, 1).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v12pm += 1
                 vdscoresheet(4, 1).Value = v12pm
             ElseIf puckcarrier = visitordefense(0, 2).Value Then
                 i = visitordefense(1, 2).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v13pm += 1
                 vdscoresheet(4, 2).Value = v13pm
             ElseIf puckcarrier = visitordefense(0, 3).Value Then
                 i = visitordefense(1, 3).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v14pm += 1
                 vdscoresheet(4, 3).Value = v14pm
             ElseIf puckcarrier = visitordefense(0, 4).Value Then
                 i = visitordefense(1, 4).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v15pm += 1
                 vdscoresheet(4, 4).Value = v15pm
 
             ElseIf puckcarrier = visitordefense(0, 5).Value Then
 
                 i = visitordefense(1, 5).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v16pm += 1
                 vdscoresheet(4, 5).Value = v16pm
             ElseIf puckcarrier = visitordefense(0, 6).Value Then
 
                 i = visitordefense(1, 6).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v17pm += 1
                 vdscoresheet(4, 6).Value = v17pm
             ElseIf puckcarrier = visitordefense(0, 7).Value Then
 
                 i = visitordefense(1, 7).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v18pm += 1
                 vdscoresheet(4, 7).Value = v18pm
             ElseIf puckcarrier = visitordefense(0, 8).Value Then
 
                 i = visitordefense(1, 8).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v19pm += 1
                 vdscoresheet(4, 8).Value = v19pm
             ElseIf puckcarrier = visitordefense(0, 9).Value Then
 
                 i = visitordefense(1, 9).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v20pm += 1
                 vdscoresheet(4, 9).Value = v20pm
             ElseIf puckcarrier = visitoroffense(0, 0).Value Then
 
                 i = visitoroffense(1, 0).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v1pm += 1
                 voscoresheet(4, 0).Value = v1pm
             ElseIf puckcarrier = visitoroffense(0, 1).Value Then
                 i = visitoroffense(1, 1).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v2pm += 1
                 voscoresheet(4, 1).Value = v2pm
             ElseIf puckcarrier = visitoroffense(0, 2).Value Then
 
                 i = visitoroffense(1, 2).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v3pm += 1
                 voscoresheet(4, 2).Value = v3pm
             ElseIf puckcarrier = visitoroffense(0, 3).Value Then
 
                 i = visitoroffense(1, 3).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v4pm += 1
                 voscoresheet(4, 3).Value = v4pm
             ElseIf puckcarrier = visitoroffense(0, 4).Value Then
 
                 i = visitoroffense(1, 4).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v5pm += 1
                 voscoresheet(4, 4).Value = v5pm
             ElseIf puckcarrier = visitoroffense(0, 5).Value Then
 
                 i = visitoroffense(1, 5).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v6pm += 1
                 voscoresheet(4, 5).Value = v6pm
             ElseIf puckcarrier = visitoroffense(0, 6).Value Then
 
                 i = visitoroffense(1, 6).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v7pm += 1
                 voscoresheet(4, 6).Value = v7pm
             ElseIf puckcarrier = visitoroffense(0, 7).Value Then
 
                 i = visitoroffense(1, 7).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v8pm += 1
                 voscoresheet(4, 7).Value = v8pm
             ElseIf puckcarrier = visitoroffense(0, 8).Value Then
 
                 i = visitoroffense(1, 8).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v9pm += 1
                 voscoresheet(4, 8).Value = v9pm
             ElseIf puckcarrier = visitoroffense(0, 9).Value Then
                 i = visitoroffense(1, 9).Value
-                pmexpire -= 1
+                skatersleft -= 1
                 v10pm += 1
                 voscoresheet(4, 9).Value = v10pm
             End If
 
-            ' Each assister found takes one from pmexpire and gains +1. An assister name that
+            ' Each assister found takes one from skatersleft and gains +1. An assister name that
             ' matches no row takes nothing, which leaves more for the line search.
             If assist1 = visitordefense(0, 0).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v11pm += 1
                 vdscoresheet(4, 0).Value = v11pm
             ElseIf assist1 = visitordefense(0, 1).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v12pm += 1
                 vdscoresheet(4, 1).Value = v12pm
             ElseIf assist1 = visitordefense(0, 2).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v13pm += 1
                 vdscoresheet(4, 2).Value = v13pm
             ElseIf assist1 = visitordefense(0, 3).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v14pm += 1
                 vdscoresheet(4, 3).Value = v14pm
             ElseIf assist1 = visitordefense(0, 4).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v15pm += 1
                 vdscoresheet(4, 4).Value = v15pm
             ElseIf assist1 = visitordefense(0, 5).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v16pm += 1
                 vdscoresheet(4, 5).Value = v16pm
             ElseIf assist1 = visitordefense(0, 6).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v17pm += 1
                 vdscoresheet(4, 6).Value = v17pm
             ElseIf assist1 = visitordefense(0, 7).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v18pm += 1
                 vdscoresheet(4, 7).Value = v18pm
 
             ElseIf assist1 = visitordefense(0, 8).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v19pm += 1
                 vdscoresheet(4, 8).Value = v19pm
 
             ElseIf assist1 = visitordefense(0, 9).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v20pm += 1
                 vdscoresheet(4, 9).Value = v20pm
 
             ElseIf assist1 = visitoroffense(0, 0).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v1pm += 1
                 voscoresheet(4, 0).Value = v1pm
             ElseIf assist1 = visitoroffense(0, 1).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v2pm += 1
                 voscoresheet(4, 1).Value = v2pm
             ElseIf assist1 = visitoroffense(0, 2).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v3pm += 1
                 voscoresheet(4, 2).Value = v3pm
 
 
             ElseIf assist1 = visitoroffense(0, 3).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v4pm += 1
                 voscoresheet(4, 3).Value = v4pm
             ElseIf assist1 = visitoroffense(0, 4).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v5pm += 1
                 voscoresheet(4, 4).Value = v5pm
             ElseIf assist1 = visitoroffense(0, 5).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v6pm += 1
                 voscoresheet(4, 5).Value = v6pm
             ElseIf assist1 = visitoroffense(0, 6).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v7pm += 1
                 voscoresheet(4, 6).Value = v7pm
             ElseIf assist1 = visitoroffense(0, 7).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v8pm += 1
                 voscoresheet(4, 7).Value = v8pm
             ElseIf assist1 = visitoroffense(0, 8).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v9pm += 1
                 voscoresheet(4, 8).Value = v9pm
             ElseIf assist1 = visitoroffense(0, 9).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v10pm += 1
                 voscoresheet(4, 9).Value = v10pm
             End If
@@ -1268,107 +1268,107 @@ Partial Public Class GameScreen
             ' it names a visiting skater, unless it holds the same value as assist1.
             If assist2 = assist1 Then
             ElseIf assist2 = visitordefense(0, 0).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v11pm += 1
                 vdscoresheet(4, 0).Value = v11pm
             ElseIf assist2 = visitordefense(0, 1).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v12pm += 1
                 vdscoresheet(4, 1).Value = v12pm
 
             ElseIf assist2 = visitordefense(0, 2).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v13pm += 1
                 vdscoresheet(4, 2).Value = v13pm
 
             ElseIf assist2 = visitordefense(0, 3).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v14pm += 1
                 vdscoresheet(4, 3).Value = v14pm
 
             ElseIf assist2 = visitordefense(0, 4).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v15pm += 1
                 vdscoresheet(4, 4).Value = v15pm
 
             ElseIf assist2 = visitordefense(0, 5).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v16pm += 1
                 vdscoresheet(4, 5).Value = v16pm
 
             ElseIf assist2 = visitordefense(0, 6).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v17pm += 1
                 vdscoresheet(4, 6).Value = v17pm
 
             ElseIf assist2 = visitordefense(0, 7).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v18pm += 1
                 vdscoresheet(4, 7).Value = v18pm
 
             ElseIf assist2 = visitordefense(0, 8).Value Then
-                pmexpire -= 1
+                skatersleft -= 1
                 v19pm += 1
                 vdscoresheet(4, 8).Value = v19pm
 
             ElseIf assist2 = visitordefense(0, 9).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v20pm += 1
                 vdscoresheet(4, 9).Value = v20pm
 
             ElseIf assist2 = visitoroffense(0, 0).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v1pm += 1
                 voscoresheet(4, 0).Value = v1pm
             ElseIf assist2 = visitoroffense(0, 1).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v2pm += 1
                 voscoresheet(4, 1).Value = v2pm
             ElseIf assist2 = visitoroffense(0, 2).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v3pm += 1
                 voscoresheet(4, 2).Value = v3pm
             ElseIf assist2 = visitoroffense(0, 3).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v4pm += 1
                 voscoresheet(4, 3).Value = v4pm
             ElseIf assist2 = visitoroffense(0, 4).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v5pm += 1
                 voscoresheet(4, 4).Value = v5pm
             ElseIf assist2 = visitoroffense(0, 5).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v6pm += 1
                 voscoresheet(4, 5).Value = v6pm
             ElseIf assist2 = visitoroffense(0, 6).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v7pm += 1
                 voscoresheet(4, 6).Value = v7pm
             ElseIf assist2 = visitoroffense(0, 7).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v8pm += 1
                 voscoresheet(4, 7).Value = v8pm
             ElseIf assist2 = visitoroffense(0, 8).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v9pm += 1
                 voscoresheet(4, 8).Value = v9pm
             ElseIf assist2 = visitoroffense(0, 9).Value Then
 
-                pmexpire -= 1
+                skatersleft -= 1
                 v10pm += 1
                 voscoresheet(4, 9).Value = v10pm
 
@@ -1376,22 +1376,22 @@ Partial Public Class GameScreen
 
             ' When the scorer and both assisters have used up the whole count, no linemates are
             ' searched.
-            If pmexpire = 0 Then
+            If skatersleft = 0 Then
 
             Else
-                Do While pmexpire <> 0
+                Do While skatersleft <> 0
 
                     ' A skater qualifies when on line i, when not the scorer or an assister, and
                     ' when not named in vpen1check to vpen4check. The name must also not start
-                    ' with a space and the vostatus entry must not be "OUT". The pmexpire > 0 test
+                    ' with a space and the vostatus entry must not be "OUT". The skatersleft > 0 test
                     ' stops a pass from overshooting once the last point is given out mid-scan.
                     ' Because And evaluates every operand, Substring(0, 1) runs on every row's
                     ' name on every pass, even for rows on other lines. So each name cell must
                     ' hold a non-empty string for this test to run.
-                    If visitoroffense(1, 0).Value = i And visitoroffense(0, 0).Value <> puckcarrier And visitoroffense(0, 0).Value <> assist1 And visitoroffense(0, 0).Value <> assist2 And visitoroffense(0, 0).Value <> vpen1check And visitoroffense(0, 0).Value <> vpen2check And visitoroffense(0, 0).Value <> vpen3check And visitoroffense(0, 0).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 0).Value.substring(0, 1) <> " " And vostatus(0) <> "OUT" Then
+                    If visitoroffense(1, 0).Value = i And visitoroffense(0, 0).Value <> puckcarrier And visitoroffense(0, 0).Value <> assist1 And visitoroffense(0, 0).Value <> assist2 And visitoroffense(0, 0).Value <> vpen1check And visitoroffense(0, 0).Value <> vpen2check And visitoroffense(0, 0).Value <> vpen3check And visitoroffense(0, 0).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 0).Value.substring(0, 1) <> " " And vostatus(0) <> "OUT" Then
                         ' Each qualifying skater takes one from the count, gains +1 and gets its
                         ' row highlighted, the same way as the scorer and assisters above.
-                        pmexpire -= 1
+                        skatersleft -= 1
                         v1pm += 1
                         voscoresheet(4, 0).Value = v1pm
 
@@ -1399,8 +1399,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 1).Value = i And visitoroffense(0, 1).Value <> puckcarrier And visitoroffense(0, 1).Value <> assist1 And visitoroffense(0, 1).Value <> assist2 And visitoroffense(0, 1).Value <> vpen1check And visitoroffense(0, 1).Value <> vpen2check And visitoroffense(0, 1).Value <> vpen3check And visitoroffense(0, 1).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 1).Value.substring(0, 1) <> " " And vostatus(1) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 1).Value = i And visitoroffense(0, 1).Value <> puckcarrier And visitoroffense(0, 1).Value <> assist1 And visitoroffense(0, 1).Value <> assist2 And visitoroffense(0, 1).Value <> vpen1check And visitoroffense(0, 1).Value <> vpen2check And visitoroffense(0, 1).Value <> vpen3check And visitoroffense(0, 1).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 1).Value.substring(0, 1) <> " " And vostatus(1) <> "OUT" Then
+                        skatersleft -= 1
                         v2pm += 1
                         voscoresheet(4, 1).Value = v2pm
 
@@ -1408,8 +1408,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 2).Value = i And visitoroffense(0, 2).Value <> puckcarrier And visitoroffense(0, 2).Value <> assist1 And visitoroffense(0, 2).Value <> assist2 And visitoroffense(0, 2).Value <> vpen1check And visitoroffense(0, 2).Value <> vpen2check And visitoroffense(0, 2).Value <> vpen3check And visitoroffense(0, 2).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 2).Value.substring(0, 1) <> " " And vostatus(2) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 2).Value = i And visitoroffense(0, 2).Value <> puckcarrier And visitoroffense(0, 2).Value <> assist1 And visitoroffense(0, 2).Value <> assist2 And visitoroffense(0, 2).Value <> vpen1check And visitoroffense(0, 2).Value <> vpen2check And visitoroffense(0, 2).Value <> vpen3check And visitoroffense(0, 2).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 2).Value.substring(0, 1) <> " " And vostatus(2) <> "OUT" Then
+                        skatersleft -= 1
                         v3pm += 1
                         voscoresheet(4, 2).Value = v3pm
 
@@ -1417,8 +1417,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 3).Value = i And visitoroffense(0, 3).Value <> puckcarrier And visitoroffense(0, 3).Value <> assist1 And visitoroffense(0, 3).Value <> assist2 And visitoroffense(0, 3).Value <> vpen1check And visitoroffense(0, 3).Value <> vpen2check And visitoroffense(0, 3).Value <> vpen3check And visitoroffense(0, 3).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 3).Value.substring(0, 1) <> " " And vostatus(3) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 3).Value = i And visitoroffense(0, 3).Value <> puckcarrier And visitoroffense(0, 3).Value <> assist1 And visitoroffense(0, 3).Value <> assist2 And visitoroffense(0, 3).Value <> vpen1check And visitoroffense(0, 3).Value <> vpen2check And visitoroffense(0, 3).Value <> vpen3check And visitoroffense(0, 3).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 3).Value.substring(0, 1) <> " " And vostatus(3) <> "OUT" Then
+                        skatersleft -= 1
                         v4pm += 1
                         voscoresheet(4, 3).Value = v4pm
 
@@ -1426,8 +1426,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 4).Value = i And visitoroffense(0, 4).Value <> puckcarrier And visitoroffense(0, 4).Value <> assist1 And visitoroffense(0, 4).Value <> assist2 And visitoroffense(0, 4).Value <> vpen1check And visitoroffense(0, 4).Value <> vpen2check And visitoroffense(0, 4).Value <> vpen3check And visitoroffense(0, 4).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 4).Value.substring(0, 1) <> " " And vostatus(4) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 4).Value = i And visitoroffense(0, 4).Value <> puckcarrier And visitoroffense(0, 4).Value <> assist1 And visitoroffense(0, 4).Value <> assist2 And visitoroffense(0, 4).Value <> vpen1check And visitoroffense(0, 4).Value <> vpen2check And visitoroffense(0, 4).Value <> vpen3check And visitoroffense(0, 4).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 4).Value.substring(0, 1) <> " " And vostatus(4) <> "OUT" Then
+                        skatersleft -= 1
                         v5pm += 1
                         voscoresheet(4, 4).Value = v5pm
 
@@ -1435,8 +1435,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 5).Value = i And visitoroffense(0, 5).Value <> puckcarrier And visitoroffense(0, 5).Value <> assist1 And visitoroffense(0, 5).Value <> assist2 And visitoroffense(0, 5).Value <> vpen1check And visitoroffense(0, 5).Value <> vpen2check And visitoroffense(0, 5).Value <> vpen3check And visitoroffense(0, 5).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 5).Value.substring(0, 1) <> " " And vostatus(5) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 5).Value = i And visitoroffense(0, 5).Value <> puckcarrier And visitoroffense(0, 5).Value <> assist1 And visitoroffense(0, 5).Value <> assist2 And visitoroffense(0, 5).Value <> vpen1check And visitoroffense(0, 5).Value <> vpen2check And visitoroffense(0, 5).Value <> vpen3check And visitoroffense(0, 5).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 5).Value.substring(0, 1) <> " " And vostatus(5) <> "OUT" Then
+                        skatersleft -= 1
                         v6pm += 1
                         voscoresheet(4, 5).Value = v6pm
 
@@ -1444,8 +1444,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 6).Value = i And visitoroffense(0, 6).Value <> puckcarrier And visitoroffense(0, 6).Value <> assist1 And visitoroffense(0, 6).Value <> assist2 And visitoroffense(0, 6).Value <> vpen1check And visitoroffense(0, 6).Value <> vpen2check And visitoroffense(0, 6).Value <> vpen3check And visitoroffense(0, 6).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 6).Value.substring(0, 1) <> " " And vostatus(6) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 6).Value = i And visitoroffense(0, 6).Value <> puckcarrier And visitoroffense(0, 6).Value <> assist1 And visitoroffense(0, 6).Value <> assist2 And visitoroffense(0, 6).Value <> vpen1check And visitoroffense(0, 6).Value <> vpen2check And visitoroffense(0, 6).Value <> vpen3check And visitoroffense(0, 6).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 6).Value.substring(0, 1) <> " " And vostatus(6) <> "OUT" Then
+                        skatersleft -= 1
                         v7pm += 1
                         voscoresheet(4, 6).Value = v7pm
 
@@ -1453,8 +1453,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 7).Value = i And visitoroffense(0, 7).Value <> puckcarrier And visitoroffense(0, 7).Value <> assist1 And visitoroffense(0, 7).Value <> assist2 And visitoroffense(0, 7).Value <> vpen1check And visitoroffense(0, 7).Value <> vpen2check And visitoroffense(0, 7).Value <> vpen3check And visitoroffense(0, 7).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 7).Value.substring(0, 1) <> " " And vostatus(7) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 7).Value = i And visitoroffense(0, 7).Value <> puckcarrier And visitoroffense(0, 7).Value <> assist1 And visitoroffense(0, 7).Value <> assist2 And visitoroffense(0, 7).Value <> vpen1check And visitoroffense(0, 7).Value <> vpen2check And visitoroffense(0, 7).Value <> vpen3check And visitoroffense(0, 7).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 7).Value.substring(0, 1) <> " " And vostatus(7) <> "OUT" Then
+                        skatersleft -= 1
                         v8pm += 1
                         voscoresheet(4, 7).Value = v8pm
 
@@ -1462,8 +1462,8 @@ Partial Public Class GameScreen
 
                         voscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitoroffense(1, 8).Value = i And visitoroffense(0, 8).Value <> puckcarrier And visitoroffense(0, 8).Value <> assist1 And visitoroffense(0, 8).Value <> assist2 And visitoroffense(0, 8).Value <> vpen1check And visitoroffense(0, 8).Value <> vpen2check And visitoroffense(0, 8).Value <> vpen3check And visitoroffense(0, 8).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 8).Value.substring(0, 1) <> " " And vostatus(8) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 8).Value = i And visitoroffense(0, 8).Value <> puckcarrier And visitoroffense(0, 8).Value <> assist1 And visitoroffense(0, 8).Value <> assist2 And visitoroffense(0, 8).Value <> vpen1check And visitoroffense(0, 8).Value <> vpen2check And visitoroffense(0, 8).Value <> vpen3check And visitoroffense(0, 8).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 8).Value.substring(0, 1) <> " " And vostatus(8) <> "OUT" Then
+                        skatersleft -= 1
                         v9pm += 1
                         voscoresheet(4, 8).Value = v9pm
 
@@ -1472,8 +1472,8 @@ Partial Public Class GameScreen
 
                     End If
 
-                    If visitoroffense(1, 9).Value = i And visitoroffense(0, 9).Value <> puckcarrier And visitoroffense(0, 9).Value <> assist1 And visitoroffense(0, 9).Value <> assist2 And visitoroffense(0, 9).Value <> vpen1check And visitoroffense(0, 9).Value <> vpen2check And visitoroffense(0, 9).Value <> vpen3check And visitoroffense(0, 9).Value <> vpen4check And pmexpire > 0 And visitoroffense(0, 9).Value.substring(0, 1) <> " " And vostatus(9) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitoroffense(1, 9).Value = i And visitoroffense(0, 9).Value <> puckcarrier And visitoroffense(0, 9).Value <> assist1 And visitoroffense(0, 9).Value <> assist2 And visitoroffense(0, 9).Value <> vpen1check And visitoroffense(0, 9).Value <> vpen2check And visitoroffense(0, 9).Value <> vpen3check And visitoroffense(0, 9).Value <> vpen4check And skatersleft > 0 And visitoroffense(0, 9).Value.substring(0, 1) <> " " And vostatus(9) <> "OUT" Then
+                        skatersleft -= 1
                         v10pm += 1
                         voscoresheet(4, 9).Value = v10pm
 
@@ -1482,8 +1482,8 @@ Partial Public Class GameScreen
                     End If
                     ' Defense rows are scanned after all offense rows in each pass, so offense
                     ' skaters on line i are credited first when the count runs short.
-                    If visitordefense(1, 0).Value = i And visitordefense(0, 0).Value <> puckcarrier And visitordefense(0, 0).Value <> assist1 And visitordefense(0, 0).Value <> assist2 And visitordefense(0, 0).Value <> vpen1check And visitordefense(0, 0).Value <> vpen2check And visitordefense(0, 0).Value <> vpen3check And visitordefense(0, 0).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 0).Value.substring(0, 1) <> " " And vdstatus(0) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 0).Value = i And visitordefense(0, 0).Value <> puckcarrier And visitordefense(0, 0).Value <> assist1 And visitordefense(0, 0).Value <> assist2 And visitordefense(0, 0).Value <> vpen1check And visitordefense(0, 0).Value <> vpen2check And visitordefense(0, 0).Value <> vpen3check And visitordefense(0, 0).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 0).Value.substring(0, 1) <> " " And vdstatus(0) <> "OUT" Then
+                        skatersleft -= 1
                         v11pm += 1
                         vdscoresheet(4, 0).Value = v11pm
 
@@ -1491,71 +1491,71 @@ Partial Public Class GameScreen
 
                         vdscoresheet.Rows(0).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 1).Value = i And visitordefense(0, 1).Value <> puckcarrier And visitordefense(0, 1).Value <> assist1 And visitordefense(0, 1).Value <> assist2 And visitordefense(0, 1).Value <> vpen1check And visitordefense(0, 1).Value <> vpen2check And visitordefense(0, 1).Value <> vpen3check And visitordefense(0, 1).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 1).Value.substring(0, 1) <> " " And vdstatus(1) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 1).Value = i And visitordefense(0, 1).Value <> puckcarrier And visitordefense(0, 1).Value <> assist1 And visitordefense(0, 1).Value <> assist2 And visitordefense(0, 1).Value <> vpen1check And visitordefense(0, 1).Value <> vpen2check And visitordefense(0, 1).Value <> vpen3check And visitordefense(0, 1).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 1).Value.substring(0, 1) <> " " And vdstatus(1) <> "OUT" Then
+                        skatersleft -= 1
                         v12pm += 1
                         vdscoresheet(4, 1).Value = v12pm
                         vdscoresheet.Rows(1).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(1).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
 
-                    If visitordefense(1, 2).Value = i And visitordefense(0, 2).Value <> puckcarrier And visitordefense(0, 2).Value <> assist1 And visitordefense(0, 2).Value <> assist2 And visitordefense(0, 2).Value <> vpen1check And visitordefense(0, 2).Value <> vpen2check And visitordefense(0, 2).Value <> vpen3check And visitordefense(0, 2).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 2).Value.substring(0, 1) <> " " And vdstatus(2) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 2).Value = i And visitordefense(0, 2).Value <> puckcarrier And visitordefense(0, 2).Value <> assist1 And visitordefense(0, 2).Value <> assist2 And visitordefense(0, 2).Value <> vpen1check And visitordefense(0, 2).Value <> vpen2check And visitordefense(0, 2).Value <> vpen3check And visitordefense(0, 2).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 2).Value.substring(0, 1) <> " " And vdstatus(2) <> "OUT" Then
+                        skatersleft -= 1
                         v13pm += 1
                         vdscoresheet(4, 2).Value = v13pm
 
                         vdscoresheet.Rows(2).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(2).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 3).Value = i And visitordefense(0, 3).Value <> puckcarrier And visitordefense(0, 3).Value <> assist1 And visitordefense(0, 3).Value <> assist2 And visitordefense(0, 3).Value <> vpen1check And visitordefense(0, 3).Value <> vpen2check And visitordefense(0, 3).Value <> vpen3check And visitordefense(0, 3).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 3).Value.substring(0, 1) <> " " And vdstatus(3) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 3).Value = i And visitordefense(0, 3).Value <> puckcarrier And visitordefense(0, 3).Value <> assist1 And visitordefense(0, 3).Value <> assist2 And visitordefense(0, 3).Value <> vpen1check And visitordefense(0, 3).Value <> vpen2check And visitordefense(0, 3).Value <> vpen3check And visitordefense(0, 3).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 3).Value.substring(0, 1) <> " " And vdstatus(3) <> "OUT" Then
+                        skatersleft -= 1
                         v14pm += 1
                         vdscoresheet(4, 3).Value = v14pm
                         vdscoresheet.Rows(3).DefaultCellStyle.ForeColor = Color.LightYellow
 
                         vdscoresheet.Rows(3).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 4).Value = i And visitordefense(0, 4).Value <> puckcarrier And visitordefense(0, 4).Value <> assist1 And visitordefense(0, 4).Value <> assist2 And visitordefense(0, 4).Value <> vpen1check And visitordefense(0, 4).Value <> vpen2check And visitordefense(0, 4).Value <> vpen3check And visitordefense(0, 4).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 4).Value.substring(0, 1) <> " " And vdstatus(4) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 4).Value = i And visitordefense(0, 4).Value <> puckcarrier And visitordefense(0, 4).Value <> assist1 And visitordefense(0, 4).Value <> assist2 And visitordefense(0, 4).Value <> vpen1check And visitordefense(0, 4).Value <> vpen2check And visitordefense(0, 4).Value <> vpen3check And visitordefense(0, 4).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 4).Value.substring(0, 1) <> " " And vdstatus(4) <> "OUT" Then
+                        skatersleft -= 1
                         v15pm += 1
                         vdscoresheet(4, 4).Value = v15pm
                         vdscoresheet.Rows(4).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(4).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 5).Value = i And visitordefense(0, 5).Value <> puckcarrier And visitordefense(0, 5).Value <> assist1 And visitordefense(0, 5).Value <> assist2 And visitordefense(0, 5).Value <> vpen1check And visitordefense(0, 5).Value <> vpen2check And visitordefense(0, 5).Value <> vpen3check And visitordefense(0, 5).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 5).Value.substring(0, 1) <> " " And vdstatus(5) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 5).Value = i And visitordefense(0, 5).Value <> puckcarrier And visitordefense(0, 5).Value <> assist1 And visitordefense(0, 5).Value <> assist2 And visitordefense(0, 5).Value <> vpen1check And visitordefense(0, 5).Value <> vpen2check And visitordefense(0, 5).Value <> vpen3check And visitordefense(0, 5).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 5).Value.substring(0, 1) <> " " And vdstatus(5) <> "OUT" Then
+                        skatersleft -= 1
                         v16pm += 1
                         vdscoresheet(4, 5).Value = v16pm
 
                         vdscoresheet.Rows(5).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(5).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 6).Value = i And visitordefense(0, 6).Value <> puckcarrier And visitordefense(0, 6).Value <> assist1 And visitordefense(0, 6).Value <> assist2 And visitordefense(0, 6).Value <> vpen1check And visitordefense(0, 6).Value <> vpen2check And visitordefense(0, 6).Value <> vpen3check And visitordefense(0, 6).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 6).Value.substring(0, 1) <> " " And vdstatus(6) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 6).Value = i And visitordefense(0, 6).Value <> puckcarrier And visitordefense(0, 6).Value <> assist1 And visitordefense(0, 6).Value <> assist2 And visitordefense(0, 6).Value <> vpen1check And visitordefense(0, 6).Value <> vpen2check And visitordefense(0, 6).Value <> vpen3check And visitordefense(0, 6).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 6).Value.substring(0, 1) <> " " And vdstatus(6) <> "OUT" Then
+                        skatersleft -= 1
                         v17pm += 1
                         vdscoresheet(4, 6).Value = v17pm
 
                         vdscoresheet.Rows(6).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(6).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 7).Value = i And visitordefense(0, 7).Value <> puckcarrier And visitordefense(0, 7).Value <> assist1 And visitordefense(0, 7).Value <> assist2 And visitordefense(0, 7).Value <> vpen1check And visitordefense(0, 7).Value <> vpen2check And visitordefense(0, 7).Value <> vpen3check And visitordefense(0, 7).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 7).Value.substring(0, 1) <> " " And vdstatus(7) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 7).Value = i And visitordefense(0, 7).Value <> puckcarrier And visitordefense(0, 7).Value <> assist1 And visitordefense(0, 7).Value <> assist2 And visitordefense(0, 7).Value <> vpen1check And visitordefense(0, 7).Value <> vpen2check And visitordefense(0, 7).Value <> vpen3check And visitordefense(0, 7).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 7).Value.substring(0, 1) <> " " And vdstatus(7) <> "OUT" Then
+                        skatersleft -= 1
                         v18pm += 1
                         vdscoresheet(4, 7).Value = v18pm
 
                         vdscoresheet.Rows(7).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(7).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 8).Value = i And visitordefense(0, 8).Value <> puckcarrier And visitordefense(0, 8).Value <> assist1 And visitordefense(0, 8).Value <> assist2 And visitordefense(0, 8).Value <> vpen1check And visitordefense(0, 8).Value <> vpen2check And visitordefense(0, 8).Value <> vpen3check And visitordefense(0, 8).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 8).Value.substring(0, 1) <> " " And vdstatus(8) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 8).Value = i And visitordefense(0, 8).Value <> puckcarrier And visitordefense(0, 8).Value <> assist1 And visitordefense(0, 8).Value <> assist2 And visitordefense(0, 8).Value <> vpen1check And visitordefense(0, 8).Value <> vpen2check And visitordefense(0, 8).Value <> vpen3check And visitordefense(0, 8).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 8).Value.substring(0, 1) <> " " And vdstatus(8) <> "OUT" Then
+                        skatersleft -= 1
                         v19pm += 1
                         vdscoresheet(4, 8).Value = v19pm
 
                         vdscoresheet.Rows(8).DefaultCellStyle.ForeColor = Color.LightYellow
                         vdscoresheet.Rows(8).DefaultCellStyle.SelectionForeColor = Color.LightYellow
                     End If
-                    If visitordefense(1, 9).Value = i And visitordefense(0, 9).Value <> puckcarrier And visitordefense(0, 9).Value <> assist1 And visitordefense(0, 9).Value <> assist2 And visitordefense(0, 9).Value <> vpen1check And visitordefense(0, 9).Value <> vpen2check And visitordefense(0, 9).Value <> vpen3check And visitordefense(0, 9).Value <> vpen4check And pmexpire > 0 And visitordefense(0, 9).Value.substring(0, 1) <> " " And vdstatus(9) <> "OUT" Then
-                        pmexpire -= 1
+                    If visitordefense(1, 9).Value = i And visitordefense(0, 9).Value <> puckcarrier And visitordefense(0, 9).Value <> assist1 And visitordefense(0, 9).Value <> assist2 And visitordefense(0, 9).Value <> vpen1check And visitordefense(0, 9).Value <> vpen2check And visitordefense(0, 9).Value <> vpen3check And visitordefense(0, 9).Value <> vpen4check And skatersleft > 0 And visitordefense(0, 9).Value.substring(0, 1) <> " " And vdstatus(9) <> "OUT" Then
+                        skatersleft -= 1
                         v20pm += 1
                         vdscoresheet(4, 9).Value = v20pm
 
