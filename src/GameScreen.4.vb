@@ -596,11 +596,11 @@ Partial Public Class GameScreen
                 'ZONE 4 attacking zone pass SUB
             ElseIf zone = 4 Then
 
-                ' kramer is a local roll read only by this zone's Select Case blocks. The
+                ' spotdice is a local roll read only by this zone's Select Case blocks. The
                 ' blocks cover the values 1 to 6; a value outside that range hides the old
                 ' marker and shows no new one.
-                Dim kramer As Integer
-                kramer = Dice.Next(1, 7)
+                Dim spotdice As Integer
+                spotdice = Dice.Next(1, 7)
 
                 ' All three branches here use one movement table per starting label, so the
                 ' same roll sends the puck to the same spot whether the pass is completed or
@@ -614,7 +614,7 @@ Partial Public Class GameScreen
                         ' From hhibb, each roll has its own spot, one chance in six each: 1
                         ' hhiwin, 2 hhicircle, 3 hmid, 4 hcrease, 5 hlowin, 6 hlocircle.
                         hhibb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " feeds the puck back to " + visitortemp + " at the near point..."
@@ -692,7 +692,7 @@ Partial Public Class GameScreen
                         ' hlobb mirrors hhibb with the sides swapped: 1 hlowin, 2 hlocircle, 3
                         ' hmid, 4 hcrease, 5 hhiwin, 6 hhicircle.
                         hlobb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " feeds the puck back to " + visitortemp + " at the near point..."
@@ -772,7 +772,7 @@ Partial Public Class GameScreen
                         ' was on.
                         hhicircle.Visible = False
                         hlocircle.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 3
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " passes to " + visitortemp + " in the high slot..."
@@ -802,7 +802,7 @@ Partial Public Class GameScreen
                         ' From the crease the puck goes back out: 1-2 hhicircle, 3-4
                         ' hlocircle, 5-6 hmid, one chance in three each.
                         hcrease.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " passes out to " + visitortemp + "..."
@@ -843,7 +843,7 @@ Partial Public Class GameScreen
                     ElseIf hhiwin.Visible = True Then
                         ' From hhiwin: 1-2 hhicircle, 3-4 hcrease, 5-6 hmid.
                         hhiwin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " chips a pass to " + visitortemp + "..."
@@ -885,7 +885,7 @@ Partial Public Class GameScreen
                         ' From hlowin, the low-side mirror of hhiwin: 1-2 hlocircle, 3-4
                         ' hcrease, 5-6 hmid.
                         hlowin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " chips a pass to " + visitortemp + "..."
@@ -929,7 +929,7 @@ Partial Public Class GameScreen
                         ' and hlobb, so once the marker leaves those two, no roll in this zone
                         ' returns it to a point label.
                         hmid.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> visitortemp Then
                                     pxp.Text = puckcarrier + " passes left side to " + visitortemp + "..."
@@ -990,7 +990,7 @@ Partial Public Class GameScreen
                         ' The home defender takes the puck at the spot the roll picks. This
                         ' uses the same roll-to-label table as the pass case, shown with
                         ' hraw(1) in home colours. There is no carry text here.
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 pxp.Text = puckcarrier + " feeds the puck back to the near point, stolen by " + passdefender + "..."
                                 hhiwin.Text = hraw(1)
@@ -1032,7 +1032,7 @@ Partial Public Class GameScreen
                         ' hlobb interception table: 1 hlowin, 2 hlocircle, 3 hmid, 4 hcrease,
                         ' 5 hhiwin, 6 hhicircle.
                         hlobb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 pxp.Text = puckcarrier + " feeds the puck back to the near point, but it's taken by " + passdefender + "..."
                                 hlowin.Text = hraw(1)
@@ -1074,7 +1074,7 @@ Partial Public Class GameScreen
                         ' Circles: 1-3 hmid, 4-6 hcrease, the same as on a completed pass.
                         hhicircle.Visible = False
                         hlocircle.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 3
                                 pxp.Text = puckcarrier + " passes to the high slot, but " + passdefender + " is there with the steal..."
                                 hmid.Text = hraw(1)
@@ -1092,7 +1092,7 @@ Partial Public Class GameScreen
                         ' The same text is used for all rolls here; only the spot differs: 1-2
                         ' hhicircle, 3-4 hlocircle, 5-6 hmid.
                         hcrease.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass stolen by " + passdefender + "..."
                                 hhicircle.Text = hraw(1)
@@ -1115,7 +1115,7 @@ Partial Public Class GameScreen
                     ElseIf hhiwin.Visible = True Then
                         ' hhiwin interception: 1-2 hhicircle, 3-4 hcrease, 5-6 hmid.
                         hhiwin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass taken away by " + passdefender + "..."
                                 hhicircle.Text = hraw(1)
@@ -1138,7 +1138,7 @@ Partial Public Class GameScreen
                     ElseIf hlowin.Visible = True Then
                         ' hlowin interception: 1-2 hlocircle, 3-4 hcrease, 5-6 hmid.
                         hlowin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass stolen away by " + passdefender + "..."
                                 hlocircle.Text = hraw(1)
@@ -1161,7 +1161,7 @@ Partial Public Class GameScreen
                     ElseIf hmid.Visible = True Then
                         ' hmid interception: 1-2 hhicircle, 3-4 hcrease, 5-6 hlocircle.
                         hmid.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " passes left side, but " + passdefender + " is there with the steal..."
                                 hhicircle.Text = hraw(1)
@@ -1202,7 +1202,7 @@ Partial Public Class GameScreen
                             hhibb.Visible = False
                             ' hhibb: 1 hhiwin, 2 hhicircle, 3 hmid, 4 hcrease, 5 hlowin, 6
                             ' hlocircle.
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " feeds the puck past " + passdefender + ", back to " + visitortemp + " at the near point..."
@@ -1280,7 +1280,7 @@ Partial Public Class GameScreen
                             ' hlobb: 1 hlowin, 2 hlocircle, 3 hmid, 4 hcrease, 5 hhiwin, 6
                             ' hhicircle.
                             hlobb.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " feeds the puck past " + passdefender + ", over to " + visitortemp + " at the near point..."
@@ -1358,7 +1358,7 @@ Partial Public Class GameScreen
                             ' Circles: 1-3 hmid, 4-6 hcrease.
                             hhicircle.Visible = False
                             hlocircle.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 3
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " passes around " + passdefender + " to " + visitortemp + " in the high slot..."
@@ -1388,7 +1388,7 @@ Partial Public Class GameScreen
                             ' The three crease outcomes share one pass text; only the target
                             ' label differs: 1-2 hhicircle, 3-4 hlocircle, 5-6 hmid.
                             hcrease.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " passes through " + passdefender + " out to " + visitortemp + "..."
@@ -1429,7 +1429,7 @@ Partial Public Class GameScreen
                         ElseIf hhiwin.Visible = True Then
                             ' hhiwin: 1-2 hhicircle, 3-4 hcrease, 5-6 hmid.
                             hhiwin.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " chips a pass around " + passdefender + " to " + visitortemp + "..."
@@ -1470,7 +1470,7 @@ Partial Public Class GameScreen
                         ElseIf hlowin.Visible = True Then
                             ' hlowin: 1-2 hlocircle, 3-4 hcrease, 5-6 hmid.
                             hlowin.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " chips a pass around " + passdefender + " to " + visitortemp + "..."
@@ -1511,7 +1511,7 @@ Partial Public Class GameScreen
                         ElseIf hmid.Visible = True Then
                             ' hmid: 1-2 hhicircle, 3-4 hcrease, 5-6 hlocircle.
                             hmid.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> visitortemp Then
                                         pxp.Text = puckcarrier + " passes left side, past " + passdefender + " to " + visitortemp + "..."
@@ -2264,10 +2264,10 @@ Partial Public Class GameScreen
                 'ZONE 1 attacking zone pass SUB
             ElseIf zone = 1 Then
 
-                Dim kramer As Integer
+                Dim spotdice As Integer
                 ' Local roll for this zone's tables, which cover 1 to 6. A value outside that
                 ' range hides the old marker without showing a new one.
-                kramer = Dice.Next(1, 7)
+                spotdice = Dice.Next(1, 7)
 
                 ' Mirror of the visitor zone-4 tables, using v labels. The same roll gives the
                 ' same spot in the penalty, interception and pass branches. Labels are tested
@@ -2279,7 +2279,7 @@ Partial Public Class GameScreen
                         ' vhibb: 1 vhiwin, 2 vhicircle, 3 vmid, 4 vcrease, 5 vlowin, 6
                         ' vlocircle.
                         vhibb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " feeds the puck back to " + hometemp + " at the near point..."
@@ -2360,7 +2360,7 @@ Partial Public Class GameScreen
                         ' vlobb: 1 vlowin, 2 vlocircle, 3 vmid, 4 vcrease, 5 vhiwin, 6
                         ' vhicircle.
                         vlobb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " feeds the puck back to " + hometemp + " at the near point..."
@@ -2439,7 +2439,7 @@ Partial Public Class GameScreen
                         ' Circles: 1-3 vmid, 4-6 vcrease, an even split.
                         vhicircle.Visible = False
                         vlocircle.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 3
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " passes to " + hometemp + " in the high slot..."
@@ -2468,7 +2468,7 @@ Partial Public Class GameScreen
                     ElseIf vcrease.Visible = True Then
                         ' vcrease: 1-2 vhicircle, 3-4 vlocircle, 5-6 vmid.
                         vcrease.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " passes out to " + hometemp + "..."
@@ -2509,7 +2509,7 @@ Partial Public Class GameScreen
                     ElseIf vhiwin.Visible = True Then
                         ' vhiwin: 1-2 vhicircle, 3-4 vcrease, 5-6 vmid.
                         vhiwin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " chips a pass to " + hometemp + "..."
@@ -2550,7 +2550,7 @@ Partial Public Class GameScreen
                     ElseIf vlowin.Visible = True Then
                         ' vlowin: 1-2 vlocircle, 3-4 vcrease, 5-6 vmid.
                         vlowin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " chips a pass to " + hometemp + "..."
@@ -2593,7 +2593,7 @@ Partial Public Class GameScreen
                         ' point labels vhiwin and vlowin are reached only from vhibb and
                         ' vlobb.
                         vmid.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 If puckcarrier <> hometemp Then
                                     pxp.Text = puckcarrier + " passes right side to " + hometemp + "..."
@@ -2653,7 +2653,7 @@ Partial Public Class GameScreen
                         vhibb.Visible = False
                         ' The interception uses the vhibb table with vraw(1) in visitor
                         ' colours.
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 pxp.Text = puckcarrier + " feeds the puck back to the near point, stolen by " + passdefender + "..."
                                 vhiwin.Text = vraw(1)
@@ -2694,7 +2694,7 @@ Partial Public Class GameScreen
                         End Select
                     ElseIf vlobb.Visible = True Then
                         vlobb.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1
                                 pxp.Text = puckcarrier + " feeds the puck back to the near point, but it's taken by " + passdefender + "..."
                                 vlowin.Text = vraw(1)
@@ -2736,7 +2736,7 @@ Partial Public Class GameScreen
                     ElseIf vhicircle.Visible = True Or vlocircle.Visible = True Then
                         vhicircle.Visible = False
                         vlocircle.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 3
                                 pxp.Text = puckcarrier + " passes to the high slot, but " + passdefender + " is there with the steal..."
                                 vmid.Text = vraw(1)
@@ -2752,7 +2752,7 @@ Partial Public Class GameScreen
                         End Select
                     ElseIf vcrease.Visible = True Then
                         vcrease.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass stolen by " + passdefender + "..."
                                 vhicircle.Text = vraw(1)
@@ -2774,7 +2774,7 @@ Partial Public Class GameScreen
                         End Select
                     ElseIf vhiwin.Visible = True Then
                         vhiwin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass taken away by " + passdefender + "..."
                                 vhicircle.Text = vraw(1)
@@ -2796,7 +2796,7 @@ Partial Public Class GameScreen
                         End Select
                     ElseIf vlowin.Visible = True Then
                         vlowin.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " has his pass stolen away by " + passdefender + "..."
                                 vlocircle.Text = vraw(1)
@@ -2818,7 +2818,7 @@ Partial Public Class GameScreen
                         End Select
                     ElseIf vmid.Visible = True Then
                         vmid.Visible = False
-                        Select Case kramer
+                        Select Case spotdice
                             Case 1 To 2
                                 pxp.Text = puckcarrier + " passes right side, but " + passdefender + " is there with the steal..."
                                 vhicircle.Text = vraw(1)
@@ -2856,7 +2856,7 @@ Partial Public Class GameScreen
                         ' pass text.
                         If vhibb.Visible = True Then
                             vhibb.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " feeds the puck past " + passdefender + ", back to " + hometemp + " at the near point..."
@@ -2933,7 +2933,7 @@ Partial Public Class GameScreen
                             End Select
                         ElseIf vlobb.Visible = True Then
                             vlobb.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " feeds the puck past " + passdefender + ", over to " + hometemp + " at the near point..."
@@ -3011,7 +3011,7 @@ Partial Public Class GameScreen
                         ElseIf vhicircle.Visible = True Or vlocircle.Visible = True Then
                             vhicircle.Visible = False
                             vlocircle.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 3
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " passes around " + passdefender + " to " + hometemp + " in the high slot..."
@@ -3039,7 +3039,7 @@ Partial Public Class GameScreen
                             End Select
                         ElseIf vcrease.Visible = True Then
                             vcrease.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " passes through " + passdefender + " out to " + hometemp + "..."
@@ -3079,7 +3079,7 @@ Partial Public Class GameScreen
                             End Select
                         ElseIf vhiwin.Visible = True Then
                             vhiwin.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " chips a pass around " + passdefender + " to " + hometemp + "..."
@@ -3119,7 +3119,7 @@ Partial Public Class GameScreen
                             End Select
                         ElseIf vlowin.Visible = True Then
                             vlowin.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " chips a pass around " + passdefender + " to " + hometemp + "..."
@@ -3160,7 +3160,7 @@ Partial Public Class GameScreen
                             End Select
                         ElseIf vmid.Visible = True Then
                             vmid.Visible = False
-                            Select Case kramer
+                            Select Case spotdice
                                 Case 1 To 2
                                     If puckcarrier <> hometemp Then
                                         pxp.Text = puckcarrier + " passes right side, past " + passdefender + " to " + hometemp + "..."
