@@ -1070,7 +1070,7 @@ Partial Public Class Creator
             ' clamped values stay in the form.
             If Savedialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 'write the team file
-                Using foo As StreamWriter = New StreamWriter(Savedialog.FileName, False)
+                Using Writer As StreamWriter = New StreamWriter(Savedialog.FileName, False)
                     ' Every line ends with a comma because the reload below joins the lines
                     ' with ReadLine and adds no separator. The trailing comma keeps the last
                     ' field of one line apart from the first field of the next, so the reload
@@ -1078,43 +1078,43 @@ Partial Public Class Creator
                     ' holds fields 0 to 4, with the season length at index 4. A comma inside
                     ' any of these texts, or inside a player name, would shift every later
                     ' index on reload.
-                    foo.WriteLine(Teamname.Text + "," + Teamabb.Text + "," + Leagueabb.Text + "," + arenaname.Text + "," + Seasonlength.Text + ",")
-                    foo.WriteLine(RcolorR.Text + "," + RcolorG.Text + "," + RcolorB.Text + ",")
-                    foo.WriteLine(RsweatR.Text + "," + RsweatG.Text + "," + RsweatB.Text + ",")
-                    foo.WriteLine(RaccentR.Text + "," + RaccentG.Text + "," + RaccentB.Text + ",")
-                    foo.WriteLine(HcolorR.Text + "," + HcolorG.Text + "," + HcolorB.Text + ",")
-                    foo.WriteLine(HsweatR.Text + "," + HsweatG.Text + "," + HsweatB.Text + ",")
-                    foo.WriteLine(HaccentR.Text + "," + HaccentG.Text + "," + HaccentB.Text + ",")
+                    Writer.WriteLine(Teamname.Text + "," + Teamabb.Text + "," + Leagueabb.Text + "," + arenaname.Text + "," + Seasonlength.Text + ",")
+                    Writer.WriteLine(RcolorR.Text + "," + RcolorG.Text + "," + RcolorB.Text + ",")
+                    Writer.WriteLine(RsweatR.Text + "," + RsweatG.Text + "," + RsweatB.Text + ",")
+                    Writer.WriteLine(RaccentR.Text + "," + RaccentG.Text + "," + RaccentB.Text + ",")
+                    Writer.WriteLine(HcolorR.Text + "," + HcolorG.Text + "," + HcolorB.Text + ",")
+                    Writer.WriteLine(HsweatR.Text + "," + HsweatG.Text + "," + HsweatB.Text + ",")
+                    Writer.WriteLine(HaccentR.Text + "," + HaccentG.Text + "," + HaccentB.Text + ",")
                     ' Skater rows are written in ranked order, not form order, with five
                     ' fields each: name, line, shot, plus/minus and scaled penalty minutes.
                     ' The twenty rows fill fields 23 to 122. Points are left out of these rows
                     ' and written separately below as fields 131 to 150.
-                    foo.WriteLine(Hiddendatagrid.Item(0, 0).Value & "," & Hiddendatagrid.Item(2, 0).Value & "," & Hiddendatagrid.Item(3, 0).Value & "," & Hiddendatagrid.Item(4, 0).Value & "," & s1gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 1).Value & "," & Hiddendatagrid.Item(2, 1).Value & "," & Hiddendatagrid.Item(3, 1).Value & "," & Hiddendatagrid.Item(4, 1).Value & "," & s2gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 2).Value & "," & Hiddendatagrid.Item(2, 2).Value & "," & Hiddendatagrid.Item(3, 2).Value & "," & Hiddendatagrid.Item(4, 2).Value & "," & s3gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 3).Value & "," & Hiddendatagrid.Item(2, 3).Value & "," & Hiddendatagrid.Item(3, 3).Value & "," & Hiddendatagrid.Item(4, 3).Value & "," & s4gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 4).Value & "," & Hiddendatagrid.Item(2, 4).Value & "," & Hiddendatagrid.Item(3, 4).Value & "," & Hiddendatagrid.Item(4, 4).Value & "," & s5gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 5).Value & "," & Hiddendatagrid.Item(2, 5).Value & "," & Hiddendatagrid.Item(3, 5).Value & "," & Hiddendatagrid.Item(4, 5).Value & "," & s6gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 6).Value & "," & Hiddendatagrid.Item(2, 6).Value & "," & Hiddendatagrid.Item(3, 6).Value & "," & Hiddendatagrid.Item(4, 6).Value & "," & s7gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 7).Value & "," & Hiddendatagrid.Item(2, 7).Value & "," & Hiddendatagrid.Item(3, 7).Value & "," & Hiddendatagrid.Item(4, 7).Value & "," & s8gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 8).Value & "," & Hiddendatagrid.Item(2, 8).Value & "," & Hiddendatagrid.Item(3, 8).Value & "," & Hiddendatagrid.Item(4, 8).Value & "," & s9gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 9).Value & "," & Hiddendatagrid.Item(2, 9).Value & "," & Hiddendatagrid.Item(3, 9).Value & "," & Hiddendatagrid.Item(4, 9).Value & "," & s10gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 10).Value & "," & Hiddendatagrid.Item(2, 10).Value & "," & Hiddendatagrid.Item(3, 10).Value & "," & Hiddendatagrid.Item(4, 10).Value & "," & s11gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 11).Value & "," & Hiddendatagrid.Item(2, 11).Value & "," & Hiddendatagrid.Item(3, 11).Value & "," & Hiddendatagrid.Item(4, 11).Value & "," & s12gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 12).Value & "," & Hiddendatagrid.Item(2, 12).Value & "," & Hiddendatagrid.Item(3, 12).Value & "," & Hiddendatagrid.Item(4, 12).Value & "," & s13gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 13).Value & "," & Hiddendatagrid.Item(2, 13).Value & "," & Hiddendatagrid.Item(3, 13).Value & "," & Hiddendatagrid.Item(4, 13).Value & "," & s14gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 14).Value & "," & Hiddendatagrid.Item(2, 14).Value & "," & Hiddendatagrid.Item(3, 14).Value & "," & Hiddendatagrid.Item(4, 14).Value & "," & s15gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 15).Value & "," & Hiddendatagrid.Item(2, 15).Value & "," & Hiddendatagrid.Item(3, 15).Value & "," & Hiddendatagrid.Item(4, 15).Value & "," & s16gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 16).Value & "," & Hiddendatagrid.Item(2, 16).Value & "," & Hiddendatagrid.Item(3, 16).Value & "," & Hiddendatagrid.Item(4, 16).Value & "," & s17gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 17).Value & "," & Hiddendatagrid.Item(2, 17).Value & "," & Hiddendatagrid.Item(3, 17).Value & "," & Hiddendatagrid.Item(4, 17).Value & "," & s18gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 18).Value & "," & Hiddendatagrid.Item(2, 18).Value & "," & Hiddendatagrid.Item(3, 18).Value & "," & Hiddendatagrid.Item(4, 18).Value & "," & s19gtext & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(0, 19).Value & "," & Hiddendatagrid.Item(2, 19).Value & "," & Hiddendatagrid.Item(3, 19).Value & "," & Hiddendatagrid.Item(4, 19).Value & "," & s20gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 0).Value & "," & Hiddendatagrid.Item(2, 0).Value & "," & Hiddendatagrid.Item(3, 0).Value & "," & Hiddendatagrid.Item(4, 0).Value & "," & s1gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 1).Value & "," & Hiddendatagrid.Item(2, 1).Value & "," & Hiddendatagrid.Item(3, 1).Value & "," & Hiddendatagrid.Item(4, 1).Value & "," & s2gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 2).Value & "," & Hiddendatagrid.Item(2, 2).Value & "," & Hiddendatagrid.Item(3, 2).Value & "," & Hiddendatagrid.Item(4, 2).Value & "," & s3gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 3).Value & "," & Hiddendatagrid.Item(2, 3).Value & "," & Hiddendatagrid.Item(3, 3).Value & "," & Hiddendatagrid.Item(4, 3).Value & "," & s4gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 4).Value & "," & Hiddendatagrid.Item(2, 4).Value & "," & Hiddendatagrid.Item(3, 4).Value & "," & Hiddendatagrid.Item(4, 4).Value & "," & s5gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 5).Value & "," & Hiddendatagrid.Item(2, 5).Value & "," & Hiddendatagrid.Item(3, 5).Value & "," & Hiddendatagrid.Item(4, 5).Value & "," & s6gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 6).Value & "," & Hiddendatagrid.Item(2, 6).Value & "," & Hiddendatagrid.Item(3, 6).Value & "," & Hiddendatagrid.Item(4, 6).Value & "," & s7gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 7).Value & "," & Hiddendatagrid.Item(2, 7).Value & "," & Hiddendatagrid.Item(3, 7).Value & "," & Hiddendatagrid.Item(4, 7).Value & "," & s8gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 8).Value & "," & Hiddendatagrid.Item(2, 8).Value & "," & Hiddendatagrid.Item(3, 8).Value & "," & Hiddendatagrid.Item(4, 8).Value & "," & s9gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 9).Value & "," & Hiddendatagrid.Item(2, 9).Value & "," & Hiddendatagrid.Item(3, 9).Value & "," & Hiddendatagrid.Item(4, 9).Value & "," & s10gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 10).Value & "," & Hiddendatagrid.Item(2, 10).Value & "," & Hiddendatagrid.Item(3, 10).Value & "," & Hiddendatagrid.Item(4, 10).Value & "," & s11gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 11).Value & "," & Hiddendatagrid.Item(2, 11).Value & "," & Hiddendatagrid.Item(3, 11).Value & "," & Hiddendatagrid.Item(4, 11).Value & "," & s12gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 12).Value & "," & Hiddendatagrid.Item(2, 12).Value & "," & Hiddendatagrid.Item(3, 12).Value & "," & Hiddendatagrid.Item(4, 12).Value & "," & s13gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 13).Value & "," & Hiddendatagrid.Item(2, 13).Value & "," & Hiddendatagrid.Item(3, 13).Value & "," & Hiddendatagrid.Item(4, 13).Value & "," & s14gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 14).Value & "," & Hiddendatagrid.Item(2, 14).Value & "," & Hiddendatagrid.Item(3, 14).Value & "," & Hiddendatagrid.Item(4, 14).Value & "," & s15gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 15).Value & "," & Hiddendatagrid.Item(2, 15).Value & "," & Hiddendatagrid.Item(3, 15).Value & "," & Hiddendatagrid.Item(4, 15).Value & "," & s16gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 16).Value & "," & Hiddendatagrid.Item(2, 16).Value & "," & Hiddendatagrid.Item(3, 16).Value & "," & Hiddendatagrid.Item(4, 16).Value & "," & s17gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 17).Value & "," & Hiddendatagrid.Item(2, 17).Value & "," & Hiddendatagrid.Item(3, 17).Value & "," & Hiddendatagrid.Item(4, 17).Value & "," & s18gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 18).Value & "," & Hiddendatagrid.Item(2, 18).Value & "," & Hiddendatagrid.Item(3, 18).Value & "," & Hiddendatagrid.Item(4, 18).Value & "," & s19gtext & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(0, 19).Value & "," & Hiddendatagrid.Item(2, 19).Value & "," & Hiddendatagrid.Item(3, 19).Value & "," & Hiddendatagrid.Item(4, 19).Value & "," & s20gtext & ",")
 
                     ' The goalie name and rating pairs fill fields 123 to 128, with each
                     ' goalie's name followed by their rating.
-                    foo.WriteLine(g1name.Text + "," + g1svtext + ",")
-                    foo.WriteLine(g2name.Text + "," + g2svtext + ",")
-                    foo.WriteLine(g3name.Text + "," + g3svtext + ",")
+                    Writer.WriteLine(g1name.Text + "," + g1svtext + ",")
+                    Writer.WriteLine(g2name.Text + "," + g2svtext + ",")
+                    Writer.WriteLine(g3name.Text + "," + g3svtext + ",")
                     ' The power-play value is stored as an offset of 9, limited to 0 to 17.
                     ' For example, 20 is written as 11, 39 is written as 17, and anything
                     ' below 9 is written as 0.
@@ -1126,67 +1126,65 @@ Partial Public Class Creator
                     End If
                     ' The play-by-play name is field 129 and the power-play offset is field
                     ' 130.
-                    foo.WriteLine(pxpname.Text + "," + CStr(targetvalue) + ",")
+                    Writer.WriteLine(pxpname.Text + "," + CStr(targetvalue) + ",")
                     ' Points go out in the same ranked order, five per line, so the value at
                     ' field 131 + i belongs to the skater written in row i above.
-                    foo.WriteLine(Hiddendatagrid.Item(1, 0).Value & "," & Hiddendatagrid.Item(1, 1).Value & "," & Hiddendatagrid.Item(1, 2).Value & "," & Hiddendatagrid.Item(1, 3).Value & "," & Hiddendatagrid.Item(1, 4).Value & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(1, 5).Value & "," & Hiddendatagrid.Item(1, 6).Value & "," & Hiddendatagrid.Item(1, 7).Value & "," & Hiddendatagrid.Item(1, 8).Value & "," & Hiddendatagrid.Item(1, 9).Value & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(1, 10).Value & "," & Hiddendatagrid.Item(1, 11).Value & "," & Hiddendatagrid.Item(1, 12).Value & "," & Hiddendatagrid.Item(1, 13).Value & "," & Hiddendatagrid.Item(1, 14).Value & ",")
-                    foo.WriteLine(Hiddendatagrid.Item(1, 15).Value & "," & Hiddendatagrid.Item(1, 16).Value & "," & Hiddendatagrid.Item(1, 17).Value & "," & Hiddendatagrid.Item(1, 18).Value & "," & Hiddendatagrid.Item(1, 19).Value & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(1, 0).Value & "," & Hiddendatagrid.Item(1, 1).Value & "," & Hiddendatagrid.Item(1, 2).Value & "," & Hiddendatagrid.Item(1, 3).Value & "," & Hiddendatagrid.Item(1, 4).Value & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(1, 5).Value & "," & Hiddendatagrid.Item(1, 6).Value & "," & Hiddendatagrid.Item(1, 7).Value & "," & Hiddendatagrid.Item(1, 8).Value & "," & Hiddendatagrid.Item(1, 9).Value & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(1, 10).Value & "," & Hiddendatagrid.Item(1, 11).Value & "," & Hiddendatagrid.Item(1, 12).Value & "," & Hiddendatagrid.Item(1, 13).Value & "," & Hiddendatagrid.Item(1, 14).Value & ",")
+                    Writer.WriteLine(Hiddendatagrid.Item(1, 15).Value & "," & Hiddendatagrid.Item(1, 16).Value & "," & Hiddendatagrid.Item(1, 17).Value & "," & Hiddendatagrid.Item(1, 18).Value & "," & Hiddendatagrid.Item(1, 19).Value & ",")
                     ' Games played for the three goalies are fields 151 to 153.
-                    foo.WriteLine(g1gp.Text + "," + g2gp.Text + "," + g3gp.Text + ",")
+                    Writer.WriteLine(g1gp.Text + "," + g2gp.Text + "," + g3gp.Text + ",")
                     ' Arena capacity is field 154 and attendance is field 155; these are the
                     ' last fields the reload reads.
-                    foo.WriteLine(ArenaCapacity.Text + "," + ArenaAttendance.Text + ",")
+                    Writer.WriteLine(ArenaCapacity.Text + "," + ArenaAttendance.Text + ",")
                     ' Field 156 is written but is not read back by the reload below.
-                    foo.WriteLine(Playlevel.SelectedIndex & ",")
+                    Writer.WriteLine(Playlevel.SelectedIndex & ",")
                     ' The third set of colours is optional, so it goes last and writes fields
                     ' 157 to 165 only when checked. Keeping it last means the fixed indices of
                     ' everything before it stay the same whether or not it is present. The
                     ' reload below reads no field past 155.
                     If HasThird.Checked = True Then
-                        foo.WriteLine(TcolorR.Text + "," + TcolorG.Text + "," + TcolorB.Text + ",")
-                        foo.WriteLine(TsweatR.Text + "," + TsweatG.Text + "," + TsweatB.Text + ",")
-                        foo.WriteLine(TaccentR.Text + "," + TaccentG.Text + "," + TaccentB.Text + ",")
+                        Writer.WriteLine(TcolorR.Text + "," + TcolorG.Text + "," + TcolorB.Text + ",")
+                        Writer.WriteLine(TsweatR.Text + "," + TsweatG.Text + "," + TsweatB.Text + ",")
+                        Writer.WriteLine(TaccentR.Text + "," + TaccentG.Text + "," + TaccentB.Text + ",")
                     End If
                 End Using
 
                 'now load the saved file back into the form
-                Dim FILUMBUM As String = ""
+                Dim savedtext As String = ""
                 ' The reload reads the file that was just written, not the form, so the form
                 ' ends up showing the saved and rounded values.
-                Dim filum As String = Savedialog.FileName
+                Dim savedpath As String = Savedialog.FileName
                 ' The reload runs only when the file exists after writing.
-                If System.IO.File.Exists(filum) = True Then
-                    Dim extensioneb As String = Path.GetExtension(filum)
+                If System.IO.File.Exists(savedpath) = True Then
+                    Dim savedfiletype As String = Path.GetExtension(savedpath)
                     ' The extension is compared ignoring case, as loadbutton_Click compares it.
-                    If String.Equals(extensioneb, ".pelnorix", StringComparison.OrdinalIgnoreCase) Then
+                    If String.Equals(savedfiletype, ".pelnorix", StringComparison.OrdinalIgnoreCase) Then
                         ' The Using block above has already closed the writer, so everything
                         ' written is in the file when it is read back here.
-                        Dim viewer As New IO.StreamReader(filum)
-                        If IO.File.Exists(filum) = True Then
+                        Dim viewer As New IO.StreamReader(savedpath)
+                        If IO.File.Exists(savedpath) = True Then
                             Do While viewer.Peek <> -1
-                                FILUMBUM += viewer.ReadLine
+                                savedtext += viewer.ReadLine
                             Loop
                             ' Label7 shows the raw file contents
-                            Label7.Text = FILUMBUM
+                            Label7.Text = savedtext
                             viewer.Close()
                         Else
                             MsgBox("File Does Not Exist")
                         End If
-                        Dim talkyhockey As String
-                        Dim lurkyhockey As Integer = 0
-                        talkyhockey = FILUMBUM
+                        Dim fieldcount As Integer = 0
                         ' loadraw is the variable that stores the file data, split
                         ' by commas
-                        loadraw = FILUMBUM.Split(",")
+                        loadraw = savedtext.Split(",")
                         ' Splitting the joined text on commas gives one flat list. The
                         ' trailing comma on the last line leaves one empty entry at the end.
-                        lurkyhockey = 0
-                        Dim noheygirl As Integer = UBound(loadraw)
-                        lurkyhockey = 0
-                        Do While lurkyhockey <= noheygirl
-                            lurkyhockey = lurkyhockey + 1
+                        fieldcount = 0
+                        Dim lastfield As Integer = UBound(loadraw)
+                        fieldcount = 0
+                        Do While fieldcount <= lastfield
+                            fieldcount = fieldcount + 1
                         Loop
 
                         ' now parse the file data down to the GUI components
