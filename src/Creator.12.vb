@@ -1174,18 +1174,11 @@ Partial Public Class Creator
                         Else
                             MsgBox("File Does Not Exist")
                         End If
-                        Dim fieldcount As Integer = 0
                         ' loadraw is the variable that stores the file data, split
                         ' by commas
                         loadraw = savedtext.Split(",")
                         ' Splitting the joined text on commas gives one flat list. The
                         ' trailing comma on the last line leaves one empty entry at the end.
-                        fieldcount = 0
-                        Dim lastfield As Integer = UBound(loadraw)
-                        fieldcount = 0
-                        Do While fieldcount <= lastfield
-                            fieldcount = fieldcount + 1
-                        Loop
 
                         ' now parse the file data down to the GUI components
                         Teamname.Text = loadraw(0)
